@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports melralin.solutions.[class].dbhelper.dbHelper
+Imports Melralin.Solutions.swdbhelper.dbHelper
 Imports melralin.solutions.globals.swglobals
 Imports C1.Win.C1FlexGrid
 

@@ -8,7 +8,7 @@ Imports melralin.solutions.swfrmStandardSave
 Imports melralin.solutions.inkcontrols
 Imports melralin.solutions.Globals
 Imports melralin.solutions.globals.swglobals
-Imports melralin.solutions.[class].dbhelper
+Imports Melralin.Solutions.swdbhelper
 Imports melralin.solutions.swWindowControls
 Imports C1.Win.C1FlexGrid
 Imports System.Runtime.Serialization.Formatters.Soap.SoapFormatter

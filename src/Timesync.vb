@@ -11,7 +11,7 @@ Public Class TimeSync
     ''' </summary>
     Private Const TicksPerSecond As Long = 10000000L
 
-    Private Shared ReadOnly Epoch As Date
+    Private Shared ReadOnly Epoch As Date = New Date(1900, 1, 1)
 
     Private _serverTime As Date
     Private _LocalTime As Date

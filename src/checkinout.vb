@@ -146,9 +146,9 @@ Public Class CheckInOut
     End Sub
 
     Private Sub pbAssignRoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbAssignRoom.Click
-        Dim frmCheckinAssignment As SchedulerShared.CheckInAssign
+        Dim frmCheckinAssignment As CheckInAssign
         If lvCheckedIn.SelectedItems.Count > 0 Then
-            frmCheckinAssignment = New SchedulerShared.CheckInAssign(CInt(lvCheckedIn.SelectedItems(0).SubItems(0).Text), CInt(lvCheckedIn.SelectedItems(0).SubItems(5).Text), lvCheckedIn.SelectedItems(0).SubItems(2).Text & " " & lvCheckedIn.SelectedItems(0).SubItems(1).Text)
+            frmCheckinAssignment = New CheckInAssign(CInt(lvCheckedIn.SelectedItems(0).SubItems(0).Text), CInt(lvCheckedIn.SelectedItems(0).SubItems(5).Text), lvCheckedIn.SelectedItems(0).SubItems(2).Text & " " & lvCheckedIn.SelectedItems(0).SubItems(1).Text)
             ' The assignment form calls Populate back so the new room shows here.
             AddHandler frmCheckinAssignment.PopulateCheckin, AddressOf Me.Populate
 

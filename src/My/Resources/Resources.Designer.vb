@@ -29,5 +29,19 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+
+        Friend ReadOnly Property cancel_48x48() As Global.System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("cancel_48x48", resourceCulture)
+                Return CType(obj, Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ok_48x48() As Global.System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("ok_48x48", resourceCulture)
+                Return CType(obj, Global.System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace

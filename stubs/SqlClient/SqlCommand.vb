@@ -1,0 +1,139 @@
+' Stands in for SQL Server's SqlCommand: runs a T-SQL batch statement by statement on the connection's
+' SQLite database, IF [NOT] EXISTS and BEGIN ... END evaluated here, rows affected counted as SQL Server
+' counts them (INSERT, UPDATE and DELETE summed over the batch; -1 when none ran).
+Imports System.Text.RegularExpressions
+Imports Mono.Data.Sqlite
+
+Namespace Global.System.Data.SqlClient
+
+    Public Class SqlParameterCollection
+        Inherits List(Of SqlParameter)
+
+        Public Function AddWithValue(parameterName As String, value As Object) As SqlParameter
+            Dim p As New SqlParameter(parameterName, value)
+            Add(p)
+            Return p
+        End Function
+    End Class
+
+    Public Class SqlCommand
+        Implements IDisposable
+
+        Public Property Connection As SqlConnection
+        Public Property CommandText As String = ""
+        Public Property CommandType As CommandType = CommandType.Text
+        Public ReadOnly Property Parameters As New SqlParameterCollection
+
+        Private _literals As List(Of String)
+        Private _parts As List(Of String)
+        Private _next As Integer
+        Private _rows As Integer
+        Private _wantReader As Boolean
+        Private _reader As SqliteDataReader
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(cmdText As String, connection As SqlConnection)
+            CommandText = cmdText
+            Me.Connection = connection
+        End Sub
+
+        Public Function ExecuteNonQuery() As Integer
+            Run(False)
+            Return _rows
+        End Function
+
+        Public Function ExecuteReader() As SqlDataReader
+            Run(True)
+            Return New SqlDataReader(_reader)
+        End Function
+
+        Public Function ExecuteScalar() As Object
+            Using r = ExecuteReader()
+                Return If(r.Read(), r.GetValue(0), Nothing)
+            End Using
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
+        Private Sub Run(wantReader As Boolean)
+            If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then Throw New InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.")
+            _literals = New List(Of String)
+            _parts = TSql.Split(TSql.Mask(CommandText, _literals))
+            _next = 0
+            _rows = -1
+            _wantReader = wantReader
+            _reader = Nothing
+            While _next < _parts.Count
+                RunUnit(True)
+            End While
+        End Sub
+
+        ' One statement, or IF with the unit after it, or BEGIN ... END; run is False inside an IF whose
+        ' condition failed (the units are passed over).
+        Private Sub RunUnit(run As Boolean)
+            Dim s = _parts(_next)
+            _next += 1
+            Dim word = FirstWord(s)
+            If word = "if" Then
+                RunUnit(run AndAlso Test(s.Substring(2)))
+            ElseIf word = "begin" Then
+                While _next < _parts.Count AndAlso FirstWord(_parts(_next)) <> "end"
+                    RunUnit(run)
+                End While
+                _next += 1
+            ElseIf run Then
+                RunStatement(s, word)
+            End If
+        End Sub
+
+        Private Shared Function FirstWord(s As String) As String
+            Return Regex.Match(s, "^\w+").Value.ToLower
+        End Function
+
+        Private Sub RunStatement(s As String, word As String)
+            Select Case word
+                Case "use"
+                    Return
+                Case "set"
+                    Connection.RowCount = CInt(Regex.Match(s, "-?\d+").Value)
+                    Return
+                Case "sp_attach_db", "sp_detach_db"
+                    Dim args = s.Substring(word.Length).Split(","c).Select(Function(a) TSql.Unmask(a.Trim, _literals).Trim("'"c).Replace("''", "'")).ToArray
+                    If word = "sp_attach_db" Then Connection.AttachDb(args(0), args(1)) Else Connection.DetachDb(args(0))
+                    Return
+            End Select
+            Dim cmd = Sqlite(s)
+            If word = "select" AndAlso _wantReader AndAlso _reader Is Nothing Then
+                _reader = cmd.ExecuteReader()
+                Return
+            End If
+            Using cmd
+                Dim n = cmd.ExecuteNonQuery()
+                If word <> "select" Then _rows = Math.Max(_rows, 0) + n
+            End Using
+        End Sub
+
+        Private Function Test(condition As String) As Boolean
+            Using cmd = Sqlite("select case when " & condition & " then 1 else 0 end")
+                Return CLng(cmd.ExecuteScalar()) = 1
+            End Using
+        End Function
+
+        ' The masked statement translated, its literals restored and the parameters bound.
+        Private Function Sqlite(s As String) As SqliteCommand
+            For Each m As Match In Regex.Matches(s, "\b(\w+)\.(dbo)?\.\w", RegexOptions.IgnoreCase)
+                Connection.Follow(m.Groups(1).Value)
+            Next
+            Dim cmd As New SqliteCommand(TSql.Unmask(TSql.Translate(s, Connection.RowCount), _literals), Connection.Inner)
+            For Each p In Parameters
+                cmd.Parameters.Add(p.ToSqlite())
+            Next
+            Return cmd
+        End Function
+
+    End Class
+
+End Namespace

@@ -1,0 +1,60 @@
+' Stands in for SQL Server's SqlDataAdapter: Fill only, from the batch's first SELECT. A table already
+' in the DataSet gets the rows added; a repeated column name gets a number (name1), as SQL Server's does.
+
+Namespace Global.System.Data.SqlClient
+
+    Public Class SqlDataAdapter
+
+        Public Property SelectCommand As SqlCommand
+
+        Public Sub New(selectCommandText As String, selectConnection As SqlConnection)
+            SelectCommand = New SqlCommand(selectCommandText, selectConnection)
+        End Sub
+
+        Public Sub New(selectCommand As SqlCommand)
+            Me.SelectCommand = selectCommand
+        End Sub
+
+        Public Function Fill(dataSet As DataSet) As Integer
+            Return Fill(dataSet, "Table")
+        End Function
+
+        Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
+            If Not dataSet.Tables.Contains(srcTable) Then dataSet.Tables.Add(srcTable)
+            Return Fill(dataSet.Tables(srcTable))
+        End Function
+
+        ' A closed connection is opened for the fill and closed again.
+        Public Function Fill(dataTable As DataTable) As Integer
+            Dim conn = SelectCommand.Connection
+            Dim wasClosed = conn.State <> ConnectionState.Open
+            If wasClosed Then conn.Open()
+            Dim count = 0
+            Using r = SelectCommand.ExecuteReader()
+                Dim cols(r.FieldCount - 1) As DataColumn
+                Dim names As New List(Of String)
+                For i = 0 To r.FieldCount - 1
+                    Dim name = r.GetName(i), n = 0
+                    While names.Contains(If(n = 0, name, name & n).ToLower)
+                        n += 1
+                    End While
+                    If n > 0 Then name &= n
+                    names.Add(name.ToLower)
+                    cols(i) = If(dataTable.Columns(name), dataTable.Columns.Add(name, r.GetFieldType(i)))
+                Next
+                While r.Read()
+                    Dim row = dataTable.NewRow()
+                    For i = 0 To cols.Length - 1
+                        row(cols(i)) = r.GetValue(i)
+                    Next
+                    dataTable.Rows.Add(row)
+                    count += 1
+                End While
+            End Using
+            If wasClosed Then conn.Close()
+            Return count
+        End Function
+
+    End Class
+
+End Namespace
