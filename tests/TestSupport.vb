@@ -1,0 +1,90 @@
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Puts the program where its start leaves it behind the licence check: a database folder made
+''' from db/chirowrite.sql, both connections open, logged in as admin.
+''' </summary>
+Public Module TestSupport
+
+    Public ReadOnly RepoDirectory As String = FindRepo()
+    Public MessagesShown As New List(Of String)
+    Private WithEvents _messageCloser As Timer
+
+    Private Function FindRepo() As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(dir, "db", "chirowrite.sql"))
+            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
+        End While
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' A new database folder; the connections are opened by the start's own OpenDatabase.
+    ''' </summary>
+    Public Function NewDatabase() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "chirowrite-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Using conn As New SqliteConnection("Data Source=" & Path.Combine(folder, "chirowrite.db"))
+            conn.Open()
+            Using cmd As New SqliteCommand(File.ReadAllText(Path.Combine(RepoDirectory, "db", "chirowrite.sql")), conn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        swglobals.gsDBServer = folder
+        swglobals.gApplicationDirectory = AppDomain.CurrentDomain.BaseDirectory
+        swglobals.gApplicationExeDirectory = swglobals.gApplicationDirectory
+        Assert.True(chirowrite.Startup.OpenDatabase())
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' New database, logged in, settings loaded and the main window open (terms already accepted).
+    ''' </summary>
+    Public Function StartProgram(Optional ByVal kiosk As Boolean = False) As chirowrite.MainWindow
+        NewDatabase()
+        Execute("update system_settings set tos_updated = 'Y'")
+        Assert.True(chirowrite.Startup.LogIn("admin", "admin"))
+        swglobals.gRunAsKiosk = kiosk
+        Dim main As New chirowrite.MainWindow
+        chirowrite.Startup.StartBehindLicenceCheck(main)
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    Public Function Execute(ByVal sql As String) As Integer
+        Return dbHelper.ExecuteNonQuery(swglobals.gDBConnection1, CommandType.Text, sql)
+    End Function
+
+    Public Function Scalar(ByVal sql As String) As Object
+        Dim reader = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, sql)
+        Try
+            Return If(reader.Read(), reader(0), Nothing)
+        Finally
+            reader.Close()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Closes every message box as soon as it shows and keeps its text in MessagesShown.
+    ''' </summary>
+    Public Sub CloseMessageBoxes()
+        MessagesShown.Clear()
+        If _messageCloser Is Nothing Then
+            _messageCloser = New Timer With {.Interval = 100}
+            _messageCloser.Start()
+        End If
+    End Sub
+
+    Private Sub _messageCloser_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _messageCloser.Tick
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If frm.GetType().Name = "MessageBoxForm" Then
+                MessagesShown.Add(CStr(frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
+                frm.Close()
+            End If
+        Next
+    End Sub
+
+End Module
