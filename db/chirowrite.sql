@@ -339,8 +339,8 @@ create table report_bind (
 
 -- Rows the program needs to start and run (settings and reference rows; no patient data)
 insert into system_settings (nick_name_rule, current_patients_name_display_rule, current_patients_sort_default,
-  incomplete_notes_sort_default, display_patient_summary, automatic_logoff_seconds)
-  values ('Replace', 'FI', 'Time', 'Patient', 'Y', 300);
+  incomplete_notes_sort_default, display_patient_summary, automatic_logoff_seconds, use_classic_single_patient)
+  values ('Replace', 'FI', 'Time', 'Patient', 'Y', 300, 'Y');
 insert into MU_setup (ccr_path, images_path) values (null, null);
 insert into kiosk_settings (language_id, final_screen_seconds, allow_new_complaints, enable_language_select,
   welcome_message_kiosk, final_message) values

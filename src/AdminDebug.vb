@@ -89,9 +89,9 @@ Public Class AdminDebug
         If iStartPos <> 1 Then
             'Insert first one
             sLabelStart = sLabel.Substring(0, (iStartPos - 1))
-            ' Only the leading text is removed, so the first "<S>" now sits at position 1, which
-            ' is what iStartPos already holds for the loop.
+            ' Only the leading text is removed, so the first "<S>" now sits at position 1.
             sLabel = sLabel.Remove(0, iStartPos - 1)
+            iStartPos = 1
             sSql = "insert into report_custom_label (label_id, lang_id, custom_txt_id, label_code, label_desc, active, row_version) values (" _
                    & iStartId.ToString & ",1, " & CInt(txtCustomTextId.Text) & ",'X', '" & swglobals.FixQuotesForSql(sLabelStart.Trim()) & "', 'Y', 1 )"
             dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
@@ -341,6 +341,7 @@ Public Class AdminDebug
                 'Insert first one
                 sLabelStart = s_label_desc.Substring(0, (iStartPos - 1))
                 s_label_desc = s_label_desc.Remove(0, iStartPos - 1)
+                iStartPos = 1
                 sSql = "insert into report_custom_label (label_id, lang_id, custom_txt_id, label_code, label_desc, active, row_version) values (" _
                        & iStartId.ToString & ",1, " & CInt(txtCustomTextId.Text) & ",'X', '" & swglobals.FixQuotesForSql(sLabelStart.Trim()) & "', 'Y', 1 )"
                 dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)

@@ -23,7 +23,10 @@ Public Class CustomDictionaryEdit
     End Function
 
     Public Overrides Function ValidateForm() As Boolean
-        If txtWord.Text = "" Then MessageBox.Show("You must add a custom word before saving.")
+        If txtWord.Text = "" Then
+            MessageBox.Show("You must add a custom word before saving.")
+            Return False
+        End If
         Return True
     End Function
 

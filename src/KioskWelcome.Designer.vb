@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class KioskWelcome
     Inherits Melralin.Solutions.swfrmWfStandard.swfrmWfStandard
 

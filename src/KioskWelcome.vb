@@ -31,7 +31,7 @@ Public Class KioskWelcome
     Private PhonePattern2 As String
     Private PhonePattern3 As String
     Private OutcomeCategoryIds As String
-    Private KeysPressed As ArrayList
+    Private KeysPressed As New ArrayList
     Private bLoadComplete As Boolean
     Private languageSelectionId As Integer
     Private aLanguageIDList As ArrayList

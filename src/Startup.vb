@@ -52,7 +52,7 @@ Public Module Startup
         swglobals.gEnterNumbersUsingSubstituter = settings("UseNumberBox") = "Y"
         swglobals.gHideTreatmentImageAP = settings("HideTreatmentImageAP") = "Y"
         swglobals.gHideTreatmentImageLat = settings("HideTreatmentImageLat") = "Y"
-        swglobals.gApplicationDirectory = AppDomain.CurrentDomain.BaseDirectory
+        swglobals.gApplicationDirectory = Application.StartupPath & IO.Path.DirectorySeparatorChar
         swglobals.gApplicationExeDirectory = swglobals.gApplicationDirectory
     End Sub
 

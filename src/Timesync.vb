@@ -56,7 +56,7 @@ Public Class TimeSync
         Dim offset As TimeSpan = Now.ToUniversalTime() - Now.ToLocalTime()
         txtNistTime.Text = swglobals.getTime("time-b.nist.gov", TicksPerSecond, Epoch).Subtract(offset).ToString("HH:mm:ss")
         txtDbTime.Text = swglobals.GetServerTime()
-        txtLmTime.Text = Now.ToString("HH:mm:ss")
+        txtLmTime.Text = TimeOfDay.ToString("HH:mm:ss")
     End Function
 
     Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
@@ -65,7 +65,7 @@ Public Class TimeSync
             _LocalTime = _LocalTime.AddSeconds(1)
             _NistTime = _NistTime.AddSeconds(1)
             txtDbTime.Text = _serverTime.ToString("HH:mm:ss")
-            txtLmTime.Text = Now.ToString("HH:mm:ss")
+            txtLmTime.Text = TimeOfDay.ToString("HH:mm:ss")
             txtNistTime.Text = _NistTime.ToString("HH:mm:ss")
             ' Re-enables Sync about every six ticks, so a click blocks it only briefly.
             If count > 5 Then

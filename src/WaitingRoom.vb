@@ -22,7 +22,7 @@ Public Class WaitingRoom
     Dim bPlaySound As Boolean
     Dim bDontShowNotAssignedPatients As Boolean
     Dim CustomSoundFilePath As String
-    Dim aCheckIdsToSoundOff As ArrayList
+    Dim aCheckIdsToSoundOff As New ArrayList
     Dim CustomSoundPlayer As System.Media.SoundPlayer
 
     Private Const itemRowHeight As Integer = 60

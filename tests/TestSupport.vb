@@ -33,7 +33,7 @@ Public Module TestSupport
             End Using
         End Using
         swglobals.gsDBServer = folder
-        swglobals.gApplicationDirectory = AppDomain.CurrentDomain.BaseDirectory
+        swglobals.gApplicationDirectory = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         swglobals.gApplicationExeDirectory = swglobals.gApplicationDirectory
         Assert.True(chirowrite.Startup.OpenDatabase())
         Return folder
@@ -47,6 +47,9 @@ Public Module TestSupport
         Execute("update system_settings set tos_updated = 'Y'")
         Assert.True(chirowrite.Startup.LogIn("admin", "admin"))
         swglobals.gRunAsKiosk = kiosk
+        ' A process starts once; each test starts again, so the loaded workflows start empty.
+        swglobals.dsWorkFlow = New DataSet
+        swglobals.dsSubjectiveOptions = New DataSet
         Dim main As New chirowrite.MainWindow
         chirowrite.Startup.StartBehindLicenceCheck(main)
         main.Show()

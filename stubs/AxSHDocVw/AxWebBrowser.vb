@@ -8,7 +8,7 @@ Namespace AxSHDocVw
         Inherits Control
         Implements ISupportInitialize
 
-        Private ReadOnly _address As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter}
+        Private ReadOnly _address As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .UseMnemonic = False}
         Private _url As String = ""
 
         Public Sub New()

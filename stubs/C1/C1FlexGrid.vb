@@ -541,10 +541,20 @@ Namespace C1.Win.C1FlexGrid
         Private _rowSel As Integer = -1
         Private _col As Integer = -1
         Private _mouse As New Point(-1, -1)
-        Private ReadOnly _scroll As New VScrollBar With {.Dock = DockStyle.Right, .Visible = False}
+        Private ReadOnly _scroll As New GridScrollBar With {.Dock = DockStyle.Right, .Visible = False}
         Private _editor As TextBox
         Private _editRow As Integer = -1
         Private _editCol As Integer
+
+        ' Takes no focus, so scrolling does not make the grid lose it.
+        Private Class GridScrollBar
+            Inherits VScrollBar
+
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+                TabStop = False
+            End Sub
+        End Class
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)

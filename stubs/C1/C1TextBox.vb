@@ -1,8 +1,8 @@
 ' Stand-in for C1.Win.C1Input.C1TextBox (ComponentOne Input): a TextBox with an edit mask.
 ' EditMask places: 0 9 # (a digit), L ? (a letter), A a (a letter or digit), & C (any character);
 ' \ makes the next character a literal; every other character is a literal. With a mask, Text
-' shows the entered characters in the mask with "_" for places not yet filled ("" when nothing
-' is entered), and Value is the entered characters alone (or Text when MaskInfo.SaveLiterals).
+' shows the entered characters in the mask up to the first place not yet filled ("(212) 555-" for
+' "212555"), and Value is the entered characters alone (or Text when MaskInfo.SaveLiterals).
 ' Without a mask, Value is Text. Example: mask "(000) 000-0000", Value "2125551234" gives Text
 ' "(212) 555-1234".
 Imports System.ComponentModel
@@ -121,7 +121,8 @@ Namespace C1.Win.C1Input
                     i += 1
                     sb.Append(_mask(i))
                 ElseIf "09#L?Aa&C".IndexOf(_mask(i)) >= 0 Then
-                    sb.Append(If(n < input.Length, input(n), "_"c))
+                    If n >= input.Length Then Exit Do
+                    sb.Append(input(n))
                     n += 1
                 Else
                     sb.Append(_mask(i))

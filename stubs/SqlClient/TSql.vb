@@ -39,9 +39,10 @@ Namespace Global.System.Data.SqlClient
             Dim chars = sql.ToCharArray()
             Dim depth = 0
             For n = 0 To chars.Length - 1
-                If chars(n) = ")"c Then depth -= 1
+                Dim c = chars(n)
+                If c = ")"c Then depth -= 1
                 If depth > 0 Then chars(n) = " "c
-                If chars(n) = "("c Then depth += 1
+                If c = "("c Then depth += 1
             Next
             Return New String(chars)
         End Function

@@ -33,7 +33,7 @@ Namespace Global.Melralin.Solutions.WorxFlow
             patientName = firstName & " " & lastName
             Me.Text = patientName
             Me.FormBorderStyle = FormBorderStyle.None
-            Me.WindowState = FormWindowState.Maximized
+            Me.Dock = DockStyle.Fill
             Me.BackColor = Color.WhiteSmoke
             Me.Font = New Font("Microsoft Sans Serif", 20.25!)
             lblTitle.Dock = DockStyle.Top

@@ -30,6 +30,9 @@ Namespace Global.Melralin.Solutions.globals
             Return serverTime.ToString("HH:mm:ss")
         End Function
 
+        ' The setting TimeServerHost, read on first use (Mono cannot reload a changed setting).
+        Public gTimeServerHost As String
+
         ''' <summary>
         ''' The time (UTC) from a TIME protocol server (RFC 868): it sends the seconds since epoch as
         ''' 4 bytes, most significant first. The setting TimeServerHost maps a server name to
@@ -38,7 +41,8 @@ Namespace Global.Melralin.Solutions.globals
         Public Function getTime(ByVal server As String, ByVal ticksPerSecond As Long, ByVal epoch As Date) As Date
             Dim host As String = server
             Dim port As Integer = 37
-            Dim mapping As String = ConfigurationManager.AppSettings("TimeServerHost")
+            If gTimeServerHost Is Nothing Then gTimeServerHost = ConfigurationManager.AppSettings("TimeServerHost")
+            Dim mapping As String = gTimeServerHost
             If mapping <> "" AndAlso mapping.StartsWith(server & "=", StringComparison.OrdinalIgnoreCase) Then
                 Dim target As String() = mapping.Substring(server.Length + 1).Split(":"c)
                 host = target(0)

@@ -1,0 +1,264 @@
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports chirowrite
+
+' J10-J12 (pending images, visit report, Rcopia), J18-J19 (configuration, admin debug).
+Public Class AdminToolsTests
+    Implements IDisposable
+
+    Private Const Hidden = BindingFlags.NonPublic
+    Private main As MainWindow
+    Private ReadOnly temp As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "chirowrite-admin-" & Guid.NewGuid().ToString("N"))).FullName
+    Private ReadOnly startDirectory As String = Environment.CurrentDirectory
+
+    Public Sub New()
+        main = StartProgram()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = startDirectory
+        gICD10Enabled = False
+        gbAdmin = True
+        gEnterNumbersUsingSubstituter = False
+        dbHelper.bAlwaysReconnect = False
+        main.Dispose()
+        Directory.Delete(temp, True)
+    End Sub
+
+    Private Function Open(Of T As Form)(ByVal menu As Integer, ByVal item As String) As T
+        CType(main.MainMenuStrip.Items(menu), ToolStripMenuItem).DropDownItems(item).PerformClick()
+        Application.DoEvents()
+        Return main.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ' Configuration on its second tab (codes, image path).
+    Private Function OpenTools() As ConfigEditor
+        Dim editor = Open(Of ConfigEditor)(1, "Configuration")
+        editor.TabControl1.SelectedTab = editor.TabPage2
+        Return editor
+    End Function
+
+    Private Function Shown(Of T As Form)(ByVal frm As T) As T
+        frm.MdiParent = main
+        frm.Show()
+        Return frm
+    End Function
+
+    ' Runs action while a timer answers its modal dialogs: message boxes with Yes (texts returned),
+    ' others once through handle. TestSupport's closer is paused meanwhile.
+    Private Shared Function Answering(ByVal action As Action, Optional ByVal handle As Action(Of Form) = Nothing) As List(Of String)
+        Dim texts As New List(Of String), seen As New HashSet(Of Form), timer As New Timer With {.Interval = 50}
+        Dim closer = CType(GetType(TestSupport).GetProperty("_messageCloser", Hidden Or BindingFlags.Static)?.GetValue(Nothing), Timer)
+        AddHandler timer.Tick, Sub()
+            For Each frm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso seen.Add(f)).ToList()
+                If frm.GetType().Name <> "MessageBoxForm" Then
+                    If handle IsNot Nothing Then frm.BeginInvoke(handle, frm)
+                    Continue For
+                End If
+                texts.Add(CStr(frm.GetType().GetField("msgbox_text", Hidden Or BindingFlags.Instance).GetValue(frm)))
+                frm.DialogResult = DialogResult.Yes
+            Next
+        End Sub
+        closer?.Stop()
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+            closer?.Start()
+        End Try
+        Return texts
+    End Function
+
+    ' Types into a dialog's text boxes in order and clicks the named button.
+    Private Shared Sub Fill(ByVal frm As Form, ByVal button As String, ParamArray texts As String())
+        Dim boxes = frm.Controls.OfType(Of TextBox)().ToList()
+        For i As Integer = 0 To texts.Length - 1
+            boxes(i).Text = texts(i)
+        Next
+        frm.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+    End Sub
+
+    ' J10: one row per base name; a narrative pairs by name and is never listed as an image.
+    <Fact>
+    Public Sub PendingImagesArePairedWithTheirNarratives()
+        For Each name In {"smith01.jpg", "smith01_narrative.txt", "jones.png", "JONES.bmp"}
+            File.WriteAllText(Path.Combine(temp, name), "x")
+        Next
+        Execute("update MU_setup set images_path = '" & temp & "'")
+        Call New ApplicationInit().InitCertifiedSettings()
+        Dim grid = Open(Of PendingPatientImages)(0, "Pending Patient Images").fgPatientImages
+        Dim rows = Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) grid(r, "image_filename").ToLower() & "|" & grid(r, "narrative_fullpath")).OrderBy(Function(s) s)
+        Assert.Equal({"jones|", "smith01.jpg|" & Path.Combine(temp, "smith01_narrative.txt")}, rows.Select(Function(r) r.Replace(".png", "").Replace(".bmp", "")))
+    End Sub
+
+    ' J11: the range's visits with the office and dates; only print buttons 5 and 6 are audited.
+    <Fact>
+    Public Sub VisitReportShowsOfficeAndDatesAndPrintsAreAudited()
+        Execute("insert into patient (patient_id, last_name) values (1, 'Smith')")
+        Execute("insert into visits (patient_id, visit_id, visit_date) values (1, 1, '2024-03-05'), (1, 2, '2024-03-20'), (1, 3, '2024-05-01')")
+        Dim viewer As ReportViewer = Nothing
+        Answering(Sub() viewer = Open(Of ReportViewer)(0, "Visit Report"), Sub(dlg)
+            Dim pickers = dlg.Controls.OfType(Of DateTimePicker)().ToList()
+            pickers(0).Value = #3/1/2024#
+            pickers(1).Value = #3/31/2024#
+            dlg.AcceptButton.PerformClick()
+        End Sub)
+        Assert.Equal(2, viewer.visitReportViewer.Controls.OfType(Of DataGridView)().Single().Rows.Count)
+        Dim fields = CType(viewer.visitReportViewer.ReportSource, ReportDocument).DataDefinition.ParameterFields
+        Assert.Equal({"Main Office", #3/1/2024#.ToShortDateString(), #3/31/2024#.ToShortDateString()},
+                     {"@OfficeName", "@FromDate", "@ToDate"}.Select(Function(f) CType(fields(f).CurrentValues(0), ParameterDiscreteValue).Value))
+        For Each index In {2, 5, 6}
+            GetType(ToolBar).GetMethod("OnButtonClick", Hidden Or BindingFlags.Instance).Invoke(viewer.tb, {New ToolBarButtonClickEventArgs(viewer.tb.Buttons(index))})
+        Next
+        Assert.Equal("Print Report|Print Report", Scalar("select group_concat(action, '|') from audit"))
+    End Sub
+
+    ' J12: the address is rcopia_app, "?", the launch string and its MAC (MD5 of string and key).
+    <Fact>
+    Public Sub RcopiaOpensTheSignedLaunchAddress()
+        Execute("update MU_setup set rcopia_portal_system_name = 'p 1', rcopia_user_id = 'u', rcopia_secret_key = 'key', rcopia_app = 'https://r.example/'")
+        gRcopiaUserID = ""
+        Call New ApplicationInit().InitCertifiedSettings()
+        Assert.True(gDrFirstEnabled)
+        Dim url = Shown(New RcopiaNotifications("message")).wB.LocationURL, signed = url.Substring(19, url.IndexOf("&MAC=") - 19)
+        Assert.StartsWith("https://r.example/?rcopia_portal_system_name=p%201&rcopia_practice_user_name=&rcopia_user_id=u&rcopia_user_external_id=&service=rcopia&action=login&startup_screen=message&", url)
+        Using md5 = Security.Cryptography.MD5.Create()
+            Assert.EndsWith("&MAC=" & BitConverter.ToString(md5.ComputeHash(Text.Encoding.UTF8.GetBytes(signed & "key"))).Replace("-", ""), url)
+        End Using
+    End Sub
+
+    ' J18: Update writes every key, creating the ones the file lacks, and sets the globals.
+    <Fact>
+    Public Sub ConfigurationUpdateWritesAndCreatesKeys()
+        File.WriteAllText(Path.Combine(temp, "chirowrite.exe.config"), "<configuration><appSettings><add key=""dbserver"" value=""x"" />" &
+            "<add key=""localinstall"" value=""Y"" /><add key=""updatelocation"" value="""" /></appSettings></configuration>")
+        Environment.CurrentDirectory = temp
+        Dim editor = Open(Of ConfigEditor)(1, "Configuration")
+        editor.cbLocalInstall.Checked = False
+        editor.txtUpdateLocation.Text = "u.xml"
+        editor.cbKeepAlive.Checked = True
+        editor.cbUseNumberBox.Checked = True
+        CloseMessageBoxes()
+        editor.pbUpdateConfig.PerformClick()
+
+        Dim text = File.ReadAllText(Path.Combine(temp, "chirowrite.exe.config"))
+        For Each setting In {"localinstall|N", "updatelocation|u.xml", "dbserver|" & gsDBServer, "KeepAlive|Y", "UseNumberBox|Y", "HideTreatmentImageLat|", "AutoListen|"}
+            Assert.Contains("<add key=""" & setting.Replace("|", """ value=""") & """ />", text)
+        Next
+        Assert.Equal({False, True, True}, {gLocalInstall, dbHelper.bAlwaysReconnect, gEnterNumbersUsingSubstituter})
+        Assert.Equal({"Configuration updated."}, MessagesShown)
+    End Sub
+
+    ' J18: Codes.zip comes by FTP (the test's config maps the host to a folder) and is attached as
+    ' codes (again: detached first); active codes not yet ICD-10 map through it, never twice.
+    <Fact>
+    Public Sub CodesDatabaseIsFetchedAndIcd10CodesCreatedOnce()
+        Dim vendor = Directory.CreateDirectory(Path.Combine(temp, "vendor")).FullName
+        Directory.CreateDirectory(Path.Combine(temp, "app", "database"))
+        Using conn As New SqliteConnection("Data Source=" & Path.Combine(vendor, "codes.mdf")), cmd As New SqliteCommand("create table icd9_to_icd10 (icd9_codex, icd10_code, ICD10_codex);" &
+                "create table ICD10_codes (icd10_code, description); insert into icd9_to_icd10 values ('724.2', 'M545', 'M54.5'), ('847.0', 'S139', 'S13.9')," &
+                "('723.1', 'M542', 'M54.2'); insert into ICD10_codes values ('M545', 'Back'), ('S139', 'Neck'), ('M542', 'Cervical')", conn)
+            conn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        File.WriteAllText(Path.Combine(vendor, "codes_log.ldf"), "")
+        Type.GetType("System.IO.Compression.ZipFile, System.IO.Compression.FileSystem, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089") _
+            .GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {vendor, Path.Combine(temp, "Codes.zip")})
+        Execute("insert into diagnostic_codes (diagnostic_id, code, status, is_icd10) values " &
+                "(1, '724.2', 'Active', null), (2, '847.0', 'Active', ''), (3, '723.1', 'Inactive', null), (4, 'M54.5', 'Active', 'Y')")
+        Dim configFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim config = File.ReadAllText(configFile), appDirectory = gApplicationDirectory
+        File.WriteAllText(configFile, config.Replace("</configuration>", "<appSettings><add key=""FtpHostMap"" value=""ftp.vendor.example=file://" & temp & "/"" /></appSettings></configuration>"))
+        gApplicationDirectory = Path.Combine(temp, "app") & "/"
+        gICD10Enabled = True
+        Dim editor = OpenTools()
+        CloseMessageBoxes()
+        Try
+            editor.pbGetCodesDatabase.PerformClick()
+            editor.pbGetCodesDatabase.PerformClick()
+        Finally
+            File.WriteAllText(configFile, config)
+            gApplicationDirectory = appDirectory
+        End Try
+        Assert.Equal(4, MessagesShown.Count)
+        editor.pbCreateICD10Codes.PerformClick()
+        editor.pbCreateICD10Codes.PerformClick()
+        Assert.Equal("M54.5 |S13.9 Neck", Scalar("select group_concat(code || ' ' || coalesce(description, ''), '|') from diagnostic_codes where is_icd10 = 'Y'"))
+        Assert.Equal("Finished creating ICD 10 codes", MessagesShown.Last())
+    End Sub
+
+    ' J18: the viewer opens after Yes and an administrator's override; Change image path rewrites
+    ' the values that start with the old path, in any case.
+    <Fact>
+    Public Sub ViewerAndChangeImagePath()
+        Execute("update system_settings set picture_1_path = '\\A\IMG\p1', scan_path = '\\a\img\s', treatment_lat_image_path = 'C:\A\img'")
+        Execute("update MU_setup set images_path = '\\A\img\P'")
+        Dim editor = OpenTools()
+        Answering(Sub() editor.pbViewer.PerformClick(), Sub(dlg) Fill(dlg, "OK", "admin", "admin"))
+        Application.OpenForms.OfType(Of DbViewer.DbViewer)().Single().Close()
+        Dim texts = Answering(Sub() editor.btnChangeImagePath.PerformClick(), Sub(dlg)
+            Fill(dlg, "Change", "\\A\img", "\\B\pics")
+            dlg.Close()
+        End Sub)
+        Assert.Equal({"3 path(s) changed."}, texts)
+        Assert.Equal("\\B\pics\p1|\\B\pics\s|C:\A\img|\\B\pics\P",
+                     Scalar("select picture_1_path || '|' || scan_path || '|' || treatment_lat_image_path || '|' || images_path from system_settings, MU_setup"))
+    End Sub
+
+    ' J19: About offers Admin to administrators only; its screen detaches and attaches the database.
+    <Fact>
+    Public Sub AdminDebugDetachesAndAttachesTheDatabase()
+        Dim registered = Function() CInt(Scalar("select count(*) from master.dbo.sysdatabases where name = 'chirowrite'"))
+        Dim whileDetached As Integer = -1
+        Dim texts = Answering(Sub() Open(Of About)(3, "About").pbAdmin.PerformClick(), Sub(dlg)
+            Dim debug = TryCast(dlg, AdminDebug)
+            If debug Is Nothing Then
+                dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                Return
+            End If
+            debug.pbDetchDb.PerformClick()
+            whileDetached = registered()
+            debug.OpenFileDialog1.FileName = Path.Combine(gsDBServer, "chirowrite.db")
+            debug.pbAttachDb.PerformClick()
+            debug.Close()
+        End Sub)
+        Assert.Equal({"Database detached", "Database Attached"}, texts)
+        Assert.Equal({0, 1}, {whileDetached, registered()})
+        gbAdmin = False
+        Assert.False(Open(Of About)(3, "About").pbAdmin.Visible)
+    End Sub
+
+    ' J19: text before the first tag and each <S>...</S> become numbered labels (text between
+    ' tags is dropped); with a report id each also gets a sub-section.
+    <Theory>
+    <InlineData("Intro <S>one</S> mid <S>two</S>", "7", "100 Intro 7.1.1|101 <S>one</S> 7.1.2|102 <S>two</S> 7.1.3")>
+    <InlineData("<S>a</S><S>b</S>", "", "100 <S>a</S>|101 <S>b</S>")>
+    Public Sub SplitTaggedLabels(ByVal label As String, ByVal reportId As String, ByVal expected As String)
+        Execute("insert into report_custom_label (label_id, lang_id, custom_txt_id, label_desc) values (5, 1, 2, '" & label & "')")
+        Dim debug = Shown(New AdminDebug)
+        debug.txtStartId.Text = "100"
+        debug.txtLabelId.Text = "5"
+        debug.txtCustomTextId.Text = "2"
+        debug.txtRptId.Text = reportId
+        debug.pbSplit.PerformClick()
+        Assert.Equal(expected, Scalar("select group_concat(l.label_id || ' ' || label_desc || coalesce(' ' || rpt_id || '.' || sect_id || '.' || seq_no, ''), '|') " &
+                                      "from report_custom_label l left join report_sub_section s on s.label_id = l.label_id where l.label_id > 5"))
+    End Sub
+
+    ' J19: rows changed since the date become delete-then-insert blocks on the clipboard.
+    <Fact>
+    Public Sub ReportScriptsGoToTheClipboard()
+        Execute("insert into report_bind values ('b1', 'patient', 'first_name', 'First''s name', '2024-02-01 10:30:00'), ('old', 'x', 'y', 'z', '2023-01-01')")
+        Dim debug = Shown(New AdminDebug)
+        debug.txtGenReportDt.Text = "2024-01-01"
+        debug.cbBinds.Checked = True
+        debug.pbGenReportScripts.PerformClick()
+        Assert.Equal("~if exists (select * from report_bind where bind = 'b1')~begin ~^delete from report_bind where bind = 'b1'~end~insert into report_bind (bind, bind_table, bind_column, " &
+                     "bind_description, update_dt) ~values (~'b1',~'patient',~'first_name',~'First''s name',~'2024-02-01')~~PPT_GO_NOW!_PPT_GO_NOW!~",
+                     Clipboard.GetText().Replace(vbCrLf, "~").Replace(vbTab, "^"))
+    End Sub
+
+End Class

@@ -1,0 +1,232 @@
+Imports System.Reflection
+Imports chirowrite
+
+''' <summary>
+''' J20-J25: custom dictionary, medication codes, announcements, time sync, preferences, password.
+''' </summary>
+Public Class AdministrationTests
+    Implements IDisposable
+
+    Private ReadOnly main As MainWindow
+
+    Public Sub New()
+        swglobals.dsWorkFlow = New DataSet
+        swglobals.dsSubjectiveOptions = New DataSet
+        swglobals.dsComboBoxes = New DataSet
+        CloseMessageBoxes()
+        main = StartProgram()
+        CloseMessageBoxes()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        swglobals.gTimeOfDayOffset = TimeSpan.Zero
+        swglobals.gnEmployeeId = 1
+        main.Dispose()
+    End Sub
+
+    Private Shared Function Open(Of T As Form)(ByVal frm As T) As T
+        frm.MdiParent = swglobals.gMdiWindowHandle
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Function Opened(Of T As Form)() As T
+        Application.DoEvents()
+        Return main.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    Private Shared Function Column(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal name As String) As String()
+        Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, name))).ToArray()
+    End Function
+
+    ' Answers Yes to the message boxes shown while the action runs (TestSupport's closer would say No).
+    Private Shared Sub AnsweringYes(ByVal action As Action)
+        Dim closer = CType(GetType(TestSupport).GetProperty("_messageCloser", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Timer)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each frm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                       frm.DialogResult = DialogResult.Yes
+                                   Next
+                               End Sub
+        closer.Stop()
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+            closer.Start()
+        End Try
+    End Sub
+
+    ' J20
+    <Fact>
+    Public Sub CustomWordsAreAddedEditedAndRemoved()
+        Execute("insert into custom_dictionary values (7, 'cervical')")
+        Dim list = Open(New CustomDictionary)
+        list.btnNew.PerformClick()
+        Dim edit = Opened(Of CustomDictionaryEdit)()
+        edit.txtWord.Text = "lumbosacral"
+        edit.swButtonSave.PerformClick()
+        Assert.Equal("lumbosacral", Scalar("select word from custom_dictionary where custom_id = 8"))
+        Assert.Equal({"cervical", "lumbosacral"}, Column(list.fgWords, "word"))
+
+        list.fgWords.Row = 2
+        list.btnEdit.PerformClick()
+        edit = Opened(Of CustomDictionaryEdit)()
+        Assert.Equal("lumbosacral", edit.txtWord.Text)
+        edit.txtWord.Text = "thoracic"
+        edit.swButtonSave.PerformClick()
+        Assert.Equal("thoracic", Scalar("select word from custom_dictionary where custom_id = 8"))
+        Assert.Equal({"cervical", "thoracic"}, Column(list.fgWords, "word"))
+
+        list.fgWords.Row = 1
+        AnsweringYes(Sub() list.btnRemove.PerformClick())
+        Assert.Equal({"thoracic"}, Column(list.fgWords, "word"))
+        Assert.Equal(1, CInt(Scalar("select count(*) from custom_dictionary")))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyCustomWordIsRefused()
+        Dim edit = Open(New CustomDictionaryEdit(0))
+        edit.swButtonSave.PerformClick()
+        Assert.Equal({"You must add a custom word before saving."}, MessagesShown)
+        Assert.Equal(0, CInt(Scalar("select count(*) from custom_dictionary")))
+        Assert.False(edit.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub DictionaryFileListsTheTableWordsSorted()
+        Execute("insert into custom_dictionary values (1, 'thoracic'), (2, 'cervical'), (3, 'lumbar')")
+        GetType(ApplicationInit).GetMethod("InitDictionary", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New ApplicationInit, Nothing)
+        Assert.Equal({"cervical", "lumbar", "thoracic"}, File.ReadAllLines(Path.Combine(Application.StartupPath, "custom.dct")))
+    End Sub
+
+    ' J21
+    <Fact>
+    Public Sub MedicationCodesAreAddedEditedAndRemoved()
+        Dim list = Open(New MedicationCodes)
+        list.btnNew.PerformClick()
+        Dim edit = Opened(Of MedicationCodesEdit)()
+        edit.txtDescription.Text = "Ibuprofen 800 mg"
+        edit.txtCode.Text = "IBU800"
+        edit.swButtonSave.PerformClick()
+        Assert.Equal("IBU800", Scalar("select code from medication_code where medication_code_id = 1"))
+        Assert.Equal({"Ibuprofen 800 mg"}, Column(list.fgMedicationCodes, "description"))
+
+        list.fgMedicationCodes.Row = 1
+        list.btnEdit.PerformClick()
+        edit = Opened(Of MedicationCodesEdit)()
+        edit.txtCode.Text = "IBU-800"
+        edit.swButtonSave.PerformClick()
+        Assert.Equal({"IBU-800"}, Column(list.fgMedicationCodes, "code"))
+
+        list.fgMedicationCodes.Row = 1
+        AnsweringYes(Sub() list.btnRemove.PerformClick())
+        Assert.Equal(1, list.fgMedicationCodes.Rows.Count)
+        Assert.Equal(0, CInt(Scalar("select count(*) from medication_code")))
+    End Sub
+
+    ' J22
+    <Fact>
+    Public Sub AnnouncementsListNewestFirstAndDontShowIsSaved()
+        Dim list = Open(New Announcements)
+        Assert.Equal({"2", "1"}, Column(list.fgAnnouncements, "id"))
+        list.fgAnnouncements.Row = 1
+        list.pbView.PerformClick()
+        Dim viewer = Opened(Of AnnouncementsViewer)()
+        Assert.Equal("1 of 1", viewer.lblPageCount.Text)
+        viewer.cbDontShow.Checked = True
+        viewer.Close()
+        Assert.Equal("Y", Scalar("select dont_show from announcements where announcement_id = 2"))
+        Assert.Equal({"Y", ""}, Column(list.fgAnnouncements, "dont_show"))
+    End Sub
+
+    <Fact>
+    Public Sub ViewerPagesKeepEachAnnouncementsFlag()
+        Dim flags As New ArrayList From {"", "Y"}
+        Dim viewer = Open(New AnnouncementsViewer(New ArrayList From {1, 2}, New ArrayList From {"about:blank", "about:blank"}, flags))
+        Assert.False(viewer.btnPrev.Enabled)
+        viewer.btnNext.PerformClick()
+        Assert.Equal("2 of 2", viewer.lblPageCount.Text)
+        Assert.True(viewer.cbDontShow.Checked)
+        Assert.False(viewer.btnNext.Enabled)
+        viewer.cbDontShow.Checked = False
+        viewer.btnPrev.PerformClick()
+        Assert.Equal("1 of 2", viewer.lblPageCount.Text)
+        viewer.cbDontShow.Checked = True
+        viewer.Close()
+        Assert.Equal("Y", Scalar("select dont_show from announcements where announcement_id = 1"))
+        Assert.IsType(Of DBNull)(Scalar("select dont_show from announcements where announcement_id = 2"))
+    End Sub
+
+    ' Points time-b.nist.gov at a time server stand-in on a free loopback port.
+    Private Shared Function StartTimeServer() As TimeServer.TimeServer
+        Dim server = TimeServer.TimeServer.Start(0)
+        swglobals.gTimeServerHost = "time-b.nist.gov=127.0.0.1:" & server.Port
+        Return server
+    End Function
+
+    ' J23
+    <Fact>
+    Public Sub TimeSyncWarnsWhenOffAndSyncSetsTheProgramClock()
+        Dim server = StartTimeServer()
+        Try
+            swglobals.TimeOfDay = Now.AddMinutes(1)
+            Dim frm = Open(New TimeSync)
+            Assert.StartsWith("Time is off by 5 or more seconds", frm.txtInfo.Text)
+            Dim apart = Function(box As TextBox) Math.Abs((CDate(box.Text) - CDate(frm.txtNistTime.Text)).TotalSeconds)
+            Assert.InRange(apart(frm.txtDbTime), 0, 2)
+            Assert.InRange(apart(frm.txtLmTime), 58, 62)
+            frm.btnSync.PerformClick()
+            Assert.InRange(Math.Abs(swglobals.gTimeOfDayOffset.TotalSeconds), 0, 2)
+            Assert.InRange(apart(frm.txtLmTime), 0, 2)
+            Assert.True(swglobals.CheckIfSync(10000000L, New Date(1900, 1, 1)))
+        Finally
+            server.Stop()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData(0, True)>
+    <InlineData(8, False)>
+    <InlineData(-8, False)>
+    Public Sub ClocksMoreThanFiveSecondsApartAreOutOfSync(ByVal localOffset As Integer, ByVal inSync As Boolean)
+        Dim server = StartTimeServer()
+        Try
+            swglobals.TimeOfDay = Now.AddSeconds(localOffset)
+            Assert.Equal(inSync, swglobals.CheckIfSync(10000000L, New Date(1900, 1, 1)))
+        Finally
+            server.Stop()
+        End Try
+    End Sub
+
+    ' J24
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    Public Sub ColourSchemeIsSavedForTheLoggedInEmployee(ByVal employeeId As Integer)
+        swglobals.gnEmployeeId = employeeId
+        Dim frm = Open(New Preferences)
+        frm.cmbColorScheme.SelectedValue = 3
+        frm.swButtonSave.PerformClick()
+        Assert.Equal(3, CInt(Scalar("select color_scheme from preferences where employee_id = " & employeeId)))
+        Assert.Equal(1, CInt(Scalar("select count(*) from preferences where employee_id = " & employeeId)))
+    End Sub
+
+    ' J25
+    <Theory>
+    <InlineData("admin", "s3cret", "s3cret", "Your password has been updated.", "s3cret")>
+    <InlineData("admin", "s3cret", "secret", "The Verify Password that you entered does not match the New Password.  Please enter them again.", "admin")>
+    <InlineData("wrong", "s3cret", "s3cret", "The Old Password you have entered is invalid.  Please try again or contact your Administrator.", "admin")>
+    Public Sub PasswordChangeChecksOldAndVerifiedPassword(ByVal old As String, ByVal newPassword As String, ByVal verify As String, ByVal message As String, ByVal stored As String)
+        Dim frm = Open(New PasswordChange)
+        frm.txtOldPassword.Text = old
+        frm.txtNewPassword.Text = newPassword
+        frm.txtVerifyPassword.Text = verify
+        frm.SwButtonGeneric1.PerformClick()
+        Assert.Equal({message}, MessagesShown)
+        Assert.Equal(stored, Scalar("select password from employees where employee_id = 1"))
+    End Sub
+
+End Class
