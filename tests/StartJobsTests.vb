@@ -71,7 +71,7 @@ Public Class StartJobsTests
     End Function
 
     <Fact>
-    Public Sub J1_StartRefusesWithoutLicenceServerAcceptingTheKey()
+    Public Sub StartRefusesWithoutLicenceServerAcceptingTheKey()
         NewDatabase()
         Execute("update licence set licence_type = 'Standard', licence_key = 'ABCD-1234'")
         Dim licMgr As New sw.Licencing.LicenceMgr
@@ -84,7 +84,7 @@ Public Class StartJobsTests
     <InlineData("txtProviderName", "", "'Office Name:' must have valid value.")>
     <InlineData("txtPhone", "Edit and Fix Me", "'Phone:' must have valid value.")>
     <InlineData("txtEmail", "", "Error obtaining licence key.")>
-    Public Sub J1_RequestChecksDetailsThenServerRefuses(ByVal field As String, ByVal value As String, ByVal message As String)
+    Public Sub RequestChecksDetailsThenServerRefuses(ByVal field As String, ByVal value As String, ByVal message As String)
         NewDatabase()
         Dim frm = LicenceForm("txtProviderName", "Back Office", "txtFirstName", "Ann", "txtLastName", "Lee", "txtAddress1", "1 Main St", "txtPhone", "555", field, value)
         CloseMessageBoxes()
@@ -99,7 +99,7 @@ Public Class StartJobsTests
     <InlineData("admin", "wrong", False)>
     <InlineData("nobody", "admin", False)>
     <InlineData("admin", "", False)>
-    Public Sub J1_LogInChecksUserAndPassword(ByVal user As String, ByVal password As String, ByVal accepted As Boolean)
+    Public Sub LogInChecksUserAndPassword(ByVal user As String, ByVal password As String, ByVal accepted As Boolean)
         NewDatabase()
         Dim frm As New chirowrite.LogIn
         frm.Show()
@@ -113,13 +113,13 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J1_MissingDatabaseFolderFailsToOpen()
+    Public Sub MissingDatabaseFolderFailsToOpen()
         swglobals.gsDBServer = Path.Combine(Path.GetTempPath(), "chirowrite-missing-" & Guid.NewGuid().ToString("N"))
         Assert.False(chirowrite.Startup.OpenDatabase())
     End Sub
 
     <Fact>
-    Public Sub J2_TermsAcceptedOnceThoughSyncServiceUnreachable()
+    Public Sub TermsAcceptedOnceThoughSyncServiceUnreachable()
         swglobals.gSystemDebugLevel = 0
         PostedTo.Clear()
         Dim shown As Integer = 0
@@ -137,7 +137,7 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J2_FailedPostNotRecordedWhenDebugging()
+    Public Sub FailedPostNotRecordedWhenDebugging()
         NewDatabase()
         swglobals.gSystemDebugLevel = 1
         Dim tos As New chirowrite.TermsOfServiceViewer
@@ -151,7 +151,7 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J3_IdleLocksAndCtrlF12Unlocks()
+    Public Sub IdleLocksAndCtrlF12Unlocks()
         Dim locked As Integer = 0
         Dim tmr = WhenShown(Of chirowrite.SystemLocked)(Sub(f)
                                                            locked += 1
@@ -172,7 +172,7 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J4_CloseDeletesCdaFilesAndEncryptsReports()
+    Public Sub CloseDeletesCdaFilesAndEncryptsReports()
         Dim main = StartProgram()
         Dim appDir As String = swglobals.gsDBServer & "/"
         Dim ccr As String = appDir & "ccr"
@@ -192,7 +192,7 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J4_ReportInUseStopsShutdownWithMessage()
+    Public Sub ReportInUseStopsShutdownWithMessage()
         Dim appDir As String = NewDatabase() & "/"
         Directory.CreateDirectory(appDir & "output")
         swglobals.gApplicationDirectory = appDir
@@ -206,7 +206,7 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J26_AboutShowsVersionsAndResizeFitsTabWindow()
+    Public Sub AboutShowsVersionsAndResizeFitsTabWindow()
         Dim main = StartProgram()
         ClickMenu(main, "About")
         Dim about = main.MdiChildren.OfType(Of chirowrite.About)().Single()
@@ -220,7 +220,7 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
-    Public Sub J27_LicenceFromHelpMenuRefusedThenEvaluation()
+    Public Sub LicenceFromHelpMenuRefusedThenEvaluation()
         Dim main = StartProgram()
         Execute("update licence set provider_name = 'Back Office', first_name = 'Ann', last_name = 'Lee', address_1 = '1 Main St', phone = '555', licence_key = 'ABCD-1234'")
         ClickMenu(main, "Licence")
