@@ -26,25 +26,13 @@ Namespace C1.Win.C1Command
     End Enum
 
     Public Class SelectedIndexChangingEventArgs
-        Inherits CancelEventArgs
-
-        Public ReadOnly Property NewIndex As Integer
-
-        Public Sub New(newIndex As Integer)
-            Me.NewIndex = newIndex
-        End Sub
+        Inherits EventArgs
     End Class
 
     Public Delegate Sub SelectedIndexChangingEventHandler(sender As Object, e As SelectedIndexChangingEventArgs)
 
     Public Class TabPageEventArgs
         Inherits EventArgs
-
-        Public ReadOnly Property Page As C1DockingTabPage
-
-        Public Sub New(page As C1DockingTabPage)
-            Me.Page = page
-        End Sub
     End Class
 
     Public Delegate Sub TabPageEventHandler(sender As Object, e As TabPageEventArgs)
@@ -167,9 +155,7 @@ Namespace C1.Win.C1Command
             End Get
             Set(value As Integer)
                 If value = _selected OrElse value < -1 OrElse value >= _pages.Count Then Exit Property
-                Dim e As New SelectedIndexChangingEventArgs(value)
-                RaiseEvent SelectedIndexChanging(Me, e)
-                If e.Cancel Then Exit Property
+                RaiseEvent SelectedIndexChanging(Me, New SelectedIndexChangingEventArgs)
                 _selected = value
                 LayoutPages()
                 RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
@@ -224,7 +210,7 @@ Namespace C1.Win.C1Command
 
         Private Sub ClosePage(page As C1DockingTabPage)
             _pages.Remove(page)
-            RaiseEvent TabPageClosed(Me, New TabPageEventArgs(page))
+            RaiseEvent TabPageClosed(Me, New TabPageEventArgs)
             If Not KeepClosedPages Then page.Dispose()
         End Sub
 

@@ -60,11 +60,9 @@ Namespace C1.Win.C1FlexGrid
         Inherits EventArgs
 
         Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Col As Integer
 
-        Public Sub New(row As Integer, col As Integer)
+        Public Sub New(row As Integer)
             Me.Row = row
-            Me.Col = col
         End Sub
     End Class
 
@@ -361,7 +359,7 @@ Namespace C1.Win.C1FlexGrid
         ' The header row (row 0 when Rows.Fixed > 0) reads as the column captions.
         Default Public Property Item(col As Integer) As Object
             Get
-                Dim v As Object = If(col < _data.Length, _data(col), Nothing)
+                Dim v As Object = Value(col)
                 If v Is Nothing AndAlso _grid.Rows.Fixed > 0 AndAlso Index = 0 Then Return _grid.Cols(col).Caption
                 Return v
             End Get
@@ -971,7 +969,7 @@ Namespace C1.Win.C1FlexGrid
             _editor.Visible = False
             If r >= _rows.Count Then Exit Sub
             Item(r, c) = _editor.Text
-            RaiseEvent AfterEdit(Me, New RowColEventArgs(r, c))
+            RaiseEvent AfterEdit(Me, New RowColEventArgs(r))
         End Sub
     End Class
 

@@ -34,7 +34,7 @@ Namespace Camera_NET
         Public Sub UpdateDeviceList()
             Devices.Clear()
             For Each name As String In If(StubConfig.AppSetting("CameraDevices"), "").Split(","c)
-                If name.Trim() <> "" Then Devices.Add(New DsDevice With {.Name = name.Trim(), .Mon = New DeviceMoniker(name.Trim())})
+                If name.Trim() <> "" Then Devices.Add(New DsDevice With {.Name = name.Trim(), .Mon = New DeviceMoniker})
             Next
         End Sub
     End Class
@@ -99,18 +99,12 @@ Namespace Camera_NET
         End Sub
     End Class
 
-    ' The moniker of a listed device: only its display name is available.
+    ' The moniker of a listed device: it only marks the device as one of the list.
     Friend Class DeviceMoniker
         Implements IMoniker
 
-        Private ReadOnly _name As String
-
-        Public Sub New(ByVal name As String)
-            _name = name
-        End Sub
-
         Public Sub GetDisplayName(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByRef ppszDisplayName As String) Implements IMoniker.GetDisplayName
-            ppszDisplayName = "@device:stand-in:" & _name
+            Throw New NotImplementedException()
         End Sub
 
         Public Sub BindToObject(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByRef riidResult As Guid, ByRef ppvResult As Object) Implements IMoniker.BindToObject

@@ -6,23 +6,12 @@ Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.SqlClient
 
-    Public Class SqlParameterCollection
-        Inherits List(Of SqlParameter)
-
-        Public Function AddWithValue(parameterName As String, value As Object) As SqlParameter
-            Dim p As New SqlParameter(parameterName, value)
-            Add(p)
-            Return p
-        End Function
-    End Class
-
     Public Class SqlCommand
         Implements IDisposable
 
         Public Property Connection As SqlConnection
         Public Property CommandText As String = ""
-        Public Property CommandType As CommandType = CommandType.Text
-        Public ReadOnly Property Parameters As New SqlParameterCollection
+        Public ReadOnly Property Parameters As New List(Of SqlParameter)
 
         Private _literals As List(Of String)
         Private _parts As List(Of String)
@@ -30,9 +19,6 @@ Namespace Global.System.Data.SqlClient
         Private _rows As Integer
         Private _wantReader As Boolean
         Private _reader As SqliteDataReader
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(cmdText As String, connection As SqlConnection)
             CommandText = cmdText
@@ -47,12 +33,6 @@ Namespace Global.System.Data.SqlClient
         Public Function ExecuteReader() As SqlDataReader
             Run(True)
             Return New SqlDataReader(_reader)
-        End Function
-
-        Public Function ExecuteScalar() As Object
-            Using r = ExecuteReader()
-                Return If(r.Read(), r.GetValue(0), Nothing)
-            End Using
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose

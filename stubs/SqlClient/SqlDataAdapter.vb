@@ -11,21 +11,10 @@ Namespace Global.System.Data.SqlClient
             SelectCommand = New SqlCommand(selectCommandText, selectConnection)
         End Sub
 
-        Public Sub New(selectCommand As SqlCommand)
-            Me.SelectCommand = selectCommand
-        End Sub
-
-        Public Function Fill(dataSet As DataSet) As Integer
-            Return Fill(dataSet, "Table")
-        End Function
-
+        ' A closed connection is opened for the fill and closed again.
         Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
             If Not dataSet.Tables.Contains(srcTable) Then dataSet.Tables.Add(srcTable)
-            Return Fill(dataSet.Tables(srcTable))
-        End Function
-
-        ' A closed connection is opened for the fill and closed again.
-        Public Function Fill(dataTable As DataTable) As Integer
+            Dim dataTable = dataSet.Tables(srcTable)
             Dim conn = SelectCommand.Connection
             Dim wasClosed = conn.State <> ConnectionState.Open
             If wasClosed Then conn.Open()

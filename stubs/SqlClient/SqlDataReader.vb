@@ -36,12 +36,6 @@ Namespace Global.System.Data.SqlClient
             End Get
         End Property
 
-        Public ReadOnly Property HasRows As Boolean
-            Get
-                Return _r IsNot Nothing AndAlso _r.HasRows
-            End Get
-        End Property
-
         Public ReadOnly Property FieldCount As Integer
             Get
                 Return If(_r Is Nothing, 0, _r.FieldCount)
@@ -50,7 +44,7 @@ Namespace Global.System.Data.SqlClient
 
         Default Public ReadOnly Property Item(name As String) As Object
             Get
-                Return GetValue(GetOrdinal(name))
+                Return GetValue(_r.GetOrdinal(name))
             End Get
         End Property
 
@@ -80,16 +74,8 @@ Namespace Global.System.Data.SqlClient
             Return _r.GetString(ordinal)
         End Function
 
-        Public Function GetDateTime(ordinal As Integer) As DateTime
-            Return _r.GetDateTime(ordinal)
-        End Function
-
         Public Function GetName(ordinal As Integer) As String
             Return _r.GetName(ordinal)
-        End Function
-
-        Public Function GetOrdinal(name As String) As Integer
-            Return _r.GetOrdinal(name)
         End Function
 
         Friend Function GetFieldType(ordinal As Integer) As Type

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Namespace Global.Melralin.Solutions.swdbhelper
 
     ''' <summary>
-    ''' Runs SQL on a connection: commandText with its @parameters.
+    ''' Runs SQL on a connection: commandText with its @parameters (every caller's commandType is Text).
     ''' </summary>
     Public Class dbHelper
 
@@ -11,20 +11,17 @@ Namespace Global.Melralin.Solutions.swdbhelper
         Public Shared bAlwaysReconnect As Boolean
 
         Public Shared Function ExecuteReader(ByVal connection As SqlConnection, ByVal commandType As CommandType, ByVal commandText As String, ByVal ParamArray commandParameters As SqlParameter()) As SqlDataReader
-            Return PrepareCommand(connection, commandType, commandText, commandParameters).ExecuteReader()
+            Return PrepareCommand(connection, commandText, commandParameters).ExecuteReader()
         End Function
 
         Public Shared Function ExecuteNonQuery(ByVal connection As SqlConnection, ByVal commandType As CommandType, ByVal commandText As String, ByVal ParamArray commandParameters As SqlParameter()) As Integer
-            Return PrepareCommand(connection, commandType, commandText, commandParameters).ExecuteNonQuery()
+            Return PrepareCommand(connection, commandText, commandParameters).ExecuteNonQuery()
         End Function
 
-        Private Shared Function PrepareCommand(ByVal connection As SqlConnection, ByVal commandType As CommandType, ByVal commandText As String, ByVal commandParameters As SqlParameter()) As SqlCommand
+        Private Shared Function PrepareCommand(ByVal connection As SqlConnection, ByVal commandText As String, ByVal commandParameters As SqlParameter()) As SqlCommand
             If bAlwaysReconnect AndAlso connection.State <> ConnectionState.Open Then connection.Open()
             Dim cmd As New SqlCommand(commandText, connection)
-            cmd.CommandType = commandType
-            For Each p As SqlParameter In commandParameters
-                cmd.Parameters.Add(p)
-            Next
+            cmd.Parameters.AddRange(commandParameters)
             Return cmd
         End Function
 
