@@ -47,29 +47,20 @@ Public Class AdminToolsTests
     End Function
 
     ' Runs action while a timer answers its modal dialogs: message boxes with Yes (texts returned),
-    ' others once through handle. TestSupport's closer is paused meanwhile.
+    ' others once through handle.
     Private Shared Function Answering(ByVal action As Action, Optional ByVal handle As Action(Of Form) = Nothing) As List(Of String)
-        Dim texts As New List(Of String), seen As New HashSet(Of Form), timer As New Timer With {.Interval = 50}
-        Dim closer = CType(GetType(TestSupport).GetProperty("_messageCloser", Hidden Or BindingFlags.Static)?.GetValue(Nothing), Timer)
+        Dim seen As New HashSet(Of Form), timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-            For Each frm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso seen.Add(f)).ToList()
-                If frm.GetType().Name <> "MessageBoxForm" Then
-                    If handle IsNot Nothing Then frm.BeginInvoke(handle, frm)
-                    Continue For
-                End If
-                texts.Add(CStr(frm.GetType().GetField("msgbox_text", Hidden Or BindingFlags.Instance).GetValue(frm)))
-                frm.DialogResult = DialogResult.Yes
+            For Each frm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso seen.Add(f)).ToList()
+                If handle IsNot Nothing Then frm.BeginInvoke(handle, frm)
             Next
         End Sub
-        closer?.Stop()
         timer.Start()
         Try
-            action()
+            Return AnsweringYes(action)
         Finally
             timer.Dispose()
-            closer?.Start()
         End Try
-        Return texts
     End Function
 
     ' Types into a dialog's text boxes in order and clicks the named button.

@@ -40,25 +40,6 @@ Public Class AdministrationTests
         Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, name))).ToArray()
     End Function
 
-    ' Answers Yes to the message boxes shown while the action runs (TestSupport's closer would say No).
-    Private Shared Sub AnsweringYes(ByVal action As Action)
-        Dim closer = CType(GetType(TestSupport).GetProperty("_messageCloser", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Timer)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each frm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                       frm.DialogResult = DialogResult.Yes
-                                   Next
-                               End Sub
-        closer.Stop()
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Dispose()
-            closer.Start()
-        End Try
-    End Sub
-
     ' J20
     <Fact>
     Public Sub CustomWordsAreAddedEditedAndRemoved()

@@ -126,29 +126,9 @@ Public Class FrontDeskTests
         Assert.False(patients.pbRemove.Enabled)
         ClickRow(grid, 2)
         Assert.True(patients.pbRemove.Enabled)
-        AnswerYes(Sub() patients.pbRemove.PerformClick())
+        AnsweringYes(Sub() patients.pbRemove.PerformClick())
         Assert.Equal({"Mary Jones"}, Column(grid, 3))
         Assert.Equal(0, CInt(Scalar("select count(*) from checked_in where patient_id = 1")))
-    End Sub
-
-    ' Runs action and answers Yes to the message box it shows.
-    Private Shared Sub AnswerYes(ByVal action As Action)
-        ' TestSupport's closer would close the box unanswered: it pauses meanwhile.
-        Dim closer = CType(GetType(TestSupport).GetProperty("_messageCloser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing), Timer)
-        If closer IsNot Nothing Then closer.Stop()
-        Dim t As New Timer With {.Interval = 10}
-        AddHandler t.Tick, Sub()
-                               For Each b In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").SelectMany(Function(f) f.Controls.OfType(Of Button)()).Where(Function(x) x.Text.Replace("&", "") = "Yes").ToList()
-                                   b.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-            If closer IsNot Nothing Then closer.Start()
-        End Try
     End Sub
 
     <Fact>

@@ -11,6 +11,7 @@ Public Module TestSupport
     Public ReadOnly RepoDirectory As String = FindRepo()
     Public MessagesShown As New List(Of String)
     Private WithEvents _messageCloser As Timer
+    Private _answerYes As Boolean
 
     Private Function FindRepo() As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
@@ -81,11 +82,26 @@ Public Module TestSupport
         End If
     End Sub
 
+    ''' <summary>
+    ''' Runs action answering Yes to the message boxes it shows; returns their texts.
+    ''' </summary>
+    Public Function AnsweringYes(ByVal action As Action) As List(Of String)
+        If _messageCloser Is Nothing Then CloseMessageBoxes()
+        Dim first As Integer = MessagesShown.Count
+        _answerYes = True
+        Try
+            action()
+        Finally
+            _answerYes = False
+        End Try
+        Return MessagesShown.Skip(first).ToList()
+    End Function
+
     Private Sub _messageCloser_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _messageCloser.Tick
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If frm.GetType().Name = "MessageBoxForm" Then
                 MessagesShown.Add(CStr(frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
-                frm.Close()
+                If _answerYes Then frm.DialogResult = DialogResult.Yes Else frm.Close()
             End If
         Next
     End Sub
