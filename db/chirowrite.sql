@@ -147,8 +147,10 @@ create table states (
 create table case_types (
   case_type_id int, description text COLLATE NOCASE
 );
+-- start_color and end_color: System.Drawing colour names of the gradients.
 create table color_schemes (
-  color_scheme_id int, description text COLLATE NOCASE
+  color_scheme_id int, description text COLLATE NOCASE, start_color text COLLATE NOCASE,
+  end_color text COLLATE NOCASE
 );
 create table sms_providers (
   sms_provider_id int, name text COLLATE NOCASE
@@ -363,7 +365,8 @@ insert into licence values ('', '', '', '', '', '', '', '', '', '', 'Demo', '');
 insert into states values ('AL'), ('CA'), ('FL'), ('NY'), ('TX');
 insert into case_types values (1, 'Personal Injury'), (2, 'Workers Compensation'), (3, 'Medicare'),
   (4, 'Insurance'), (5, 'Cash');
-insert into color_schemes values (1, 'Standard'), (2, 'Blue'), (3, 'Green');
+insert into color_schemes values (1, 'Standard', 'White', 'LightSteelBlue'),
+  (2, 'Blue', 'AliceBlue', 'CornflowerBlue'), (3, 'Green', 'Honeydew', 'DarkSeaGreen');
 insert into sms_providers values (1, 'AT&T'), (2, 'T-Mobile'), (3, 'Verizon');
 insert into combo_boxes values
   (2, 'select state, state from states order by state'),

@@ -267,6 +267,7 @@ Public Class ConfigEditor
         Globals.swglobals.gsDBServer = Me.txtServer.Text
 
         Swglobals.gAutoListen = Me.cmbAutoListen.Text
+        swglobals.gExportFilesToExternalSystem = Me.cbExternalExport.Checked
 
         swdbhelper.dbHelper.bAlwaysReconnect = Me.cbKeepAlive.Checked
 

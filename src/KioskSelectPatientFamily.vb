@@ -231,19 +231,22 @@ Public Class KioskSelectPatientFamily
 End Class
 
 ''' <summary>
-''' The family screen as KioskWelcome's choice of one patient: nothing preselected, and on OK
-''' the first patient chosen goes to gTempInteger1.
+''' The family screen as KioskWelcome's choice of one patient: nothing preselected, the lists of
+''' chosen patients start empty, and on OK the first patient chosen goes to gTempInteger1.
 ''' </summary>
 Public Class KioskSelectPatient
     Inherits KioskSelectPatientFamily
-    Private firstChoice As Integer = swglobals.gFamilyCheckInPatientIds.Count
 
     Public Sub New(ByVal PatientIds As ArrayList, ByVal FirstNames As ArrayList, ByVal LastNames As ArrayList, ByVal LanguageId As Integer)
         MyBase.New(PatientIds, FirstNames, LastNames, LanguageId, 0)
+        swglobals.gFamilyCheckInPatientIds.Clear()
+        swglobals.gFamilyCheckInPatientCaseIds.Clear()
+        swglobals.gFamilyCheckInPatientFirstNames.Clear()
+        swglobals.gFamilyCheckInPatientLastNames.Clear()
     End Sub
 
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
-        If Me.DialogResult = DialogResult.OK Then swglobals.gTempInteger1 = swglobals.gFamilyCheckInPatientIds(firstChoice)
+        If Me.DialogResult = DialogResult.OK Then swglobals.gTempInteger1 = swglobals.gFamilyCheckInPatientIds(0)
         MyBase.OnFormClosed(e)
     End Sub
 End Class

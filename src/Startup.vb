@@ -52,6 +52,8 @@ Public Module Startup
         swglobals.gEnterNumbersUsingSubstituter = settings("UseNumberBox") = "Y"
         swglobals.gHideTreatmentImageAP = settings("HideTreatmentImageAP") = "Y"
         swglobals.gHideTreatmentImageLat = settings("HideTreatmentImageLat") = "Y"
+        swglobals.gICD10Enabled = settings("ICD10Enabled") = "Y"
+        swglobals.gDisplayMiddleName = settings("DisplayMiddleName") = "Y"
         swglobals.gApplicationDirectory = Application.StartupPath & IO.Path.DirectorySeparatorChar
         swglobals.gApplicationExeDirectory = swglobals.gApplicationDirectory
     End Sub
@@ -85,10 +87,20 @@ Public Module Startup
             swglobals.gbAdmin = swglobals.sNullToEmpty(reader("is_admin")) = "Y"
             swglobals.gMainProviderId = swglobals.intNullToEmpty(reader("provider_id"))
             swglobals.gSecurityAllowNewVisit = swglobals.sNullToEmpty(reader("allow_new_visit")) = "Y"
-            Return True
         Finally
             reader.Close()
         End Try
+
+        ' The employee's colour scheme (Preferences) paints the gradients.
+        reader = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text,
+            "select c.start_color, c.end_color from preferences p, color_schemes c where c.color_scheme_id = p.color_scheme and p.employee_id = @employee_id",
+            New SqlParameter("@employee_id", swglobals.gnEmployeeId))
+        If reader.Read() Then
+            swglobals.gGradientStartColor = Color.FromName(swglobals.sNullToEmpty(reader("start_color")))
+            swglobals.gGradientEndColor = Color.FromName(swglobals.sNullToEmpty(reader("end_color")))
+        End If
+        reader.Close()
+        Return True
     End Function
 
     ''' <summary>
@@ -110,6 +122,26 @@ Public Module Startup
         swglobals.gCaseImages = New Image() {swglobals.gImage1, swglobals.gImage2, swglobals.gImage3, swglobals.gImage4, swglobals.gImage5}
 
         mainWindow.OpenStartWindow()
+        If Not swglobals.gRunAsKiosk Then AddHandler mainWindow.Shown, AddressOf ShowAnnouncements
+    End Sub
+
+    ''' <summary>
+    ''' The announcements not marked dont_show, newest first, in one AnnouncementsViewer.
+    ''' </summary>
+    Private Sub ShowAnnouncements(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ids As New ArrayList, links As New ArrayList, hideFlags As New ArrayList
+        Dim reader As SqlDataReader = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text,
+            "select announcement_id, link, dont_show from announcements where dont_show is null or dont_show <> 'Y' order by create_dt desc")
+        While reader.Read()
+            ids.Add(swglobals.intNullToEmpty(reader("announcement_id")))
+            links.Add(swglobals.sNullToEmpty(reader("link")))
+            hideFlags.Add(swglobals.sNullToEmpty(reader("dont_show")))
+        End While
+        reader.Close()
+        If ids.Count = 0 Then Return
+        Dim viewer As New AnnouncementsViewer(ids, links, hideFlags)
+        swglobals.CenterMdiWindow(viewer)
+        viewer.Show()
     End Sub
 
 End Module

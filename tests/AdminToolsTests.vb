@@ -22,6 +22,7 @@ Public Class AdminToolsTests
         gICD10Enabled = False
         gbAdmin = True
         gEnterNumbersUsingSubstituter = False
+        gExportFilesToExternalSystem = False
         dbHelper.bAlwaysReconnect = False
         main.Dispose()
         Directory.Delete(temp, True)
@@ -132,14 +133,15 @@ Public Class AdminToolsTests
         editor.txtUpdateLocation.Text = "u.xml"
         editor.cbKeepAlive.Checked = True
         editor.cbUseNumberBox.Checked = True
+        editor.cbExternalExport.Checked = True
         CloseMessageBoxes()
         editor.pbUpdateConfig.PerformClick()
 
         Dim text = File.ReadAllText(Path.Combine(temp, "chirowrite.exe.config"))
-        For Each setting In {"localinstall|N", "updatelocation|u.xml", "dbserver|" & gsDBServer, "KeepAlive|Y", "UseNumberBox|Y", "HideTreatmentImageLat|", "AutoListen|"}
+        For Each setting In {"localinstall|N", "updatelocation|u.xml", "dbserver|" & gsDBServer, "KeepAlive|Y", "UseNumberBox|Y", "ExportFilesToExternalSystem|Y", "HideTreatmentImageLat|", "AutoListen|"}
             Assert.Contains("<add key=""" & setting.Replace("|", """ value=""") & """ />", text)
         Next
-        Assert.Equal({False, True, True}, {gLocalInstall, dbHelper.bAlwaysReconnect, gEnterNumbersUsingSubstituter})
+        Assert.Equal({False, True, True, True}, {gLocalInstall, dbHelper.bAlwaysReconnect, gEnterNumbersUsingSubstituter, gExportFilesToExternalSystem})
         Assert.Equal({"Configuration updated."}, MessagesShown)
     End Sub
 
@@ -160,20 +162,17 @@ Public Class AdminToolsTests
             .GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {vendor, Path.Combine(temp, "Codes.zip")})
         Execute("insert into diagnostic_codes (diagnostic_id, code, status, is_icd10) values " &
                 "(1, '724.2', 'Active', null), (2, '847.0', 'Active', ''), (3, '723.1', 'Inactive', null), (4, 'M54.5', 'Active', 'Y')")
-        Dim configFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
-        Dim config = File.ReadAllText(configFile), appDirectory = gApplicationDirectory
-        File.WriteAllText(configFile, config.Replace("</configuration>", "<appSettings><add key=""FtpHostMap"" value=""ftp.vendor.example=file://" & temp & "/"" /></appSettings></configuration>"))
-        gApplicationDirectory = Path.Combine(temp, "app") & "/"
-        gICD10Enabled = True
-        Dim editor = OpenTools()
-        CloseMessageBoxes()
-        Try
-            editor.pbGetCodesDatabase.PerformClick()
-            editor.pbGetCodesDatabase.PerformClick()
-        Finally
-            File.WriteAllText(configFile, config)
-            gApplicationDirectory = appDirectory
-        End Try
+        Dim appDirectory = gApplicationDirectory
+        Dim editor As ConfigEditor = Nothing
+        WithSettings(Sub()
+                         gApplicationDirectory = Path.Combine(temp, "app") & "/"
+                         editor = OpenTools()
+                         Assert.True(editor.pbCreateICD10Codes.Enabled AndAlso editor.pbGetCodesDatabase.Enabled)
+                         CloseMessageBoxes()
+                         editor.pbGetCodesDatabase.PerformClick()
+                         editor.pbGetCodesDatabase.PerformClick()
+                     End Sub, "ICD10Enabled", "Y", "FtpHostMap", "ftp.vendor.example=file://" & temp & "/")
+        gApplicationDirectory = appDirectory
         Assert.Equal(4, MessagesShown.Count)
         editor.pbCreateICD10Codes.PerformClick()
         editor.pbCreateICD10Codes.PerformClick()

@@ -7,7 +7,7 @@ Imports chirowrite
 Public Class AdministrationTests
     Implements IDisposable
 
-    Private ReadOnly main As MainWindow
+    Private main As MainWindow
 
     Public Sub New()
         swglobals.dsWorkFlow = New DataSet
@@ -24,13 +24,6 @@ Public Class AdministrationTests
         main.Dispose()
     End Sub
 
-    Private Shared Function Open(Of T As Form)(ByVal frm As T) As T
-        frm.MdiParent = swglobals.gMdiWindowHandle
-        frm.Show()
-        Application.DoEvents()
-        Return frm
-    End Function
-
     Private Function Opened(Of T As Form)() As T
         Application.DoEvents()
         Return main.MdiChildren.OfType(Of T)().Last()
@@ -44,7 +37,7 @@ Public Class AdministrationTests
     <Fact>
     Public Sub CustomWordsAreAddedEditedAndRemoved()
         Execute("insert into custom_dictionary values (7, 'cervical')")
-        Dim list = Open(New CustomDictionary)
+        Dim list = OpenFromMenu(Of CustomDictionary)(main, "Custom Dictionary")
         list.btnNew.PerformClick()
         Dim edit = Opened(Of CustomDictionaryEdit)()
         edit.txtWord.Text = "lumbosacral"
@@ -69,7 +62,8 @@ Public Class AdministrationTests
 
     <Fact>
     Public Sub EmptyCustomWordIsRefused()
-        Dim edit = Open(New CustomDictionaryEdit(0))
+        OpenFromMenu(Of CustomDictionary)(main, "Custom Dictionary").btnNew.PerformClick()
+        Dim edit = Opened(Of CustomDictionaryEdit)()
         edit.swButtonSave.PerformClick()
         Assert.Equal({"You must add a custom word before saving."}, MessagesShown)
         Assert.Equal(0, CInt(Scalar("select count(*) from custom_dictionary")))
@@ -86,7 +80,7 @@ Public Class AdministrationTests
     ' J21
     <Fact>
     Public Sub MedicationCodesAreAddedEditedAndRemoved()
-        Dim list = Open(New MedicationCodes)
+        Dim list = OpenFromMenu(Of MedicationCodes)(main, "Medication Codes")
         list.btnNew.PerformClick()
         Dim edit = Opened(Of MedicationCodesEdit)()
         edit.txtDescription.Text = "Ibuprofen 800 mg"
@@ -108,37 +102,39 @@ Public Class AdministrationTests
         Assert.Equal(0, CInt(Scalar("select count(*) from medication_code")))
     End Sub
 
-    ' J22
+    ' J22: at start the announcements not hidden show, newest first, a page each; the list's View
+    ' shows one; Don't show again is kept per page and saved on close.
     <Fact>
-    Public Sub AnnouncementsListNewestFirstAndDontShowIsSaved()
-        Dim list = Open(New Announcements)
-        Assert.Equal({"2", "1"}, Column(list.fgAnnouncements, "id"))
-        list.fgAnnouncements.Row = 1
-        list.pbView.PerformClick()
+    Public Sub AnnouncementsShowAtStartAndDontShowIsSaved()
+        Execute("update announcements set dont_show = null")
+        main.Dispose()
+        main = StartBehindCheck()
         Dim viewer = Opened(Of AnnouncementsViewer)()
+        Assert.Equal("1 of 2", viewer.lblPageCount.Text)
+        Assert.False(viewer.btnPrev.Enabled)
+        viewer.cbDontShow.Checked = True
+        viewer.btnNext.PerformClick()
+        Assert.Equal("2 of 2", viewer.lblPageCount.Text)
+        Assert.False(viewer.cbDontShow.Checked)
+        Assert.False(viewer.btnNext.Enabled)
+        viewer.btnPrev.PerformClick()
+        Assert.True(viewer.cbDontShow.Checked)
+        viewer.Close()
+        Assert.IsType(Of DBNull)(Scalar("select dont_show from announcements where announcement_id = 1"))
+
+        Dim list = OpenFromMenu(Of Announcements)(main, "Announcements")
+        Assert.Equal({"2", "1"}, Column(list.fgAnnouncements, "id"))
+        Assert.Equal({"Y", ""}, Column(list.fgAnnouncements, "dont_show"))
+        list.fgAnnouncements.Row = 2
+        list.pbView.PerformClick()
+        viewer = Opened(Of AnnouncementsViewer)()
         Assert.Equal("1 of 1", viewer.lblPageCount.Text)
         viewer.cbDontShow.Checked = True
         viewer.Close()
-        Assert.Equal("Y", Scalar("select dont_show from announcements where announcement_id = 2"))
-        Assert.Equal({"Y", ""}, Column(list.fgAnnouncements, "dont_show"))
-    End Sub
-
-    <Fact>
-    Public Sub ViewerPagesKeepEachAnnouncementsFlag()
-        Dim flags As New ArrayList From {"", "Y"}
-        Dim viewer = Open(New AnnouncementsViewer(New ArrayList From {1, 2}, New ArrayList From {"about:blank", "about:blank"}, flags))
-        Assert.False(viewer.btnPrev.Enabled)
-        viewer.btnNext.PerformClick()
-        Assert.Equal("2 of 2", viewer.lblPageCount.Text)
-        Assert.True(viewer.cbDontShow.Checked)
-        Assert.False(viewer.btnNext.Enabled)
-        viewer.cbDontShow.Checked = False
-        viewer.btnPrev.PerformClick()
-        Assert.Equal("1 of 2", viewer.lblPageCount.Text)
-        viewer.cbDontShow.Checked = True
-        viewer.Close()
-        Assert.Equal("Y", Scalar("select dont_show from announcements where announcement_id = 1"))
-        Assert.IsType(Of DBNull)(Scalar("select dont_show from announcements where announcement_id = 2"))
+        Assert.Equal({"Y", "Y"}, Column(list.fgAnnouncements, "dont_show"))
+        Using again = StartBehindCheck()
+            Assert.Empty(again.MdiChildren.OfType(Of AnnouncementsViewer)())
+        End Using
     End Sub
 
     ' Points time-b.nist.gov at a time server stand-in on a free loopback port.
@@ -154,7 +150,7 @@ Public Class AdministrationTests
         Dim server = StartTimeServer()
         Try
             swglobals.TimeOfDay = Now.AddMinutes(1)
-            Dim frm = Open(New TimeSync)
+            Dim frm = OpenFromMenu(Of TimeSync)(main, "Time Sync")
             Assert.StartsWith("Time is off by 5 or more seconds", frm.txtInfo.Text)
             Dim apart = Function(box As TextBox) Math.Abs((CDate(box.Text) - CDate(frm.txtNistTime.Text)).TotalSeconds)
             Assert.InRange(apart(frm.txtDbTime), 0, 2)
@@ -182,17 +178,26 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' J24
+    ' J24: saved for the logged-in employee (a row of their own, or a new one); from the next
+    ' log in the gradients paint in the scheme's colours.
     <Theory>
-    <InlineData(1)>
-    <InlineData(2)>
-    Public Sub ColourSchemeIsSavedForTheLoggedInEmployee(ByVal employeeId As Integer)
-        swglobals.gnEmployeeId = employeeId
-        Dim frm = Open(New Preferences)
+    <InlineData("admin", 1)>
+    <InlineData("ann", 2)>
+    Public Sub ColourSchemeIsSavedAndPaintsFromTheNextLogIn(ByVal user As String, ByVal employeeId As Integer)
+        Execute("insert into employees (employee_id, user_name, password) values (2, 'ann', 'admin')")
+        Assert.True(chirowrite.Startup.LogIn(user, "admin"))
+        Dim frm = OpenFromMenu(Of Preferences)(main, "Preferences")
         frm.cmbColorScheme.SelectedValue = 3
         frm.swButtonSave.PerformClick()
         Assert.Equal(3, CInt(Scalar("select color_scheme from preferences where employee_id = " & employeeId)))
         Assert.Equal(1, CInt(Scalar("select count(*) from preferences where employee_id = " & employeeId)))
+
+        Assert.True(chirowrite.Startup.LogIn(user, "admin"))
+        Using picture As New Bitmap(100, 10), g As Graphics = Graphics.FromImage(picture), area As New Panel With {.Size = picture.Size}
+            swglobals.DrawGradientFromPaint(New PaintEventArgs(g, area.ClientRectangle), area, Drawing2D.LinearGradientMode.Horizontal)
+            Dim near = Function(x As Integer, colour As Color) Math.Abs(picture.GetPixel(x, 5).R - CInt(colour.R)) + Math.Abs(picture.GetPixel(x, 5).G - CInt(colour.G)) + Math.Abs(picture.GetPixel(x, 5).B - CInt(colour.B)) < 8
+            Assert.True(near(0, Color.Honeydew) AndAlso near(99, Color.DarkSeaGreen))
+        End Using
     End Sub
 
     ' J25
@@ -201,7 +206,7 @@ Public Class AdministrationTests
     <InlineData("admin", "s3cret", "secret", "The Verify Password that you entered does not match the New Password.  Please enter them again.", "admin")>
     <InlineData("wrong", "s3cret", "s3cret", "The Old Password you have entered is invalid.  Please try again or contact your Administrator.", "admin")>
     Public Sub PasswordChangeChecksOldAndVerifiedPassword(ByVal old As String, ByVal newPassword As String, ByVal verify As String, ByVal message As String, ByVal stored As String)
-        Dim frm = Open(New PasswordChange)
+        Dim frm = OpenFromMenu(Of PasswordChange)(main, "Change Password")
         frm.txtOldPassword.Text = old
         frm.txtNewPassword.Text = newPassword
         frm.txtVerifyPassword.Text = verify

@@ -85,11 +85,12 @@ Public Class FrontDeskTests
         Start()
         swglobals.gCurrentPatientsNameDisplayRule = nameRule
         swglobals.gNickNameRule = nickRule
-        swglobals.gDisplayMiddleName = middle
         CheckIn(1, 10)
         CheckIn(2, 5)
-        Dim patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
-        Assert.Equal({john, mary}, Column(patients.fgCurrentPatients, 1))
+        WithSettings(Sub()
+                         Dim patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+                         Assert.Equal({john, mary}, Column(patients.fgCurrentPatients, 1))
+                     End Sub, "DisplayMiddleName", If(middle, "Y", ""))
     End Sub
 
     <Fact>

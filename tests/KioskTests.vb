@@ -186,17 +186,25 @@ Public Class KioskTests
     Public Sub SeveralPatientsOnOnePhoneAreChosenFrom()
         StartKiosk("insert into patient (patient_id, first_name, last_name, phone_1, pin) values (2, 'Bob', 'Lee', '(212) 555-1234', '1234'); " & _
                    "insert into cases (patient_id, case_id, status) values (2, 4, 'Active')")
-        ' A tap on the second name (rows are 70 high), then Continue.
-        OnDialog(Of chirowrite.KioskSelectPatient)(
+        ' A tap on the second name (rows are 70 high) or on none, then Continue.
+        Dim choose = Sub(tap As Boolean) OnDialog(Of chirowrite.KioskSelectPatient)(
             Sub(dlg)
                 Dim grid = Ctl(dlg, "fgNames")
-                GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, 100, 105, 0)})
-                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+                If tap Then
+                    GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, 100, 105, 0)})
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+                End If
                 Click(dlg, "pbSave")
             End Sub)
+        choose(True)
         Assert.Empty(CheckIn("2125551234", "1234"))
         Assert.Equal("Bob Lee", Flow().Text)
         Assert.Equal(4, Scalar("select case_id from k_visits where patient_id = 2"))
+        ' The next family chooses nobody and starts over.
+        Flow().Close()
+        choose(False)
+        Assert.Equal({"No patients have been selected. Are you sure you wish to continue and start over?", Text(167, False)}, AnsweringYes(Sub() CheckIn("2125551234", "1234")))
+        Assert.Null(Flow())
     End Sub
 
     <Theory>

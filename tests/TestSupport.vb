@@ -41,13 +41,21 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
-    ''' New database, logged in, settings loaded and the main window open (terms already accepted).
+    ''' New database, logged in, settings loaded and the main window open (terms already accepted,
+    ''' announcements already seen).
     ''' </summary>
     Public Function StartProgram(Optional ByVal kiosk As Boolean = False) As chirowrite.MainWindow
         NewDatabase()
-        Execute("update system_settings set tos_updated = 'Y'")
+        Execute("update system_settings set tos_updated = 'Y'; update announcements set dont_show = 'Y'")
         Assert.True(chirowrite.Startup.LogIn("admin", "admin"))
         swglobals.gRunAsKiosk = kiosk
+        Return StartBehindCheck()
+    End Function
+
+    ''' <summary>
+    ''' The start behind the licence check on the open database: the main window, shown.
+    ''' </summary>
+    Public Function StartBehindCheck() As chirowrite.MainWindow
         ' A process starts once; each test starts again, so the loaded workflows start empty.
         swglobals.dsWorkFlow = New DataSet
         swglobals.dsSubjectiveOptions = New DataSet
@@ -57,6 +65,47 @@ Public Module TestSupport
         Application.DoEvents()
         Return main
     End Function
+
+    ''' <summary>
+    ''' Clicks the main window's menu item and returns the screen of type T that it opened.
+    ''' </summary>
+    Public Function OpenFromMenu(Of T As Form)(ByVal main As Form, ByVal item As String) As T
+        For Each menu As ToolStripMenuItem In main.MainMenuStrip.Items
+            If menu.DropDownItems.ContainsKey(item) Then menu.DropDownItems(item).PerformClick()
+        Next
+        Application.DoEvents()
+        Return main.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>
+    ''' Runs action with these appSettings (key, value, ...) in the test host's config file, read
+    ''' into the globals by the start's own LoadConfiguration; dbserver stays the test's database.
+    ''' </summary>
+    Public Sub WithSettings(ByVal action As Action, ByVal ParamArray keysAndValues As String())
+        Dim configFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim config As String = File.ReadAllText(configFile)
+        Dim settings As String = "<add key=""dbserver"" value=""" & swglobals.gsDBServer & """ />"
+        For i As Integer = 0 To keysAndValues.Length - 1 Step 2
+            settings &= "<add key=""" & keysAndValues(i) & """ value=""" & keysAndValues(i + 1) & """ />"
+        Next
+        File.WriteAllText(configFile, config.Replace("</configuration>", "<appSettings>" & settings & "</appSettings></configuration>"))
+        Try
+            ReloadConfiguration()
+            chirowrite.Startup.LoadConfiguration()
+            action()
+        Finally
+            File.WriteAllText(configFile, config)
+            ReloadConfiguration()
+        End Try
+    End Sub
+
+    ' Mono's ConfigurationManager keeps the file it first read (RefreshSection does not read it
+    ' again): dropping its cached Configuration makes the next read load the file.
+    Private Sub ReloadConfiguration()
+        Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic
+        Dim system As Object = GetType(Configuration.ConfigurationManager).GetField("configSystem", Hidden Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        system.GetType().GetField("cfg", Hidden Or Reflection.BindingFlags.Instance).SetValue(system, Nothing)
+    End Sub
 
     Public Function Execute(ByVal sql As String) As Integer
         Return dbHelper.ExecuteNonQuery(swglobals.gDBConnection1, CommandType.Text, sql)

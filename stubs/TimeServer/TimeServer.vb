@@ -1,6 +1,7 @@
 ' Stand-in for the NIST time server (time-b.nist.gov): a loopback TCP server speaking the
 ' RFC 868 TIME protocol. Each connection gets the current UTC time as 4 bytes, big-endian,
-' unsigned seconds since 1900-01-01 00:00:00 UTC, and is then closed.
+' unsigned seconds since 1900-01-01 00:00:00 UTC, and is then closed. Run as a program
+' (TimeServer.exe port) it serves until stopped; the tests start it with TimeServer.Start.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -30,6 +31,11 @@ Namespace TimeServer
             t.Start()
             Return server
         End Function
+
+        Public Shared Sub Main(ByVal args As String())
+            Start(CInt(args(0)))
+            Thread.Sleep(Timeout.Infinite)
+        End Sub
 
         Public Sub [Stop]()
             _listener.Stop()

@@ -56,6 +56,9 @@ Namespace Global.Melralin.Solutions.globals
         Public gWorxPhrase As WorxPhrase
         ' What TimeOfDay was last set to, less the machine's time of day.
         Public gTimeOfDayOffset As TimeSpan
+        ' The logged-in employee's colour scheme, painted by DrawGradientFromPaint.
+        Public gGradientStartColor As Color = Color.White
+        Public gGradientEndColor As Color = Color.LightSteelBlue
 
         Public gAddOutcomeToSignInOnly, gAllowNewComplaints, gAskExamType, gAskNewComplaints As Boolean
         Public gAskSOAPType, gAutoCheckOut, gAutoCreateAppointments, gAutoHighlightSubluxOnTreatment As Boolean

@@ -212,7 +212,7 @@ Namespace Global.Melralin.Solutions.globals
         Public Sub DrawGradientFromPaint(ByVal e As PaintEventArgs, ByVal ctl As Control, ByVal mode As Drawing2D.LinearGradientMode)
             Dim area As Rectangle = ctl.ClientRectangle
             If area.Width = 0 OrElse area.Height = 0 Then Exit Sub
-            Using brush As New Drawing2D.LinearGradientBrush(area, Color.White, Color.LightSteelBlue, mode)
+            Using brush As New Drawing2D.LinearGradientBrush(area, gGradientStartColor, gGradientEndColor, mode)
                 e.Graphics.FillRectangle(brush, area)
             End Using
         End Sub
