@@ -25,7 +25,7 @@ Namespace AxSHDocVw
             End Get
         End Property
 
-        Public Sub Navigate(url As String)
+        Public Sub Navigate(ByVal url As String)
             _url = url
             _address.Text = url
         End Sub

@@ -29,18 +29,18 @@ Namespace C1.Win.C1Command
         Inherits EventArgs
     End Class
 
-    Public Delegate Sub SelectedIndexChangingEventHandler(sender As Object, e As SelectedIndexChangingEventArgs)
+    Public Delegate Sub SelectedIndexChangingEventHandler(ByVal sender As Object, ByVal e As SelectedIndexChangingEventArgs)
 
     Public Class TabPageEventArgs
         Inherits EventArgs
     End Class
 
-    Public Delegate Sub TabPageEventHandler(sender As Object, e As TabPageEventArgs)
+    Public Delegate Sub TabPageEventHandler(ByVal sender As Object, ByVal e As TabPageEventArgs)
 
     Public Class C1DockingTabPage
         Inherits Panel
 
-        Protected Overrides Sub OnTextChanged(e As EventArgs)
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
             Parent?.Invalidate()
         End Sub
@@ -52,7 +52,7 @@ Namespace C1.Win.C1Command
         Private ReadOnly _owner As C1DockingTab
         Friend ReadOnly List As New List(Of C1DockingTabPage)
 
-        Friend Sub New(owner As C1DockingTab)
+        Friend Sub New(ByVal owner As C1DockingTab)
             _owner = owner
         End Sub
 
@@ -62,29 +62,29 @@ Namespace C1.Win.C1Command
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As C1DockingTabPage
+        Default Public ReadOnly Property Item(ByVal index As Integer) As C1DockingTabPage
             Get
                 Return List(index)
             End Get
         End Property
 
-        Public Sub Add(page As C1DockingTabPage)
+        Public Sub Add(ByVal page As C1DockingTabPage)
             _owner.Controls.Add(page)
         End Sub
 
-        Public Sub Remove(page As C1DockingTabPage)
+        Public Sub Remove(ByVal page As C1DockingTabPage)
             _owner.Controls.Remove(page)
         End Sub
 
-        Public Sub RemoveAt(index As Integer)
+        Public Sub RemoveAt(ByVal index As Integer)
             Remove(List(index))
         End Sub
 
-        Public Function IndexOf(page As C1DockingTabPage) As Integer
+        Public Function IndexOf(ByVal page As C1DockingTabPage) As Integer
             Return List.IndexOf(page)
         End Function
 
-        Public Function Contains(page As C1DockingTabPage) As Boolean
+        Public Function Contains(ByVal page As C1DockingTabPage) As Boolean
             Return List.Contains(page)
         End Function
 
@@ -132,7 +132,7 @@ Namespace C1.Win.C1Command
             Get
                 Return _closeBox
             End Get
-            Set(value As CloseBoxPositionEnum)
+            Set(ByVal value As CloseBoxPositionEnum)
                 _closeBox = value
                 Invalidate()
             End Set
@@ -142,7 +142,7 @@ Namespace C1.Win.C1Command
             Get
                 Return _showTabs
             End Get
-            Set(value As Boolean)
+            Set(ByVal value As Boolean)
                 _showTabs = value
                 LayoutPages()
             End Set
@@ -153,7 +153,7 @@ Namespace C1.Win.C1Command
             Get
                 Return _selected
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 If value = _selected OrElse value < -1 OrElse value >= _pages.Count Then Exit Property
                 RaiseEvent SelectedIndexChanging(Me, New SelectedIndexChangingEventArgs)
                 _selected = value
@@ -166,7 +166,7 @@ Namespace C1.Win.C1Command
             Get
                 Return If(_selected >= 0, _pages(_selected), Nothing)
             End Get
-            Set(value As C1DockingTabPage)
+            Set(ByVal value As C1DockingTabPage)
                 SelectedIndex = _pages.IndexOf(value)
             End Set
         End Property
@@ -184,7 +184,7 @@ Namespace C1.Win.C1Command
             End Get
         End Property
 
-        Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
+        Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             Dim page As C1DockingTabPage = TryCast(e.Control, C1DockingTabPage)
             If page Is Nothing OrElse _pages.List.Contains(page) Then Exit Sub
@@ -193,7 +193,7 @@ Namespace C1.Win.C1Command
             If _selected < 0 Then SelectedIndex = 0 Else LayoutPages()
         End Sub
 
-        Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
+        Protected Overrides Sub OnControlRemoved(ByVal e As ControlEventArgs)
             MyBase.OnControlRemoved(e)
             Dim i As Integer = _pages.List.IndexOf(TryCast(e.Control, C1DockingTabPage))
             If i < 0 Then Exit Sub
@@ -208,7 +208,7 @@ Namespace C1.Win.C1Command
             LayoutPages()
         End Sub
 
-        Private Sub ClosePage(page As C1DockingTabPage)
+        Private Sub ClosePage(ByVal page As C1DockingTabPage)
             _pages.Remove(page)
             RaiseEvent TabPageClosed(Me, New TabPageEventArgs)
             If Not KeepClosedPages Then page.Dispose()
@@ -222,12 +222,12 @@ Namespace C1.Win.C1Command
             Invalidate()
         End Sub
 
-        Protected Overrides Sub OnResize(e As EventArgs)
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
             MyBase.OnResize(e)
             If _pages IsNot Nothing Then LayoutPages()
         End Sub
 
-        Private Function TabFont(i As Integer) As Font
+        Private Function TabFont(ByVal i As Integer) As Font
             If Not (i = _selected AndAlso SelectedTabBold) Then Return Font
             If _boldFont Is Nothing OrElse Not _boldFont.FontFamily.Equals(Font.FontFamily) OrElse _boldFont.Size <> Font.Size Then _boldFont = New Font(Font, FontStyle.Bold)
             Return _boldFont
@@ -246,7 +246,7 @@ Namespace C1.Win.C1Command
         End Function
 
         ' The close box at the right end of a tab (or of the whole strip, for CloseBox Default).
-        Private Function CloseRect(tab As Rectangle) As Rectangle
+        Private Function CloseRect(ByVal tab As Rectangle) As Rectangle
             Return New Rectangle(tab.Right - CloseSize - 2, tab.Y + (tab.Height - CloseSize) \ 2, CloseSize, CloseSize)
         End Function
 
@@ -254,7 +254,7 @@ Namespace C1.Win.C1Command
             Return CloseRect(New Rectangle(0, 3, Width, StripHeight - 3))
         End Function
 
-        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             If Not _showTabs OrElse e.Y >= StripHeight Then Exit Sub
             If CanCloseTabs AndAlso _closeBox = CloseBoxPositionEnum.Default AndAlso SelectedTab IsNot Nothing AndAlso EndCloseRect().Contains(e.Location) Then
@@ -273,7 +273,7 @@ Namespace C1.Win.C1Command
             Next
         End Sub
 
-        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
             g.Clear(SystemColors.Control)
             If Not _showTabs Then Exit Sub
@@ -297,7 +297,7 @@ Namespace C1.Win.C1Command
             If CanCloseTabs AndAlso _closeBox = CloseBoxPositionEnum.Default AndAlso SelectedTab IsNot Nothing Then DrawClose(g, EndCloseRect(), Color.White)
         End Sub
 
-        Private Shared Sub DrawClose(g As Graphics, r As Rectangle, c As Color)
+        Private Shared Sub DrawClose(ByVal g As Graphics, ByVal r As Rectangle, ByVal c As Color)
             Using p As New Pen(c, 2)
                 g.DrawLine(p, r.Left + 4, r.Top + 4, r.Right - 4, r.Bottom - 4)
                 g.DrawLine(p, r.Right - 4, r.Top + 4, r.Left + 4, r.Bottom - 4)

@@ -61,17 +61,17 @@ Namespace C1.Win.C1FlexGrid
 
         Public ReadOnly Property Row As Integer
 
-        Public Sub New(row As Integer)
+        Public Sub New(ByVal row As Integer)
             Me.Row = row
         End Sub
     End Class
 
-    Public Delegate Sub RowColEventHandler(sender As Object, e As RowColEventArgs)
+    Public Delegate Sub RowColEventHandler(ByVal sender As Object, ByVal e As RowColEventArgs)
 
     Friend NotInheritable Class InfoParser
 
         ' Splits "Name{Key:Value;Key:"quoted";}" entries; returns (name, keys) pairs.
-        Shared Function Entries(s As String) As List(Of KeyValuePair(Of String, Dictionary(Of String, String)))
+        Shared Function Entries(ByVal s As String) As List(Of KeyValuePair(Of String, Dictionary(Of String, String)))
             Dim result As New List(Of KeyValuePair(Of String, Dictionary(Of String, String)))
             Dim name As New StringBuilder, part As New StringBuilder
             Dim props As Dictionary(Of String, String) = Nothing
@@ -115,7 +115,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _backColor
             End Get
-            Set(value As Color)
+            Set(ByVal value As Color)
                 _backColor = value
                 Owner?.Changed()
             End Set
@@ -125,7 +125,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _foreColor
             End Get
-            Set(value As Color)
+            Set(ByVal value As Color)
                 _foreColor = value
                 Owner?.Changed()
             End Set
@@ -135,7 +135,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _font
             End Get
-            Set(value As Font)
+            Set(ByVal value As Font)
                 _font = value
                 Owner?.Changed()
             End Set
@@ -159,13 +159,13 @@ Namespace C1.Win.C1FlexGrid
             Add("EmptyArea").BackColor = SystemColors.AppWorkspace
         End Sub
 
-        Public Sub New(styleDefinitions As String)
+        Public Sub New(ByVal styleDefinitions As String)
             Me.New()
             Parse(styleDefinitions)
         End Sub
 
         ' Nothing when no style has that name.
-        Default Public ReadOnly Property Item(name As String) As CellStyle
+        Default Public ReadOnly Property Item(ByVal name As String) As CellStyle
             Get
                 Return _styles.Find(Function(s) String.Equals(s.Name, name, StringComparison.OrdinalIgnoreCase))
             End Get
@@ -178,7 +178,7 @@ Namespace C1.Win.C1FlexGrid
         End Property
 
         ' Adding a name that exists returns the existing style.
-        Public Function Add(name As String) As CellStyle
+        Public Function Add(ByVal name As String) As CellStyle
             Dim s As CellStyle = Item(name)
             If s Is Nothing Then
                 s = New CellStyle With {.Name = name, .Owner = Me}
@@ -187,10 +187,10 @@ Namespace C1.Win.C1FlexGrid
             Return s
         End Function
 
-        Friend Sub Parse(definitions As String)
-            For Each entry In InfoParser.Entries(definitions)
+        Friend Sub Parse(ByVal definitions As String)
+            For Each entry As KeyValuePair(Of String, Dictionary(Of String, String)) In InfoParser.Entries(definitions)
                 Dim s As CellStyle = Add(entry.Key)
-                For Each kv In entry.Value
+                For Each kv As KeyValuePair(Of String, String) In entry.Value
                     Select Case kv.Key.ToLowerInvariant()
                         Case "backcolor" : s.BackColor = ToColor(kv.Value)
                         Case "forecolor" : s.ForeColor = ToColor(kv.Value)
@@ -200,7 +200,7 @@ Namespace C1.Win.C1FlexGrid
             Next
         End Sub
 
-        Private Shared Function ToColor(v As String) As Color
+        Private Shared Function ToColor(ByVal v As String) As Color
             If v.StartsWith("#") Then Return ColorTranslator.FromHtml(v)
             Return CType(New ColorConverter().ConvertFromInvariantString(v), Color)
         End Function
@@ -224,7 +224,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _caption
             End Get
-            Set(value As String)
+            Set(ByVal value As String)
                 _caption = value
                 Grid.Invalidate()
             End Set
@@ -235,7 +235,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _width
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _width = value
                 Grid.Invalidate()
             End Set
@@ -245,7 +245,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _visible
             End Get
-            Set(value As Boolean)
+            Set(ByVal value As Boolean)
                 _visible = value
                 Grid.Invalidate()
             End Set
@@ -273,7 +273,7 @@ Namespace C1.Win.C1FlexGrid
         Private _fixed As Integer
         Private _defaultSize As Integer = 100
 
-        Friend Sub New(grid As C1FlexGrid)
+        Friend Sub New(ByVal grid As C1FlexGrid)
             _grid = grid
         End Sub
 
@@ -281,7 +281,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _cols.Count
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 Do While _cols.Count < value
                     _cols.Add(New Column With {.Grid = _grid})
                 Loop
@@ -294,7 +294,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _fixed
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _fixed = value
                 If Count < value Then Count = value
                 _grid.Invalidate()
@@ -305,19 +305,19 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _defaultSize
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _defaultSize = value
                 _grid.Invalidate()
             End Set
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As Column
+        Default Public ReadOnly Property Item(ByVal index As Integer) As Column
             Get
                 Return _cols(index)
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(name As String) As Column
+        Default Public ReadOnly Property Item(ByVal name As String) As Column
             Get
                 Dim i As Integer = IndexOf(name)
                 If i < 0 Then Throw New ArgumentException("No column named '" & name & "' in grid " & _grid.Name & ".")
@@ -325,11 +325,11 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        Public Function IndexOf(name As String) As Integer
+        Public Function IndexOf(ByVal name As String) As Integer
             Return _cols.FindIndex(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        Friend Function IndexOf(col As Column) As Integer
+        Friend Function IndexOf(ByVal col As Column) As Integer
             Return _cols.IndexOf(col)
         End Function
 
@@ -346,7 +346,7 @@ Namespace C1.Win.C1FlexGrid
         Private _visible As Boolean = True
         Private _height As Integer = -1
 
-        Friend Sub New(grid As C1FlexGrid)
+        Friend Sub New(ByVal grid As C1FlexGrid)
             _grid = grid
         End Sub
 
@@ -357,13 +357,13 @@ Namespace C1.Win.C1FlexGrid
         End Property
 
         ' The header row (row 0 when Rows.Fixed > 0) reads as the column captions.
-        Default Public Property Item(col As Integer) As Object
+        Default Public Property Item(ByVal col As Integer) As Object
             Get
                 Dim v As Object = Value(col)
                 If v Is Nothing AndAlso _grid.Rows.Fixed > 0 AndAlso Index = 0 Then Return _grid.Cols(col).Caption
                 Return v
             End Get
-            Set(value As Object)
+            Set(ByVal value As Object)
                 If col < 0 OrElse col >= _grid.Cols.Count Then Throw New ArgumentOutOfRangeException("col")
                 If col >= _data.Length Then ReDim Preserve _data(_grid.Cols.Count - 1)
                 _data(col) = value
@@ -371,11 +371,11 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Default Public Property Item(colName As String) As Object
+        Default Public Property Item(ByVal colName As String) As Object
             Get
                 Return Item(_grid.Cols(colName).Index)
             End Get
-            Set(value As Object)
+            Set(ByVal value As Object)
                 Item(_grid.Cols(colName).Index) = value
             End Set
         End Property
@@ -385,7 +385,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _style
             End Get
-            Set(value As CellStyle)
+            Set(ByVal value As CellStyle)
                 _style = value
                 _grid.Invalidate()
             End Set
@@ -395,7 +395,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _visible
             End Get
-            Set(value As Boolean)
+            Set(ByVal value As Boolean)
                 _visible = value
                 _grid.RowsChanged()
             End Set
@@ -406,7 +406,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _height
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _height = value
                 _grid.RowsChanged()
             End Set
@@ -422,7 +422,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _grid.IsRowSelected(Index)
             End Get
-            Set(value As Boolean)
+            Set(ByVal value As Boolean)
                 If value Then
                     _grid.Row = Index
                 ElseIf Selected Then
@@ -438,11 +438,11 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        Friend Function Value(col As Integer) As Object
+        Friend Function Value(ByVal col As Integer) As Object
             Return If(col < _data.Length, _data(col), Nothing)
         End Function
 
-        Friend Sub SetImage(col As Integer, image As Image)
+        Friend Sub SetImage(ByVal col As Integer, ByVal image As Image)
             If col >= Images.Length Then ReDim Preserve Images(col)
             Images(col) = image
         End Sub
@@ -456,7 +456,7 @@ Namespace C1.Win.C1FlexGrid
         Private _fixed As Integer
         Private _defaultSize As Integer = -1
 
-        Friend Sub New(grid As C1FlexGrid)
+        Friend Sub New(ByVal grid As C1FlexGrid)
             _grid = grid
         End Sub
 
@@ -465,7 +465,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _rows.Count
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 Do While _rows.Count < value
                     _rows.Add(New Row(_grid))
                 Loop
@@ -479,7 +479,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _fixed
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _fixed = value
                 If Count < value Then Count = value
                 _grid.RowsChanged()
@@ -491,13 +491,13 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return If(_defaultSize > 0, _defaultSize, _grid.Font.Height + 6)
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _defaultSize = value
                 _grid.RowsChanged()
             End Set
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As Row
+        Default Public ReadOnly Property Item(ByVal index As Integer) As Row
             Get
                 Return _rows(index)
             End Get
@@ -510,13 +510,13 @@ Namespace C1.Win.C1FlexGrid
             Return r
         End Function
 
-        Public Sub RemoveRange(index As Integer, count As Integer)
+        Public Sub RemoveRange(ByVal index As Integer, ByVal count As Integer)
             _rows.RemoveRange(index, count)
             If _fixed > _rows.Count Then _fixed = _rows.Count
             _grid.RowsChanged()
         End Sub
 
-        Friend Function IndexOf(r As Row) As Integer
+        Friend Function IndexOf(ByVal r As Row) As Integer
             Return _rows.IndexOf(r)
         End Function
 
@@ -594,7 +594,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _styles
             End Get
-            Set(value As CellStyleCollection)
+            Set(ByVal value As CellStyleCollection)
                 _styles = value
                 _styles.Grid = Me
                 Invalidate()
@@ -606,7 +606,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return ""
             End Get
-            Set(value As String)
+            Set(ByVal value As String)
                 _styles.Parse(value)
                 Invalidate()
             End Set
@@ -617,7 +617,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _columnInfo
             End Get
-            Set(value As String)
+            Set(ByVal value As String)
                 _columnInfo = If(value, "")
                 Dim head As String = _columnInfo, body As String = ""
                 Dim p As Integer = _columnInfo.IndexOf("Columns:")
@@ -629,11 +629,11 @@ Namespace C1.Win.C1FlexGrid
                 If IsNumeric(nums(0)) Then _cols.Count = CInt(nums(0))
                 If nums.Length > 1 AndAlso IsNumeric(nums(1)) Then _cols.Fixed = CInt(nums(1))
                 If nums.Length > 5 AndAlso IsNumeric(nums(5)) Then _cols.DefaultSize = CInt(nums(5))
-                For Each entry In InfoParser.Entries(body)
+                For Each entry As KeyValuePair(Of String, Dictionary(Of String, String)) In InfoParser.Entries(body)
                     Dim i As Integer = CInt(entry.Key)
                     If i >= _cols.Count Then _cols.Count = i + 1
                     Dim col As Column = _cols(i)
-                    For Each kv In entry.Value
+                    For Each kv As KeyValuePair(Of String, String) In entry.Value
                         Select Case kv.Key.ToLowerInvariant()
                             Case "name" : col.Name = kv.Value
                             Case "caption" : col.Caption = kv.Value
@@ -649,22 +649,22 @@ Namespace C1.Win.C1FlexGrid
         End Property
 
         ' A row index that does not exist reads as Nothing.
-        Default Public Property Item(row As Integer, col As Integer) As Object
+        Default Public Property Item(ByVal row As Integer, ByVal col As Integer) As Object
             Get
                 If row < 0 OrElse row >= _rows.Count Then Return Nothing
                 Return _rows(row)(col)
             End Get
-            Set(value As Object)
+            Set(ByVal value As Object)
                 _rows(row)(col) = value
             End Set
         End Property
 
-        Default Public Property Item(row As Integer, colName As String) As Object
+        Default Public Property Item(ByVal row As Integer, ByVal colName As String) As Object
             Get
                 If row < 0 OrElse row >= _rows.Count Then Return Nothing
                 Return _rows(row)(colName)
             End Get
-            Set(value As Object)
+            Set(ByVal value As Object)
                 _rows(row)(colName) = value
             End Set
         End Property
@@ -674,7 +674,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _row
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _row = value
                 _rowSel = value
                 ShowRow(value)
@@ -687,7 +687,7 @@ Namespace C1.Win.C1FlexGrid
             Get
                 Return _rowSel
             End Get
-            Set(value As Integer)
+            Set(ByVal value As Integer)
                 _rowSel = value
                 Invalidate()
             End Set
@@ -700,16 +700,16 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        Public Overloads Sub [Select](row As Integer, col As Integer)
+        Public Overloads Sub [Select](ByVal row As Integer, ByVal col As Integer)
             _col = col
             Me.Row = row
         End Sub
 
-        Public Sub RemoveItem(index As Integer)
+        Public Sub RemoveItem(ByVal index As Integer)
             _rows.RemoveRange(index, 1)
         End Sub
 
-        Public Sub SetCellImage(row As Integer, col As Integer, image As Image)
+        Public Sub SetCellImage(ByVal row As Integer, ByVal col As Integer, ByVal image As Image)
             _rows(row).SetImage(col, image)
             Invalidate()
         End Sub
@@ -721,7 +721,7 @@ Namespace C1.Win.C1FlexGrid
             RowsChanged()
         End Sub
 
-        Friend Function IsRowSelected(r As Integer) As Boolean
+        Friend Function IsRowSelected(ByVal r As Integer) As Boolean
             If _row < _rows.Fixed OrElse _rowSel < _rows.Fixed Then Return False
             Return r >= Math.Min(_row, _rowSel) AndAlso r <= Math.Max(_row, _rowSel)
         End Function
@@ -758,7 +758,7 @@ Namespace C1.Win.C1FlexGrid
             _scroll.Visible = need
         End Sub
 
-        Private Sub ShowRow(r As Integer)
+        Private Sub ShowRow(ByVal r As Integer)
             If r < _rows.Fixed OrElse r >= _rows.Count Then Exit Sub
             Dim first As Integer = _rows.Fixed + _scroll.Value
             If r < first Then
@@ -797,42 +797,42 @@ Namespace C1.Win.C1FlexGrid
             Next
             Dim area As Integer = ClientSize.Width - If(_scroll.Visible, _scroll.Width, 0)
             If ExtendLastCol AndAlso result.Count > 0 Then
-                Dim last = result(result.Count - 1)
+                Dim last As Tuple(Of Integer, Integer, Integer) = result(result.Count - 1)
                 If last.Item2 + last.Item3 < area Then result(result.Count - 1) = Tuple.Create(last.Item1, last.Item2, area - last.Item2)
             End If
             Return result
         End Function
 
-        Private Function HitRow(y As Integer) As Integer
-            For Each r In RowLayout()
+        Private Function HitRow(ByVal y As Integer) As Integer
+            For Each r As Tuple(Of Integer, Integer, Integer) In RowLayout()
                 If y >= r.Item2 AndAlso y < r.Item2 + r.Item3 Then Return r.Item1
             Next
             Return -1
         End Function
 
-        Private Function HitCol(x As Integer) As Integer
-            For Each c In ColLayout()
+        Private Function HitCol(ByVal x As Integer) As Integer
+            For Each c As Tuple(Of Integer, Integer, Integer) In ColLayout()
                 If x >= c.Item2 AndAlso x < c.Item2 + c.Item3 Then Return c.Item1
             Next
             Return -1
         End Function
 
-        Private Function CellText(r As Integer, c As Integer) As String
+        Private Function CellText(ByVal r As Integer, ByVal c As Integer) As String
             Dim v As Object = _rows(r).Value(c)
             If v Is Nothing AndAlso r = 0 AndAlso _rows.Fixed > 0 Then Return _cols(c).Caption
             If _cols(c).Format <> "" AndAlso TypeOf v Is IFormattable Then Return DirectCast(v, IFormattable).ToString(_cols(c).Format, Nothing)
             Return If(v Is Nothing, "", v.ToString())
         End Function
 
-        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
             g.Clear(If(_styles.EmptyArea.BackColor.IsEmpty, BackColor, _styles.EmptyArea.BackColor))
             Dim normal As CellStyle = _styles("Normal")
-            Dim cols = ColLayout()
+            Dim cols As List(Of Tuple(Of Integer, Integer, Integer)) = ColLayout()
             Dim showHighlight As Boolean = HighLight = HighLightEnum.Always OrElse (HighLight = HighLightEnum.WithFocus AndAlso Focused)
-            For Each rl In RowLayout()
+            For Each rl As Tuple(Of Integer, Integer, Integer) In RowLayout()
                 Dim r As Integer = rl.Item1
-                For Each cl In cols
+                For Each cl As Tuple(Of Integer, Integer, Integer) In cols
                     Dim c As Integer = cl.Item1
                     Dim rect As New Rectangle(cl.Item2, rl.Item2, cl.Item3, rl.Item3)
                     Dim st As CellStyle = If(r < _rows.Fixed OrElse c < _cols.Fixed, _styles("Fixed"), _rows(r).Style)
@@ -862,12 +862,12 @@ Namespace C1.Win.C1FlexGrid
             MyBase.OnPaint(e)
         End Sub
 
-        Protected Overrides Sub OnResize(e As EventArgs)
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
             MyBase.OnResize(e)
             If _rows IsNot Nothing Then UpdateScroll()
         End Sub
 
-        Protected Overrides Sub OnFontChanged(e As EventArgs)
+        Protected Overrides Sub OnFontChanged(ByVal e As EventArgs)
             MyBase.OnFontChanged(e)
             If _rows Is Nothing Then Exit Sub
             _styles("Normal").Font = Nothing
@@ -875,7 +875,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ' The clicked row becomes Row before Click and DoubleClick are raised.
-        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             _mouse = e.Location
             EndEdit()
             If CanFocus Then Focus()
@@ -889,26 +889,26 @@ Namespace C1.Win.C1FlexGrid
             MyBase.OnMouseDown(e)
         End Sub
 
-        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+        Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             _mouse = e.Location
             MyBase.OnMouseMove(e)
         End Sub
 
-        Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
+        Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
             _scroll.Value = Math.Max(0, Math.Min(Math.Max(0, _scroll.Maximum - _scroll.LargeChange + 1), _scroll.Value - Math.Sign(e.Delta) * 3))
             MyBase.OnMouseWheel(e)
         End Sub
 
-        Protected Overrides Sub OnDoubleClick(e As EventArgs)
+        Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
             MyBase.OnDoubleClick(e)
             BeginEdit(Nothing)
         End Sub
 
-        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+        Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
             Return keyData = Keys.Up OrElse keyData = Keys.Down OrElse MyBase.IsInputKey(keyData)
         End Function
 
-        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             MyBase.OnKeyDown(e)
             If e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.Up Then
                 Dim r As Integer = If(_row < 0, _rows.Fixed - 1, _row)
@@ -921,17 +921,17 @@ Namespace C1.Win.C1FlexGrid
             End If
         End Sub
 
-        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             If Not e.Handled AndAlso Not Char.IsControl(e.KeyChar) Then BeginEdit(e.KeyChar.ToString())
         End Sub
 
         ' Edits the current cell in a text box laid over it; Enter or leaving it saves and raises
         ' AfterEdit, Escape cancels.
-        Private Sub BeginEdit(typed As String)
+        Private Sub BeginEdit(ByVal typed As String)
             If Not AllowEditing OrElse _row < _rows.Fixed OrElse _col < _cols.Fixed OrElse _col >= _cols.Count OrElse Not _cols(_col).AllowEditing Then Exit Sub
-            Dim rl = RowLayout().Find(Function(t) t.Item1 = _row)
-            Dim cl = ColLayout().Find(Function(t) t.Item1 = _col)
+            Dim rl As Tuple(Of Integer, Integer, Integer) = RowLayout().Find(Function(t) t.Item1 = _row)
+            Dim cl As Tuple(Of Integer, Integer, Integer) = ColLayout().Find(Function(t) t.Item1 = _col)
             If rl Is Nothing OrElse cl Is Nothing Then Exit Sub
             If _editor Is Nothing Then
                 _editor = New TextBox With {.BorderStyle = System.Windows.Forms.BorderStyle.None, .Visible = False}
@@ -949,7 +949,7 @@ Namespace C1.Win.C1FlexGrid
             _editor.SelectionStart = _editor.Text.Length
         End Sub
 
-        Private Sub EditorKeyDown(sender As Object, e As KeyEventArgs)
+        Private Sub EditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
             If e.KeyCode = Keys.Enter Then
                 e.SuppressKeyPress = True
                 EndEdit()

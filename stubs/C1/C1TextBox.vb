@@ -32,7 +32,7 @@ Namespace C1.Win.C1Input
             Get
                 Return _mask
             End Get
-            Set(value As String)
+            Set(ByVal value As String)
                 _mask = If(value, "")
                 If _mask <> "" Then MyBase.Text = Format(_input)
             End Set
@@ -43,7 +43,7 @@ Namespace C1.Win.C1Input
                 If String.IsNullOrEmpty(_mask) OrElse _maskInfo.SaveLiterals Then Return Text
                 Return _input
             End Get
-            Set(value As Object)
+            Set(ByVal value As Object)
                 Text = If(value Is Nothing, "", value.ToString())
             End Set
         End Property
@@ -53,7 +53,7 @@ Namespace C1.Win.C1Input
             Get
                 Return MyBase.Text
             End Get
-            Set(value As String)
+            Set(ByVal value As String)
                 If String.IsNullOrEmpty(_mask) Then
                     MyBase.Text = value
                     Exit Property
@@ -75,7 +75,7 @@ Namespace C1.Win.C1Input
         End Sub
 
         ' Typed characters go into the mask's next place; Backspace removes the last one.
-        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             If String.IsNullOrEmpty(_mask) OrElse e.Handled OrElse Me.ReadOnly Then Exit Sub
             e.Handled = True
@@ -102,7 +102,7 @@ Namespace C1.Win.C1Input
             Return result
         End Function
 
-        Private Shared Function Fits(place As Char, ch As Char) As Boolean
+        Private Shared Function Fits(ByVal place As Char, ByVal ch As Char) As Boolean
             Select Case place
                 Case "0"c, "9"c, "#"c : Return Char.IsDigit(ch)
                 Case "L"c, "?"c : Return Char.IsLetter(ch)
@@ -111,7 +111,7 @@ Namespace C1.Win.C1Input
             End Select
         End Function
 
-        Private Function Format(input As String) As String
+        Private Function Format(ByVal input As String) As String
             If input = "" Then Return ""
             Dim sb As New System.Text.StringBuilder
             Dim n As Integer = 0

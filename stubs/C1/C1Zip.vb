@@ -7,7 +7,7 @@ Namespace C1.C1Zip
         Private _entries As C1ZipEntryCollection
 
         ' Fails when the file is missing or not a zip archive.
-        Public Sub Open(fileName As String)
+        Public Sub Open(ByVal fileName As String)
             Using ZipFile.OpenRead(fileName)
             End Using
             _entries = New C1ZipEntryCollection(fileName)
@@ -23,12 +23,12 @@ Namespace C1.C1Zip
     Public Class C1ZipEntryCollection
         Private ReadOnly _fileName As String
 
-        Friend Sub New(fileName As String)
+        Friend Sub New(ByVal fileName As String)
             _fileName = fileName
         End Sub
 
         ' Writes the named entry to destFileName, replacing an existing file.
-        Public Sub Extract(entryName As String, destFileName As String)
+        Public Sub Extract(ByVal entryName As String, ByVal destFileName As String)
             Using zip As ZipArchive = ZipFile.OpenRead(_fileName)
                 Dim entry As ZipArchiveEntry = zip.GetEntry(entryName)
                 If entry Is Nothing Then Throw New ArgumentException("No entry '" & entryName & "' in " & _fileName & ".")

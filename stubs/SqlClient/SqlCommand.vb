@@ -20,7 +20,7 @@ Namespace Global.System.Data.SqlClient
         Private _wantReader As Boolean
         Private _reader As SqliteDataReader
 
-        Public Sub New(cmdText As String, connection As SqlConnection)
+        Public Sub New(ByVal cmdText As String, ByVal connection As SqlConnection)
             CommandText = cmdText
             Me.Connection = connection
         End Sub
@@ -38,7 +38,7 @@ Namespace Global.System.Data.SqlClient
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
-        Private Sub Run(wantReader As Boolean)
+        Private Sub Run(ByVal wantReader As Boolean)
             If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then Throw New InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.")
             _literals = New List(Of String)
             _parts = TSql.Split(TSql.Mask(CommandText, _literals))
@@ -53,10 +53,10 @@ Namespace Global.System.Data.SqlClient
 
         ' One statement, or IF with the unit after it, or BEGIN ... END; run is False inside an IF whose
         ' condition failed (the units are passed over).
-        Private Sub RunUnit(run As Boolean)
-            Dim s = _parts(_next)
+        Private Sub RunUnit(ByVal run As Boolean)
+            Dim s As String = _parts(_next)
             _next += 1
-            Dim word = FirstWord(s)
+            Dim word As String = FirstWord(s)
             If word = "if" Then
                 RunUnit(run AndAlso Test(s.Substring(2)))
             ElseIf word = "begin" Then
@@ -69,11 +69,11 @@ Namespace Global.System.Data.SqlClient
             End If
         End Sub
 
-        Private Shared Function FirstWord(s As String) As String
+        Private Shared Function FirstWord(ByVal s As String) As String
             Return Regex.Match(s, "^\w+").Value.ToLower
         End Function
 
-        Private Sub RunStatement(s As String, word As String)
+        Private Sub RunStatement(ByVal s As String, ByVal word As String)
             Select Case word
                 Case "use"
                     Return
@@ -81,34 +81,34 @@ Namespace Global.System.Data.SqlClient
                     Connection.RowCount = CInt(Regex.Match(s, "-?\d+").Value)
                     Return
                 Case "sp_attach_db", "sp_detach_db"
-                    Dim args = s.Substring(word.Length).Split(","c).Select(Function(a) TSql.Unmask(a.Trim, _literals).Trim("'"c).Replace("''", "'")).ToArray
+                    Dim args() As String = s.Substring(word.Length).Split(","c).Select(Function(a) TSql.Unmask(a.Trim, _literals).Trim("'"c).Replace("''", "'")).ToArray
                     If word = "sp_attach_db" Then Connection.AttachDb(args(0), args(1)) Else Connection.DetachDb(args(0))
                     Return
             End Select
-            Dim cmd = Sqlite(s)
+            Dim cmd As SqliteCommand = Sqlite(s)
             If word = "select" AndAlso _wantReader AndAlso _reader Is Nothing Then
                 _reader = cmd.ExecuteReader()
                 Return
             End If
             Using cmd
-                Dim n = cmd.ExecuteNonQuery()
+                Dim n As Integer = cmd.ExecuteNonQuery()
                 If word <> "select" Then _rows = Math.Max(_rows, 0) + n
             End Using
         End Sub
 
-        Private Function Test(condition As String) As Boolean
-            Using cmd = Sqlite("select case when " & condition & " then 1 else 0 end")
+        Private Function Test(ByVal condition As String) As Boolean
+            Using cmd As SqliteCommand = Sqlite("select case when " & condition & " then 1 else 0 end")
                 Return CLng(cmd.ExecuteScalar()) = 1
             End Using
         End Function
 
         ' The masked statement translated, its literals restored and the parameters bound.
-        Private Function Sqlite(s As String) As SqliteCommand
+        Private Function Sqlite(ByVal s As String) As SqliteCommand
             For Each m As Match In Regex.Matches(s, "\b(\w+)\.(dbo)?\.\w", RegexOptions.IgnoreCase)
                 Connection.Follow(m.Groups(1).Value)
             Next
             Dim cmd As New SqliteCommand(TSql.Unmask(TSql.Translate(s, Connection.RowCount), _literals), Connection.Inner)
-            For Each p In Parameters
+            For Each p As SqlParameter In Parameters
                 cmd.Parameters.Add(p.ToSqlite())
             Next
             Return cmd

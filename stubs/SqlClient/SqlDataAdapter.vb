@@ -7,23 +7,23 @@ Namespace Global.System.Data.SqlClient
 
         Public Property SelectCommand As SqlCommand
 
-        Public Sub New(selectCommandText As String, selectConnection As SqlConnection)
+        Public Sub New(ByVal selectCommandText As String, ByVal selectConnection As SqlConnection)
             SelectCommand = New SqlCommand(selectCommandText, selectConnection)
         End Sub
 
         ' A closed connection is opened for the fill and closed again.
-        Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
+        Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
             If Not dataSet.Tables.Contains(srcTable) Then dataSet.Tables.Add(srcTable)
-            Dim dataTable = dataSet.Tables(srcTable)
-            Dim conn = SelectCommand.Connection
-            Dim wasClosed = conn.State <> ConnectionState.Open
+            Dim dataTable As DataTable = dataSet.Tables(srcTable)
+            Dim conn As SqlConnection = SelectCommand.Connection
+            Dim wasClosed As Boolean = conn.State <> ConnectionState.Open
             If wasClosed Then conn.Open()
-            Dim count = 0
-            Using r = SelectCommand.ExecuteReader()
+            Dim count As Integer = 0
+            Using r As SqlDataReader = SelectCommand.ExecuteReader()
                 Dim cols(r.FieldCount - 1) As DataColumn
                 Dim names As New List(Of String)
-                For i = 0 To r.FieldCount - 1
-                    Dim name = r.GetName(i), n = 0
+                For i As Integer = 0 To r.FieldCount - 1
+                    Dim name As String = r.GetName(i), n As Integer = 0
                     While names.Contains(If(n = 0, name, name & n).ToLower)
                         n += 1
                     End While
@@ -32,8 +32,8 @@ Namespace Global.System.Data.SqlClient
                     cols(i) = If(dataTable.Columns(name), dataTable.Columns.Add(name, r.GetFieldType(i)))
                 Next
                 While r.Read()
-                    Dim row = dataTable.NewRow()
-                    For i = 0 To cols.Length - 1
+                    Dim row As DataRow = dataTable.NewRow()
+                    For i As Integer = 0 To cols.Length - 1
                         row(cols(i)) = r.GetValue(i)
                     Next
                     dataTable.Rows.Add(row)

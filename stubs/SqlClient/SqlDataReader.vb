@@ -13,7 +13,7 @@ Namespace Global.System.Data.SqlClient
         Private _closed As Boolean
 
         ' r is Nothing when the batch had no SELECT.
-        Friend Sub New(r As SqliteDataReader)
+        Friend Sub New(ByVal r As SqliteDataReader)
             _r = r
         End Sub
 
@@ -42,44 +42,44 @@ Namespace Global.System.Data.SqlClient
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(name As String) As Object
+        Default Public ReadOnly Property Item(ByVal name As String) As Object
             Get
                 Return GetValue(_r.GetOrdinal(name))
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ordinal As Integer) As Object
+        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
             Get
                 Return GetValue(ordinal)
             End Get
         End Property
 
-        Public Function GetValue(ordinal As Integer) As Object
-            Dim v = _r.GetValue(ordinal)
+        Public Function GetValue(ByVal ordinal As Integer) As Object
+            Dim v As Object = _r.GetValue(ordinal)
             If TypeOf v Is Long AndAlso CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue Then Return CInt(v)
             ' An expression such as max(create_dt) or getdate() has no declared type: its date text is a date.
             If TypeOf v Is String AndAlso _r.GetDataTypeName(ordinal) = "" AndAlso Regex.IsMatch(CStr(v), "^\d{4}-\d\d-\d\d( \d\d:\d\d:\d\d)?$") Then Return DateTime.Parse(CStr(v), Globalization.CultureInfo.InvariantCulture)
             Return v
         End Function
 
-        Public Function IsDBNull(ordinal As Integer) As Boolean
+        Public Function IsDBNull(ByVal ordinal As Integer) As Boolean
             Return _r.IsDBNull(ordinal)
         End Function
 
-        Public Function GetInt32(ordinal As Integer) As Integer
+        Public Function GetInt32(ByVal ordinal As Integer) As Integer
             Return _r.GetInt32(ordinal)
         End Function
 
-        Public Function GetString(ordinal As Integer) As String
+        Public Function GetString(ByVal ordinal As Integer) As String
             Return _r.GetString(ordinal)
         End Function
 
-        Public Function GetName(ordinal As Integer) As String
+        Public Function GetName(ByVal ordinal As Integer) As String
             Return _r.GetName(ordinal)
         End Function
 
-        Friend Function GetFieldType(ordinal As Integer) As Type
-            Dim t = _r.GetFieldType(ordinal)
+        Friend Function GetFieldType(ByVal ordinal As Integer) As Type
+            Dim t As Type = _r.GetFieldType(ordinal)
             Return If(t Is GetType(Long), GetType(Integer), t)
         End Function
 

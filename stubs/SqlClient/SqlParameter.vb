@@ -9,13 +9,13 @@ Namespace Global.System.Data.SqlClient
         Public Property ParameterName As String
         Public Property Value As Object
 
-        Public Sub New(parameterName As String, value As Object)
+        Public Sub New(ByVal parameterName As String, ByVal value As Object)
             Me.ParameterName = parameterName
             Me.Value = value
         End Sub
 
         Friend Function ToSqlite() As SqliteParameter
-            Dim v = If(Value, DBNull.Value)
+            Dim v As Object = If(Value, DBNull.Value)
             If TypeOf v Is DateTime Then v = TSql.DateText(CDate(v))
             Return New SqliteParameter(ParameterName, v)
         End Function
