@@ -113,9 +113,9 @@ Public Class AdminToolsTests
     Public Sub RcopiaOpensTheSignedLaunchAddress()
         Execute("update MU_setup set rcopia_portal_system_name = 'p 1', rcopia_user_id = 'u', rcopia_secret_key = 'key', rcopia_app = 'https://r.example/'")
         gRcopiaUserID = ""
-        Call New ApplicationInit().InitCertifiedSettings()
-        Assert.True(gDrFirstEnabled)
-        Dim url = Shown(New RcopiaNotifications("message")).wB.LocationURL, signed = url.Substring(19, url.IndexOf("&MAC=") - 19)
+        main.Dispose()
+        main = StartBehindCheck()
+        Dim url = OpenFromMenu(Of RcopiaNotifications)(main, "Rcopia Notifications").wB.Controls(0).Text, signed = url.Substring(19, url.IndexOf("&MAC=") - 19)
         Assert.StartsWith("https://r.example/?rcopia_portal_system_name=p%201&rcopia_practice_user_name=&rcopia_user_id=u&rcopia_user_external_id=&service=rcopia&action=login&startup_screen=message&", url)
         Using md5 = Security.Cryptography.MD5.Create()
             Assert.EndsWith("&MAC=" & BitConverter.ToString(md5.ComputeHash(Text.Encoding.UTF8.GetBytes(signed & "key"))).Replace("-", ""), url)
@@ -180,15 +180,17 @@ Public Class AdminToolsTests
         Assert.Equal("Finished creating ICD 10 codes", MessagesShown.Last())
     End Sub
 
-    ' J18: the viewer opens after Yes and an administrator's override; Change image path rewrites
-    ' the values that start with the old path, in any case.
+    ' J18: the viewer opens after Yes and an administrator's override and lists the tables;
+    ' Change image path rewrites the values that start with the old path, in any case.
     <Fact>
-    Public Sub ViewerAndChangeImagePath()
+    Public Sub ViewerListsTablesAndChangeImagePath()
         Execute("update system_settings set picture_1_path = '\\A\IMG\p1', scan_path = '\\a\img\s', treatment_lat_image_path = 'C:\A\img'")
         Execute("update MU_setup set images_path = '\\A\img\P'")
         Dim editor = OpenTools()
         Answering(Sub() editor.pbViewer.PerformClick(), Sub(dlg) Fill(dlg, "OK", "admin", "admin"))
-        Application.OpenForms.OfType(Of DbViewer.DbViewer)().Single().Close()
+        Dim viewer = Application.OpenForms.OfType(Of DbViewer.DbViewer)().Single()
+        Assert.Contains("patient", viewer.Controls.OfType(Of ListBox)().Single().Items.Cast(Of String)())
+        viewer.Close()
         Dim texts = Answering(Sub() editor.btnChangeImagePath.PerformClick(), Sub(dlg)
             Fill(dlg, "Change", "\\A\img", "\\B\pics")
             dlg.Close()

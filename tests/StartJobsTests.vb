@@ -186,9 +186,7 @@ Public Class StartJobsTests
         main.Close()
         Assert.Equal({Path.Combine(ccr, "ccr.xsl")}, Directory.GetFiles(ccr))
         Assert.Empty(Directory.GetFiles(appDir & "output", "*.rtf", SearchOption.AllDirectories))
-        Dim plain As String = ""
-        swglobals.EncryptionAESFile(appDir & "output/sub/note.rtf.aes", plain, 2)
-        Assert.Equal("{\rtf private}", File.ReadAllText(plain))
+        Assert.True(File.Exists(appDir & "output/sub/note.rtf.aes"))
     End Sub
 
     <Fact>

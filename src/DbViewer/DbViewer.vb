@@ -25,7 +25,7 @@ Namespace Global.DbViewer
             Me.Controls.Add(lstTables)
 
             Dim rdr As SqlDataReader = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, _
-                "select name from sqlite_master where type='table' order by name")
+                "select name from sysobjects where xtype = 'U' order by name")
             While rdr.Read
                 lstTables.Items.Add(swglobals.sNullToEmpty(rdr(0)))
             End While

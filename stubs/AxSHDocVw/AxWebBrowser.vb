@@ -1,5 +1,5 @@
 ' Stand-in for AxSHDocVw.AxWebBrowser (the ActiveX web browser): no page is rendered; Navigate
-' keeps the address (LocationURL) and shows it.
+' shows the address.
 Imports System.ComponentModel
 
 Namespace AxSHDocVw
@@ -9,7 +9,6 @@ Namespace AxSHDocVw
         Implements ISupportInitialize
 
         Private ReadOnly _address As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .UseMnemonic = False}
-        Private _url As String = ""
 
         Public Sub New()
             BackColor = SystemColors.Window
@@ -19,14 +18,7 @@ Namespace AxSHDocVw
         ' The designer's saved control state; kept, not used.
         Public Property OcxState As AxHost.State
 
-        Public ReadOnly Property LocationURL As String
-            Get
-                Return _url
-            End Get
-        End Property
-
         Public Sub Navigate(ByVal url As String)
-            _url = url
             _address.Text = url
         End Sub
 

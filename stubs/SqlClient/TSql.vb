@@ -75,7 +75,7 @@ Namespace Global.System.Data.SqlClient
             s = Regex.Replace(s, "\bconvert\s*\(\s*datetime\s*,\s*convert\s*\(\s*varchar\s*,\s*([\w.]+)\s*,\s*101\s*\)\s*\)", "date($1)", I)
             s = Regex.Replace(s, "\b(\w+)\.(dbo)?\.(\w+)", "$1.$3", I)
             s = Regex.Replace(s, "\bdbo\.", "", I)
-            s = Regex.Replace(s, "\bsysobjects\b", "sqlite_master", I)
+            s = Regex.Replace(s, "\bsysobjects\b", "(select name, case type when 'table' then 'U' else type end as xtype from sqlite_master)", I)
             If s.Contains("*=") Then s = String.Concat(Regex.Split(s, "(\bunion\s+all\b|\bunion\b)", I).Select(AddressOf OuterJoins))
             Dim top As Match = Regex.Match(s, "^\s*select\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?", I)
             If top.Success Then

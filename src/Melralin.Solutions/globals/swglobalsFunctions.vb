@@ -233,32 +233,23 @@ Namespace Global.Melralin.Solutions.globals
 #Region " Files "
 
         ''' <summary>
-        ''' Mode 1 encrypts inputFile into outputFile (inputFile &amp; ".aes" when empty) and deletes
-        ''' inputFile; mode 2 decrypts it (into inputFile without ".aes" when empty).
+        ''' Mode 1 (the only one this version uses) encrypts inputFile into outputFile
+        ''' (inputFile &amp; ".aes" when empty) and deletes inputFile.
         ''' </summary>
         Public Sub EncryptionAESFile(ByVal inputFile As String, ByRef outputFile As String, ByVal mode As Integer)
-            If outputFile = "" Then outputFile = If(mode = 1, inputFile & ".aes", Path.ChangeExtension(inputFile, Nothing))
+            If outputFile = "" Then outputFile = inputFile & ".aes"
             Using cipher As Aes = Aes.Create(), keyBytes As New Rfc2898DeriveBytes(FilePassphrase, FileSalt, 1000)
                 cipher.Key = keyBytes.GetBytes(32)
                 Using input As New FileStream(inputFile, FileMode.Open, FileAccess.Read), output As New FileStream(outputFile, FileMode.Create)
-                    If mode = 1 Then
-                        ' The file starts with the IV.
-                        cipher.GenerateIV()
-                        output.Write(cipher.IV, 0, cipher.IV.Length)
-                        Using crypto As New CryptoStream(output, cipher.CreateEncryptor(), CryptoStreamMode.Write)
-                            input.CopyTo(crypto)
-                        End Using
-                    Else
-                        Dim iv(cipher.IV.Length - 1) As Byte
-                        input.Read(iv, 0, iv.Length)
-                        cipher.IV = iv
-                        Using crypto As New CryptoStream(input, cipher.CreateDecryptor(), CryptoStreamMode.Read)
-                            crypto.CopyTo(output)
-                        End Using
-                    End If
+                    ' The file starts with the IV.
+                    cipher.GenerateIV()
+                    output.Write(cipher.IV, 0, cipher.IV.Length)
+                    Using crypto As New CryptoStream(output, cipher.CreateEncryptor(), CryptoStreamMode.Write)
+                        input.CopyTo(crypto)
+                    End Using
                 End Using
             End Using
-            If mode = 1 Then File.Delete(inputFile)
+            File.Delete(inputFile)
         End Sub
 
 #End Region
