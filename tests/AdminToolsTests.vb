@@ -164,20 +164,24 @@ Public Class AdminToolsTests
                 "(1, '724.2', 'Active', null), (2, '847.0', 'Active', ''), (3, '723.1', 'Inactive', null), (4, 'M54.5', 'Active', 'Y')")
         Dim appDirectory = gApplicationDirectory
         Dim editor As ConfigEditor = Nothing
+        Dim prompts = {"Are you sure you wish to download the codes database?", "Are you sure you are on the ChiroWrite Server machine?"}
         WithSettings(Sub()
                          gApplicationDirectory = Path.Combine(temp, "app") & "/"
                          editor = OpenTools()
                          Assert.True(editor.pbCreateICD10Codes.Enabled AndAlso editor.pbGetCodesDatabase.Enabled)
-                         CloseMessageBoxes()
-                         editor.pbGetCodesDatabase.PerformClick()
-                         editor.pbGetCodesDatabase.PerformClick()
+                         Assert.Equal(prompts.Concat(prompts), AnsweringYes(Sub()
+                                                                                 editor.pbGetCodesDatabase.PerformClick()
+                                                                                 editor.pbGetCodesDatabase.PerformClick()
+                                                                             End Sub))
                      End Sub, "ICD10Enabled", "Y", "FtpHostMap", "ftp.vendor.example=file://" & temp & "/")
         gApplicationDirectory = appDirectory
-        Assert.Equal(4, MessagesShown.Count)
-        editor.pbCreateICD10Codes.PerformClick()
-        editor.pbCreateICD10Codes.PerformClick()
+        Assert.Equal("Codes database attached", gMdiStatusBar.Text)
+        Dim create = {"Are you sure you wish to create ICD 10 codes in your system based on your Active ICD 9 codes?", "Finished creating ICD 10 codes"}
+        Assert.Equal(create.Concat(create), AnsweringYes(Sub()
+                                                             editor.pbCreateICD10Codes.PerformClick()
+                                                             editor.pbCreateICD10Codes.PerformClick()
+                                                         End Sub))
         Assert.Equal("M54.5 |S13.9 Neck", Scalar("select group_concat(code || ' ' || coalesce(description, ''), '|') from diagnostic_codes where is_icd10 = 'Y'"))
-        Assert.Equal("Finished creating ICD 10 codes", MessagesShown.Last())
     End Sub
 
     ' J18: the viewer opens after Yes and an administrator's override and lists the tables;

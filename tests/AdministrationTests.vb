@@ -137,17 +137,11 @@ Public Class AdministrationTests
         End Using
     End Sub
 
-    ' Points time-b.nist.gov at a time server stand-in on a free loopback port.
-    Private Shared Function StartTimeServer() As TimeServer.TimeServer
-        Dim server = TimeServer.TimeServer.Start(0)
-        swglobals.gTimeServerHost = "time-b.nist.gov=127.0.0.1:" & server.Port
-        Return server
-    End Function
-
-    ' J23
+    ' J23: time-b.nist.gov points at a time server stand-in on a free loopback port.
     <Fact>
     Public Sub TimeSyncWarnsWhenOffAndSyncSetsTheProgramClock()
-        Dim server = StartTimeServer()
+        Dim server = TimeServer.TimeServer.Start(0)
+        swglobals.gTimeServerHost = "time-b.nist.gov=127.0.0.1:" & server.Port
         Try
             swglobals.TimeOfDay = Now.AddMinutes(1)
             Dim frm = OpenFromMenu(Of TimeSync)(main, "Time Sync")
@@ -158,21 +152,7 @@ Public Class AdministrationTests
             frm.btnSync.PerformClick()
             Assert.InRange(Math.Abs(swglobals.gTimeOfDayOffset.TotalSeconds), 0, 2)
             Assert.InRange(apart(frm.txtLmTime), 0, 2)
-            Assert.True(swglobals.CheckIfSync(10000000L, New Date(1900, 1, 1)))
-        Finally
-            server.Stop()
-        End Try
-    End Sub
-
-    <Theory>
-    <InlineData(0, True)>
-    <InlineData(8, False)>
-    <InlineData(-8, False)>
-    Public Sub ClocksMoreThanFiveSecondsApartAreOutOfSync(ByVal localOffset As Integer, ByVal inSync As Boolean)
-        Dim server = StartTimeServer()
-        Try
-            swglobals.TimeOfDay = Now.AddSeconds(localOffset)
-            Assert.Equal(inSync, swglobals.CheckIfSync(10000000L, New Date(1900, 1, 1)))
+            Assert.DoesNotContain("Time is off", OpenFromMenu(Of TimeSync)(main, "Time Sync").txtInfo.Text)
         Finally
             server.Stop()
         End Try

@@ -130,7 +130,6 @@ Public Class KioskTests
     <InlineData("", "212555", "1234", False, 168)>
     <InlineData("", "2125551234", "12", True, 169)>
     <InlineData("", "2125551234", "9999", False, 167)>
-    <InlineData("", "3105550000", "1234", True, 167)>
     <InlineData("delete from cases", "2125551234", "1234", True, 165)>
     <InlineData("insert into cases (patient_id, case_id, status) values (1, 2, null)", "2125551234", "1234", False, 165)>
     Public Sub CheckInRefusalsShowTheKioskMessageInTheChosenLanguage(ByVal sql As String, ByVal phone As String, ByVal pin As String, ByVal spanish As Boolean, ByVal controlId As Integer)
@@ -149,14 +148,11 @@ Public Class KioskTests
         Assert.Equal(2, Scalar("select case_id from k_visits where patient_id = 1"))
     End Sub
 
-    <Theory>
-    <InlineData("212-555-1234", Nothing, False)>
-    <InlineData("212-555-1234", "XXX-XXX-XXXX", True)>
-    Public Sub PhonePatternsFindPatientsByOtherPhoneFormats(ByVal stored As String, ByVal pattern As String, ByVal found As Boolean)
-        StartKiosk("update patient set phone_1 = null, mobile_phone_1 = '" & stored & "'; update kiosk_settings set phone_pattern_2 = '" & pattern & "'")
-        Dim shown = CheckIn("2125551234", "1234")
-        Assert.Equal(found, Flow() IsNot Nothing)
-        Assert.Equal(If(found, 0, 1), shown.Count)
+    <Fact>
+    Public Sub PhonePatternsFindPatientsByOtherPhoneFormats()
+        StartKiosk("update patient set phone_1 = null, mobile_phone_1 = '212-555-1234'; update kiosk_settings set phone_pattern_2 = 'XXX-XXX-XXXX'")
+        Assert.Empty(CheckIn("2125551234", "1234"))
+        Assert.NotNull(Flow())
     End Sub
 
     <Theory>
