@@ -28,15 +28,9 @@ Public Class AdminToolsTests
         Directory.Delete(temp, True)
     End Sub
 
-    Private Function Open(Of T As Form)(ByVal menu As Integer, ByVal item As String) As T
-        CType(main.MainMenuStrip.Items(menu), ToolStripMenuItem).DropDownItems(item).PerformClick()
-        Application.DoEvents()
-        Return main.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     ' Configuration on its second tab (codes, image path).
     Private Function OpenTools() As ConfigEditor
-        Dim editor = Open(Of ConfigEditor)(1, "Configuration")
+        Dim editor = OpenFromMenu(Of ConfigEditor)(main, "Configuration")
         editor.TabControl1.SelectedTab = editor.TabPage2
         Return editor
     End Function
@@ -45,23 +39,6 @@ Public Class AdminToolsTests
         frm.MdiParent = main
         frm.Show()
         Return frm
-    End Function
-
-    ' Runs action while a timer answers its modal dialogs: message boxes with Yes (texts returned),
-    ' others once through handle.
-    Private Shared Function Answering(ByVal action As Action, Optional ByVal handle As Action(Of Form) = Nothing) As List(Of String)
-        Dim seen As New HashSet(Of Form), timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-            For Each frm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso seen.Add(f)).ToList()
-                If handle IsNot Nothing Then frm.BeginInvoke(handle, frm)
-            Next
-        End Sub
-        timer.Start()
-        Try
-            Return AnsweringYes(action)
-        Finally
-            timer.Dispose()
-        End Try
     End Function
 
     ' Types into a dialog's text boxes in order and clicks the named button.
@@ -81,7 +58,7 @@ Public Class AdminToolsTests
         Next
         Execute("update MU_setup set images_path = '" & temp & "'")
         Call New ApplicationInit().InitCertifiedSettings()
-        Dim grid = Open(Of PendingPatientImages)(0, "Pending Patient Images").fgPatientImages
+        Dim grid = OpenFromMenu(Of PendingPatientImages)(main, "Pending Patient Images").fgPatientImages
         Dim rows = Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) grid(r, "image_filename").ToLower() & "|" & grid(r, "narrative_fullpath")).OrderBy(Function(s) s)
         Assert.Equal({"jones|", "smith01.jpg|" & Path.Combine(temp, "smith01_narrative.txt")}, rows.Select(Function(r) r.Replace(".png", "").Replace(".bmp", "")))
     End Sub
@@ -92,7 +69,7 @@ Public Class AdminToolsTests
         Execute("insert into patient (patient_id, last_name) values (1, 'Smith')")
         Execute("insert into visits (patient_id, visit_id, visit_date) values (1, 1, '2024-03-05'), (1, 2, '2024-03-20'), (1, 3, '2024-05-01')")
         Dim viewer As ReportViewer = Nothing
-        Answering(Sub() viewer = Open(Of ReportViewer)(0, "Visit Report"), Sub(dlg)
+        AnsweringYes(Sub() viewer = OpenFromMenu(Of ReportViewer)(main, "Visit Report"), Sub(dlg)
             Dim pickers = dlg.Controls.OfType(Of DateTimePicker)().ToList()
             pickers(0).Value = #3/1/2024#
             pickers(1).Value = #3/31/2024#
@@ -128,7 +105,7 @@ Public Class AdminToolsTests
         File.WriteAllText(Path.Combine(temp, "chirowrite.exe.config"), "<configuration><appSettings><add key=""dbserver"" value=""x"" />" &
             "<add key=""localinstall"" value=""Y"" /><add key=""updatelocation"" value="""" /></appSettings></configuration>")
         Environment.CurrentDirectory = temp
-        Dim editor = Open(Of ConfigEditor)(1, "Configuration")
+        Dim editor = OpenFromMenu(Of ConfigEditor)(main, "Configuration")
         editor.cbLocalInstall.Checked = False
         editor.txtUpdateLocation.Text = "u.xml"
         editor.cbKeepAlive.Checked = True
@@ -191,11 +168,11 @@ Public Class AdminToolsTests
         Execute("update system_settings set picture_1_path = '\\A\IMG\p1', scan_path = '\\a\img\s', treatment_lat_image_path = 'C:\A\img'")
         Execute("update MU_setup set images_path = '\\A\img\P'")
         Dim editor = OpenTools()
-        Answering(Sub() editor.pbViewer.PerformClick(), Sub(dlg) Fill(dlg, "OK", "admin", "admin"))
+        AnsweringYes(Sub() editor.pbViewer.PerformClick(), Sub(dlg) Fill(dlg, "OK", "admin", "admin"))
         Dim viewer = Application.OpenForms.OfType(Of DbViewer.DbViewer)().Single()
         Assert.Contains("patient", viewer.Controls.OfType(Of ListBox)().Single().Items.Cast(Of String)())
         viewer.Close()
-        Dim texts = Answering(Sub() editor.btnChangeImagePath.PerformClick(), Sub(dlg)
+        Dim texts = AnsweringYes(Sub() editor.btnChangeImagePath.PerformClick(), Sub(dlg)
             Fill(dlg, "Change", "\\A\img", "\\B\pics")
             dlg.Close()
         End Sub)
@@ -209,7 +186,7 @@ Public Class AdminToolsTests
     Public Sub AdminDebugDetachesAndAttachesTheDatabase()
         Dim registered = Function() CInt(Scalar("select count(*) from master.dbo.sysdatabases where name = 'chirowrite'"))
         Dim whileDetached As Integer = -1
-        Dim texts = Answering(Sub() Open(Of About)(3, "About").pbAdmin.PerformClick(), Sub(dlg)
+        Dim texts = AnsweringYes(Sub() OpenFromMenu(Of About)(main, "About").pbAdmin.PerformClick(), Sub(dlg)
             Dim debug = TryCast(dlg, AdminDebug)
             If debug Is Nothing Then
                 dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
@@ -224,7 +201,7 @@ Public Class AdminToolsTests
         Assert.Equal({"Database detached", "Database Attached"}, texts)
         Assert.Equal({0, 1}, {whileDetached, registered()})
         gbAdmin = False
-        Assert.False(Open(Of About)(3, "About").pbAdmin.Visible)
+        Assert.False(OpenFromMenu(Of About)(main, "About").pbAdmin.Visible)
     End Sub
 
     ' J19: text before the first tag and each <S>...</S> become numbered labels (text between

@@ -17,8 +17,7 @@ Public Class KioskTests
     ' The start of StartProgram(kiosk:=True), with kiosk settings and patients in the database
     ' before the welcome screen reads them.
     Private Sub StartKiosk(Optional ByVal sql As String = "")
-        ' As in a new process: the workflow loads anew, and the kiosk flag one test sets is off.
-        swglobals.dsWorkFlow = New DataSet
+        ' As in a new process: the kiosk flag one test sets is off.
         swglobals.gCaptureSubjective = False
         CloseMessageBoxes()
         NewDatabase()
@@ -27,10 +26,7 @@ Public Class KioskTests
                 "insert into cases (patient_id, case_id, status) values (1, 1, 'Active'); " & sql)
         Assert.True(chirowrite.Startup.LogIn("admin", "admin"))
         swglobals.gRunAsKiosk = True
-        main = New chirowrite.MainWindow
-        chirowrite.Startup.StartBehindLicenceCheck(main)
-        main.Show()
-        Application.DoEvents()
+        main = StartBehindCheck()
         MessagesShown.Clear()
         kiosk = main.MdiChildren.OfType(Of chirowrite.KioskWelcome)().Single()
     End Sub
@@ -59,19 +55,6 @@ Public Class KioskTests
         Next
     End Sub
 
-    ' Runs act on the modal dialog of type T once it shows; dispose the timer when it did not show.
-    Private Shared Function OnDialog(Of T As Form)(ByVal act As Action(Of T)) As Timer
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick,
-            Sub()
-                Dim dlg = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                If dlg Is Nothing OrElse Not dlg.Visible Then Return
-                timer.Dispose()
-                act(dlg)
-            End Sub
-        timer.Start()
-        Return timer
-    End Function
 
     Private Shared Sub Pump(ByVal until As Func(Of Boolean))
         Dim stopAt = DateTime.Now.AddSeconds(10)
@@ -92,7 +75,7 @@ Public Class KioskTests
     ' Check In with the keypad; the texts of the message boxes and large messages it shows.
     Private Function CheckIn(ByVal phone As String, ByVal pin As String) As List(Of String)
         Dim shown As New List(Of String)
-        Using OnDialog(Of chirowrite.LargeMessage)(
+        Using WhenShown(Of chirowrite.LargeMessage)(
             Sub(dlg)
                 shown.Add(dlg.Controls(0).Text)
                 dlg.Close()
@@ -163,7 +146,7 @@ Public Class KioskTests
     Public Sub PinZeroSetsANewPin(ByVal newPin As String, ByVal verify As String, ByVal refusal As String)
         StartKiosk()
         Dim shown As New List(Of String)
-        OnDialog(Of chirowrite.KioskPassword)(
+        Using WhenShown(Of chirowrite.KioskPassword)(
             Sub(dlg)
                 Press(dlg, newPin)
                 Ctl(dlg, "txtVerifyPassword").Focus()
@@ -172,7 +155,8 @@ Public Class KioskTests
                 shown.AddRange(MessagesShown)
                 If dlg.Visible Then Click(dlg, "pbCancel")
             End Sub)
-        CheckIn("2125551234", "0000")
+            CheckIn("2125551234", "0000")
+        End Using
         Assert.Equal(If(refusal Is Nothing, "4321", "1234"), Scalar("select pin from patient where patient_id = 1"))
         Assert.Equal(refusal Is Nothing, Flow() IsNot Nothing)
         Assert.Equal(If(refusal Is Nothing, {}, {refusal}), shown.ToArray())
@@ -183,7 +167,7 @@ Public Class KioskTests
         StartKiosk("insert into patient (patient_id, first_name, last_name, phone_1, pin) values (2, 'Bob', 'Lee', '(212) 555-1234', '1234'); " & _
                    "insert into cases (patient_id, case_id, status) values (2, 4, 'Active')")
         ' A tap on the second name (rows are 70 high) or on none, then Continue.
-        Dim choose = Sub(tap As Boolean) OnDialog(Of chirowrite.KioskSelectPatient)(
+        Dim choose = Function(tap As Boolean) WhenShown(Of chirowrite.KioskSelectPatient)(
             Sub(dlg)
                 Dim grid = Ctl(dlg, "fgNames")
                 If tap Then
@@ -192,14 +176,16 @@ Public Class KioskTests
                 End If
                 Click(dlg, "pbSave")
             End Sub)
-        choose(True)
-        Assert.Empty(CheckIn("2125551234", "1234"))
+        Using choose(True)
+            Assert.Empty(CheckIn("2125551234", "1234"))
+        End Using
         Assert.Equal("Bob Lee", Flow().Text)
         Assert.Equal(4, Scalar("select case_id from k_visits where patient_id = 2"))
         ' The next family chooses nobody and starts over.
         Flow().Close()
-        choose(False)
-        Assert.Equal({"No patients have been selected. Are you sure you wish to continue and start over?", Text(167, False)}, AnsweringYes(Sub() CheckIn("2125551234", "1234")))
+        Using choose(False)
+            Assert.Equal({"No patients have been selected. Are you sure you wish to continue and start over?", Text(167, False)}, AnsweringYes(Sub() CheckIn("2125551234", "1234")))
+        End Using
         Assert.Null(Flow())
     End Sub
 

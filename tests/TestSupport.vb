@@ -132,18 +132,36 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Runs action answering Yes to the message boxes it shows; returns their texts.
+    ''' Runs action answering Yes to the message boxes it shows (their texts are returned) and
+    ''' handing each other dialog it shows to dialog.
     ''' </summary>
-    Public Function AnsweringYes(ByVal action As Action) As List(Of String)
+    Public Function AnsweringYes(ByVal action As Action, Optional ByVal dialog As Action(Of Form) = Nothing) As List(Of String)
         If _messageCloser Is Nothing Then CloseMessageBoxes()
         Dim first As Integer = MessagesShown.Count
+        Dim dialogs As Timer = If(dialog Is Nothing, Nothing, WhenShown(dialog))
         _answerYes = True
         Try
             action()
         Finally
             _answerYes = False
+            If dialogs IsNot Nothing Then dialogs.Dispose()
         End Try
         Return MessagesShown.Skip(first).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Runs act once on each modal dialog of type T (message boxes aside) as soon as it shows,
+    ''' until the returned timer is disposed.
+    ''' </summary>
+    Public Function WhenShown(Of T As Form)(ByVal act As Action(Of T)) As Timer
+        Dim handled As New HashSet(Of Form), timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each dlg As T In Application.OpenForms.OfType(Of T)().Where(Function(f) f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso handled.Add(f)).ToList()
+                                       dlg.BeginInvoke(act, dlg)
+                                   Next
+                               End Sub
+        timer.Start()
+        Return timer
     End Function
 
     Private Sub _messageCloser_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _messageCloser.Tick
