@@ -18,6 +18,22 @@ Namespace Global.Melralin.Solutions.swWindowControls
     Public Class swLabel
         Inherits Label
         Public Property ZControlId As Long
+
+        ' Mono's Label leaves out every line of text that does not fit whole; text taller than the
+        ' label is drawn here, cut at the label's edge as Windows draws it. ContentAlignment is
+        ' 2 ^ (4 * row + column), StringAlignment Near, Center, Far is 0, 1, 2.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Dim n As Integer = CInt(Math.Log(TextAlign, 2))
+            Using format As New StringFormat With {.Alignment = n Mod 4, .LineAlignment = n \ 4}
+                If e.Graphics.MeasureString(Text, Font, ClientSize.Width, format).Height <= ClientSize.Height Then
+                    MyBase.OnPaint(e)
+                Else
+                    Using brush As New SolidBrush(ForeColor)
+                        e.Graphics.DrawString(Text, Font, brush, ClientRectangle, format)
+                    End Using
+                End If
+            End Using
+        End Sub
     End Class
 
     Public Class swButton
