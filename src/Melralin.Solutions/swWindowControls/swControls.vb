@@ -52,6 +52,12 @@ Namespace Global.Melralin.Solutions.swWindowControls
 
     Public Class swTabControl
         Inherits TabControl
+
+        ' Owner-drawn (DrawMode OwnerDrawFixed), the control draws each page's title itself.
+        Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+            TextRenderer.DrawText(e.Graphics, TabPages(e.Index).Text, e.Font, e.Bounds, e.ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            MyBase.OnDrawItem(e)
+        End Sub
     End Class
 
     Public Class swPanel
