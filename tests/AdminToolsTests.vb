@@ -121,13 +121,15 @@ Public Class AdminToolsTests
         End Using
     End Sub
 
-    ' J18: Update writes every key, creating the ones the file lacks, and sets the globals.
+    ' J18: it opens within the main window's client area, at the size it shows with; Update writes
+    ' every key, creating the ones the file lacks, and sets the globals.
     <Fact>
     Public Sub ConfigurationUpdateWritesAndCreatesKeys()
         File.WriteAllText(Path.Combine(temp, "chirowrite.exe.config"), "<configuration><appSettings><add key=""dbserver"" value=""x"" />" &
             "<add key=""localinstall"" value=""Y"" /><add key=""updatelocation"" value="""" /></appSettings></configuration>")
         Environment.CurrentDirectory = temp
         Dim editor = Open(Of ConfigEditor)(1, "Configuration")
+        Assert.True(New Rectangle(Point.Empty, gMdiClientWindowHandle.ClientSize).Contains(editor.Bounds), editor.Bounds.ToString())
         editor.cbLocalInstall.Checked = False
         editor.txtUpdateLocation.Text = "u.xml"
         editor.cbKeepAlive.Checked = True

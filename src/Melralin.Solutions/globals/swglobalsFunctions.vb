@@ -190,7 +190,8 @@ Namespace Global.Melralin.Solutions.globals
 
         ''' <summary>
         ''' Makes the form a child of the main window (when it is an MDI container) and centres it
-        ''' in the client area; without the main window the form is centred on the screen.
+        ''' in the client area when it loads, by the size it takes then; without the main window the
+        ''' form is centred on the screen.
         ''' </summary>
         Public Sub CenterMdiWindow(ByVal frm As Form)
             If frm.MdiParent Is Nothing AndAlso gMdiWindowHandle IsNot Nothing AndAlso gMdiWindowHandle.IsMdiContainer Then
@@ -200,8 +201,8 @@ Namespace Global.Melralin.Solutions.globals
                 frm.StartPosition = FormStartPosition.CenterScreen
             Else
                 frm.StartPosition = FormStartPosition.Manual
-                frm.Location = New Point(Math.Max(0, (gMdiClientWindowHandle.ClientSize.Width - frm.Width) \ 2), _
-                                         Math.Max(0, (gMdiClientWindowHandle.ClientSize.Height - frm.Height) \ 2))
+                AddHandler frm.Load, Sub() frm.Location = New Point(Math.Max(0, (gMdiClientWindowHandle.ClientSize.Width - frm.Width) \ 2), _
+                                                                    Math.Max(0, (gMdiClientWindowHandle.ClientSize.Height - frm.Height) \ 2))
             End If
         End Sub
 
