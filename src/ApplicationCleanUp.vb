@@ -21,14 +21,14 @@ Public Class ApplicationCleanUp
         smStatusMessage.Refresh()
 
         'delete cda files
-        If Not CleanUpCDAFiles() Then Return False
+        shutdown = CleanUpCDAFiles()
 
         'encrypt any straggler rtf file
-        If Not CleanUpReportFiles() Then Return False
+        If shutdown Then shutdown = CleanUpReportFiles()
         swglobals.HourGlass(False)
         smStatusMessage.Close()
 
-        Return True 'all done
+        Return shutdown 'all done
 
     End Function
 

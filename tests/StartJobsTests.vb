@@ -200,7 +200,7 @@ Public Class StartJobsTests
         Using held As New FileStream(appDir & "output/note.rtf", FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Assert.False(New chirowrite.ApplicationCleanUp().shutdown())
         End Using
-        Application.OpenForms.OfType(Of StatusMessage)().Single().Close()
+        Assert.Empty(Application.OpenForms.OfType(Of StatusMessage)())
         Assert.Equal({"Please close any remaining windows that are open before shutting down Chirowrite."}, MessagesShown)
         Assert.True(File.Exists(appDir & "output/note.rtf"))
     End Sub
