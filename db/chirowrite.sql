@@ -368,7 +368,7 @@ insert into sms_providers values (1, 'AT&T'), (2, 'T-Mobile'), (3, 'Verizon');
 insert into combo_boxes values
   (2, 'select state, state from states order by state'),
   (4, 'select description, case_type_id from case_types order by case_type_id'),
-  (5, 'select first_name || '' '' || last_name, provider_id from providers order by last_name, first_name'),
+  (5, 'select '''' name, 0 provider_id, '''' last_name, '''' first_name union all select first_name || '' '' || last_name, provider_id, last_name, first_name from providers order by last_name, first_name'),
   (11, 'select description, color_scheme_id from color_schemes order by color_scheme_id'),
   (46, 'select name, sms_provider_id from sms_providers order by name');
 insert into static_combo_values values (-36, '', '', 1), (-36, 'PMP', 'PMP', 2);

@@ -107,6 +107,12 @@ Public Class FrontDeskTests
         patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
         Assert.Equal("Lee Baker", patients.cmbProvider.Text)
         Assert.Equal({"Mary J."}, Column(patients.fgCurrentPatients, 1))
+        patients.cmbProvider.SelectedIndex = 0
+        Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
+        patients.Close()
+        patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        Assert.Equal("", patients.cmbProvider.Text)
+        Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
     End Sub
 
     <Fact>
