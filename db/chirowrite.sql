@@ -141,9 +141,6 @@ create table combo_boxes (
 create table static_combo_values (
   combo_box_id int, display text COLLATE NOCASE, value text COLLATE NOCASE, sequence_no int
 );
-create table states (
-  state text COLLATE NOCASE
-);
 create table case_types (
   case_type_id int, description text COLLATE NOCASE
 );
@@ -151,9 +148,6 @@ create table case_types (
 create table color_schemes (
   color_scheme_id int, description text COLLATE NOCASE, start_color text COLLATE NOCASE,
   end_color text COLLATE NOCASE
-);
-create table sms_providers (
-  sms_provider_id int, name text COLLATE NOCASE
 );
 
 -- Workflow navigation
@@ -362,18 +356,14 @@ insert into announcements values
   (2, 'Kiosk check-in is available', 'about:blank', null, '2024-02-01 09:00:00');
 insert into licence values ('', '', '', '', '', '', '', '', '', '', 'Demo', '');
 
-insert into states values ('AL'), ('CA'), ('FL'), ('NY'), ('TX');
 insert into case_types values (1, 'Personal Injury'), (2, 'Workers Compensation'), (3, 'Medicare'),
   (4, 'Insurance'), (5, 'Cash');
 insert into color_schemes values (1, 'Standard', 'White', 'LightSteelBlue'),
   (2, 'Blue', 'AliceBlue', 'CornflowerBlue'), (3, 'Green', 'Honeydew', 'DarkSeaGreen');
-insert into sms_providers values (1, 'AT&T'), (2, 'T-Mobile'), (3, 'Verizon');
 insert into combo_boxes values
-  (2, 'select state, state from states order by state'),
   (4, 'select description, case_type_id from case_types order by case_type_id'),
   (5, 'select '''' name, 0 provider_id, '''' last_name, '''' first_name union all select first_name || '' '' || last_name, provider_id, last_name, first_name from providers order by last_name, first_name'),
-  (11, 'select description, color_scheme_id from color_schemes order by color_scheme_id'),
-  (46, 'select name, sms_provider_id from sms_providers order by name');
+  (11, 'select description, color_scheme_id from color_schemes order by color_scheme_id');
 insert into static_combo_values values (-36, '', '', 1), (-36, 'PMP', 'PMP', 2);
 
 -- The kiosk's outcome categories (KioskWelcome.GetKioskParameters matches their names)

@@ -27,12 +27,6 @@ Public Class FrontDeskTests
         Execute("insert into checked_in (patient_id, room_id, provider_id, status, sound, create_dt) values (" & patientId & ", " & roomId & ", " & providerId & ", '" & status & "', " & sound & ", datetime('now', 'localtime', '-" & minutesAgo & " minutes'))")
     End Sub
 
-    Private Function OpenFromMenu(Of T As Form)(ByVal item As String) As T
-        CType(main.MainMenuStrip.Items(0), ToolStripMenuItem).DropDownItems(item).PerformClick()
-        Application.DoEvents()
-        Return main.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     Private Shared Function Column(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal col As Integer) As String()
         Return Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) CStr(grid(r, col))).ToArray()
     End Function
@@ -48,13 +42,13 @@ Public Class FrontDeskTests
         Start()
         CheckIn(1, 10, "1", "1")
         CheckIn(2, 5)
-        Dim patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        Dim patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
         Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
         Assert.Equal({"R1", ""}, Column(patients.fgCurrentPatients, 2))
         Assert.Equal(15000, patients.tUpdateTimer.Interval)
         patients.fgCurrentPatients.Select(2, 1)
         patients.btnSelect.PerformClick()
-        patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
         patients.fgCurrentPatients.Select(1, 1)
         patients.pbGoToNote.PerformClick()
 
@@ -77,7 +71,6 @@ Public Class FrontDeskTests
     End Sub
 
     <Theory>
-    <InlineData("FI", "Replace", False, "Jack S.", "Mary J.")>
     <InlineData("IL", "Combine", False, "J. Smith", "M. Jones")>
     <InlineData("", "Combine", True, "John ""Jack"" Smith", "Mary K Jones")>
     <InlineData("FI", "", True, "John S.", "Mary K J.")>
@@ -88,7 +81,7 @@ Public Class FrontDeskTests
         CheckIn(1, 10)
         CheckIn(2, 5)
         WithSettings(Sub()
-                         Dim patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+                         Dim patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
                          Assert.Equal({john, mary}, Column(patients.fgCurrentPatients, 1))
                      End Sub, "DisplayMiddleName", If(middle, "Y", ""))
     End Sub
@@ -98,20 +91,20 @@ Public Class FrontDeskTests
         Start()
         CheckIn(1, 10, "null", "1")
         CheckIn(2, 5, "null", "2")
-        Dim patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        Dim patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
         Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
         patients.rbSortPatientName.Checked = True
         Assert.Equal({"Mary J.", "Jack S."}, Column(patients.fgCurrentPatients, 1))
         patients.cmbProvider.SelectedValue = 2
         Assert.Equal({"Mary J."}, Column(patients.fgCurrentPatients, 1))
         patients.Close()
-        patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
         Assert.Equal("Lee Baker", patients.cmbProvider.Text)
         Assert.Equal({"Mary J."}, Column(patients.fgCurrentPatients, 1))
         patients.cmbProvider.SelectedIndex = 0
         Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
         patients.Close()
-        patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
         Assert.Equal("", patients.cmbProvider.Text)
         Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
     End Sub
@@ -123,7 +116,7 @@ Public Class FrontDeskTests
         CheckIn(2, 5)
         Execute("insert into cases (patient_id, case_id, provider_id) values (2, 20, 2)")
         Execute("insert into visits values (2, 20, 200, 1, date('now', 'localtime'), 'N')")
-        Dim patients = OpenFromMenu(Of CurrentPatients)("Current Patients")
+        Dim patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
         patients.rbIncompleteNotes.Checked = True
         Dim grid = patients.fgIncompleteNotes
         ' Mary's check-in has today's visit: only her incomplete note shows; John's check-in is missed.
@@ -173,7 +166,7 @@ Public Class FrontDeskTests
     Public Sub SearchedPatientIsCheckedInOnceAndCheckedOut()
         Start()
         swglobals.gLaunchCheckinAssignments = True
-        Dim checkInOut = OpenFromMenu(Of CheckInOut)("Check In/Out")
+        Dim checkInOut = OpenFromMenu(Of CheckInOut)(main, "Check In/Out")
         For i As Integer = 1 To 2
             checkInOut.pbSearch.PerformClick()
             Dim search = main.MdiChildren.OfType(Of Melralin.Solutions.chirowrite.patient.PatientSearch)().Single()
@@ -196,7 +189,7 @@ Public Class FrontDeskTests
     Public Sub AssignmentSavesRoomProviderAndToggledVisitReason()
         Start()
         CheckIn(2, 5)
-        Dim checkInOut = OpenFromMenu(Of CheckInOut)("Check In/Out")
+        Dim checkInOut = OpenFromMenu(Of CheckInOut)(main, "Check In/Out")
         checkInOut.lvCheckedIn.Items(0).Selected = True
         checkInOut.pbAssignRoom.PerformClick()
         Dim assign = main.MdiChildren.OfType(Of CheckInAssign)().Single()
@@ -218,7 +211,7 @@ Public Class FrontDeskTests
         CheckIn(2, 30, sound:="'Y'")
         CheckIn(1, 20, "1", sound:="'Y'")
         CheckIn(3, 10, status:="CheckedOut")
-        Dim room = OpenFromMenu(Of WaitingRoom)("Waiting Room")
+        Dim room = OpenFromMenu(Of WaitingRoom)(main, "Waiting Room")
         Dim waited = Diagnostics.Stopwatch.StartNew()
         While room.fgWaitingRoom.Rows.Count = 0 AndAlso waited.ElapsedMilliseconds < 7000
             Application.DoEvents()

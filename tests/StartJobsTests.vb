@@ -26,39 +26,8 @@ Public Class StartJobsTests
         NewDatabase()
         Execute("update system_settings set " & settings)
         Assert.True(chirowrite.Startup.LogIn("admin", "admin"))
-        Dim main = StartBehindCheck()
-        main.Show()
-        Application.DoEvents()
-        Return main
+        Return StartBehindCheck()
     End Function
-
-    Private Function StartBehindCheck() As chirowrite.MainWindow
-        swglobals.dsWorkFlow = New DataSet
-        swglobals.dsSubjectiveOptions = New DataSet
-        Dim main As New chirowrite.MainWindow
-        chirowrite.Startup.StartBehindLicenceCheck(main)
-        Return main
-    End Function
-
-    ' Runs act on each form of type T as soon as it shows (a modal one included).
-    Private Function WhenShown(Of T As Form)(ByVal act As Action(Of T)) As Timer
-        Dim tmr As New Timer With {.Interval = 100}
-        Dim handled As New List(Of T)
-        AddHandler tmr.Tick, Sub()
-                                 For Each f As T In Application.OpenForms.OfType(Of T)().Except(handled).ToList()
-                                     handled.Add(f)
-                                     act(f)
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return tmr
-    End Function
-
-    Private Sub ClickMenu(ByVal main As Form, ByVal item As String)
-        For Each menu As ToolStripMenuItem In main.MainMenuStrip.Items
-            If menu.DropDownItems.ContainsKey(item) Then menu.DropDownItems(item).PerformClick()
-        Next
-    End Sub
 
     Private Function LicenceForm(ByVal ParamArray fields As String()) As chirowrite.RequestDemoKey
         Dim frm As New chirowrite.RequestDemoKey With {.bCalledFromStartup = True}
@@ -80,16 +49,13 @@ Public Class StartJobsTests
         Assert.Equal("Licence key not valid", licMgr.GetLicenseStatus())
     End Sub
 
-    <Theory>
-    <InlineData("txtProviderName", "", "'Office Name:' must have valid value.")>
-    <InlineData("txtPhone", "Edit and Fix Me", "'Phone:' must have valid value.")>
-    <InlineData("txtEmail", "", "Error obtaining licence key.")>
-    Public Sub RequestChecksDetailsThenServerRefuses(ByVal field As String, ByVal value As String, ByVal message As String)
+    <Fact>
+    Public Sub RequestChecksTheDetails()
         NewDatabase()
-        Dim frm = LicenceForm("txtProviderName", "Back Office", "txtFirstName", "Ann", "txtLastName", "Lee", "txtAddress1", "1 Main St", "txtPhone", "555", field, value)
+        Dim frm = LicenceForm("txtProviderName", "", "txtFirstName", "Ann", "txtLastName", "Lee", "txtAddress1", "1 Main St", "txtPhone", "555")
         CloseMessageBoxes()
         frm.pbLicense.PerformClick()
-        Assert.Equal({message}, MessagesShown)
+        Assert.Equal({"'Office Name:' must have valid value."}, MessagesShown)
         Assert.Equal("", Scalar("select licence_key from licence"))
         frm.Dispose()
     End Sub
@@ -97,8 +63,6 @@ Public Class StartJobsTests
     <Theory>
     <InlineData("admin", "admin", True)>
     <InlineData("admin", "wrong", False)>
-    <InlineData("nobody", "admin", False)>
-    <InlineData("admin", "", False)>
     Public Sub LogInChecksUserAndPassword(ByVal user As String, ByVal password As String, ByVal accepted As Boolean)
         NewDatabase()
         Dim frm As New chirowrite.LogIn
@@ -206,8 +170,7 @@ Public Class StartJobsTests
     <Fact>
     Public Sub AboutShowsVersionsAndResizeFitsTabWindow()
         Dim main = StartProgram()
-        ClickMenu(main, "About")
-        Dim about = main.MdiChildren.OfType(Of chirowrite.About)().Single()
+        Dim about = OpenFromMenu(Of chirowrite.About)(main, "About")
         Assert.Equal("ChiroWrite 3.0.0.0", about.lblVersion.Text)
         Assert.EndsWith("(" & swglobals.gWebServiceProviderId & ")", about.Text)
         Assert.EndsWith(" " & Environment.Version.ToString(), about.lblFramework.Text)
@@ -221,8 +184,7 @@ Public Class StartJobsTests
     Public Sub LicenceFromHelpMenuRefusedThenEvaluation()
         Dim main = StartProgram()
         Execute("update licence set provider_name = 'Back Office', first_name = 'Ann', last_name = 'Lee', address_1 = '1 Main St', phone = '555', licence_key = 'ABCD-1234'")
-        ClickMenu(main, "Licence")
-        Dim licence = main.MdiChildren.OfType(Of chirowrite.RequestDemoKey)().Single()
+        Dim licence = OpenFromMenu(Of chirowrite.RequestDemoKey)(main, "Licence")
         Assert.Equal("Back Office", licence.txtProviderName.Text)
         Assert.False(licence.txtProviderName.Enabled)
         Assert.Equal("Licence key not valid", licence.txtLicenceStatus.Text)

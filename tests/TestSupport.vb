@@ -70,9 +70,7 @@ Public Module TestSupport
     ''' Clicks the main window's menu item and returns the screen of type T that it opened.
     ''' </summary>
     Public Function OpenFromMenu(Of T As Form)(ByVal main As Form, ByVal item As String) As T
-        For Each menu As ToolStripMenuItem In main.MainMenuStrip.Items
-            If menu.DropDownItems.ContainsKey(item) Then menu.DropDownItems(item).PerformClick()
-        Next
+        main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.DropDownItems.ContainsKey(item)).DropDownItems(item).PerformClick()
         Application.DoEvents()
         Return main.MdiChildren.OfType(Of T)().Last()
     End Function
