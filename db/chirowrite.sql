@@ -229,7 +229,7 @@ create table visit_type (
   visit_type_id int, description text COLLATE NOCASE
 );
 
--- Clinical; the visit-copy tables (BuildVisitCopySql reads their columns)
+-- Clinical
 create table visits (
   patient_id int, case_id int, visit_id int, visit_type_id int, visit_date datetime,
   note_completed text COLLATE NOCASE
@@ -244,29 +244,6 @@ create table phys_exam_daily_treatments (
 create table phys_exam_diagnosis (
   patient_id int, case_id int, visit_id int, diagnostic_id int
 );
-create table phy_exam_neuro (patient_id int, case_id int, visit_id int);
-create table phy_exam_ortho (patient_id int, case_id int, visit_id int);
-create table phy_exam_rom (patient_id int, case_id int, visit_id int);
-create table phy_exam_vital_men_post (patient_id int, case_id int, visit_id int);
-create table phys_exam_charges (patient_id int, case_id int, visit_id int);
-create table phys_exam_ortho_II (patient_id int, case_id int, visit_id int);
-create table phys_exam_pictures (patient_id int, case_id int, visit_id int);
-create table phys_exam_treatments (patient_id int, case_id int, visit_id int);
-create table soap (patient_id int, case_id int, visit_id int);
-create table soap2 (patient_id int, case_id int, visit_id int);
-create table phys_exam_foot (patient_id int, case_id int, visit_id int);
-create table daily_living (patient_id int, case_id int, visit_id int);
-create table phys_exam_systems_review (patient_id int, case_id int, visit_id int);
-create table phys_exam_subluxation (patient_id int, case_id int, visit_id int);
-create table phys_exam_additional_notes (patient_id int, case_id int, visit_id int);
-create table phys_exam_xray (patient_id int, case_id int, visit_id int);
-create table phys_exam_custom (patient_id int, case_id int, visit_id int);
-create table visits2 (patient_id int, case_id int, visit_id int);
-create table visits_large_text (patient_id int, case_id int, visit_id int);
-create table visits_scenario (patient_id int, case_id int, visit_id int);
-create table phys_exam_daily_treatments_log (patient_id int, case_id int, visit_id int);
-create table visit_screens (patient_id int, case_id int, visit_id int);
-create table phys_exam_red_yellow_flags (patient_id int, case_id int, visit_id int);
 create table treatments (
   treatment_id int, description text COLLATE NOCASE
 );
@@ -280,12 +257,6 @@ create table medication_code (
 create table patient_complaints (
   patient_id int, case_id int, visit_id int, complaint_id int, image_areas_id int,
   location text COLLATE NOCASE, sequence_no int, pain_type text COLLATE NOCASE, body_side text COLLATE NOCASE
-);
-create table daily_living_text (
-  dla_id int
-);
-create table daily_living_text2 (
-  dla_id int
 );
 
 -- Kiosk
@@ -362,7 +333,7 @@ insert into color_schemes values (1, 'Standard', 'White', 'LightSteelBlue'),
   (2, 'Blue', 'AliceBlue', 'CornflowerBlue'), (3, 'Green', 'Honeydew', 'DarkSeaGreen');
 insert into combo_boxes values
   (4, 'select description, case_type_id from case_types order by case_type_id'),
-  (5, 'select '''' name, 0 provider_id, '''' last_name, '''' first_name union all select first_name || '' '' || last_name, provider_id, last_name, first_name from providers order by last_name, first_name'),
+  (5, 'select '''' name, 0 provider_id, '''' last_name, '''' first_name union all select first_name + '' '' + last_name, provider_id, last_name, first_name from providers order by last_name, first_name'),
   (11, 'select description, color_scheme_id from color_schemes order by color_scheme_id');
 insert into static_combo_values values (-36, '', '', 1), (-36, 'PMP', 'PMP', 2);
 
@@ -389,8 +360,6 @@ insert into t values
   (149, 'Cancel', 'Cancelar'),
   (150, 'Clear Last', 'Borrar último'),
   (151, 'Start Over', 'Empezar de nuevo'),
-  (152, 'Previous', 'Anterior'),
-  (153, 'Next', 'Siguiente'),
   (164, 'Thank you for checking in,', 'Gracias por registrarse,'),
   (165, 'No active case was found. Please see the receptionist.', 'No se encontró un caso activo. Por favor hable con la recepcionista.'),
   (166, 'The PIN you entered is not correct.', 'El PIN que ingresó no es correcto.'),
@@ -405,26 +374,7 @@ insert into t values
   (237, 'Verify Password:', 'Verificar contraseña:'),
   (238, 'Save', 'Guardar'),
   (240, 'Continue', 'Continuar'),
-  (241, 'Name', 'Nombre'),
-  (246, 'First Name:', 'Nombre:'),
-  (247, 'Last Name:', 'Apellido:'),
-  (248, 'Mid Initial:', 'Inicial:'),
-  (249, 'Phone:', 'Teléfono:'),
-  (250, 'Mobile:', 'Móvil:'),
-  (251, 'Gender:', 'Sexo:'),
-  (252, 'Date of Birth:', 'Fecha de nacimiento:'),
-  (253, 'Continue', 'Continuar'),
-  (254, 'Cancel', 'Cancelar'),
-  (255, 'Cell Prov:', 'Compañía celular:'),
-  (256, 'Female', 'Femenino'),
-  (257, 'Male', 'Masculino'),
-  (258, 'Address 1:', 'Dirección 1:'),
-  (259, 'Address 2:', 'Dirección 2:'),
-  (260, 'City:', 'Ciudad:'),
-  (261, 'State:', 'Estado:'),
-  (262, 'Zip Code:', 'Código postal:'),
-  (263, 'E-Mail:', 'Correo electrónico:'),
-  (264, 'Please enter contact information.', 'Por favor ingrese su información de contacto.');
+  (241, 'Name', 'Nombre');
 insert into language_translations select control_id, 1, english_str, english_str from t;
 insert into language_translations select control_id, 2, english_str, spanish from t;
 drop table t;

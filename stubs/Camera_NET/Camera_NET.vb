@@ -1,6 +1,7 @@
 ' Stand-in for Camera_NET (a DirectShow webcam library). The devices are the names listed,
 ' comma-separated, in the appSettings key "CameraDevices" (none listed: no devices). A device
-' offers a fixed set of resolutions and shows a blank frame at the chosen one.
+' has no COM moniker here (Mon stays Nothing); each offers the same fixed set of resolutions and
+' shows a blank frame at the chosen one.
 Imports System.Runtime.InteropServices.ComTypes
 
 Namespace Camera_NET
@@ -34,7 +35,7 @@ Namespace Camera_NET
         Public Sub UpdateDeviceList()
             Devices.Clear()
             For Each name As String In If(StubConfig.AppSetting("CameraDevices"), "").Split(","c)
-                If name.Trim() <> "" Then Devices.Add(New DsDevice With {.Name = name.Trim(), .Mon = New DeviceMoniker})
+                If name.Trim() <> "" Then Devices.Add(New DsDevice With {.Name = name.Trim()})
             Next
         End Sub
     End Class
@@ -42,7 +43,6 @@ Namespace Camera_NET
     Public Class Camera
         ' The resolutions of the device; the first is its default.
         Public Shared Function GetResolutionList(ByVal moniker As IMoniker) As ResolutionList
-            If TypeOf moniker IsNot DeviceMoniker Then Return Nothing
             Return New ResolutionList From {New Resolution(640, 480), New Resolution(800, 600), New Resolution(1280, 720)}
         End Function
     End Class
@@ -64,9 +64,7 @@ Namespace Camera_NET
 
         ' Opens the device at the resolution (Nothing: the device's default).
         Public Sub SetCamera(ByVal moniker As IMoniker, ByVal resolution As Resolution)
-            Dim modes As ResolutionList = Camera.GetResolutionList(moniker)
-            If modes Is Nothing Then Throw New ArgumentException("No such video device.")
-            If resolution Is Nothing Then resolution = modes(0)
+            If resolution Is Nothing Then resolution = Camera.GetResolutionList(moniker)(0)
             CloseCamera()
             _Moniker = moniker
             _Resolution = resolution
@@ -96,91 +94,6 @@ Namespace Camera_NET
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             If _frame IsNot Nothing Then e.Graphics.DrawImage(_frame, ClientRectangle, _zoom, GraphicsUnit.Pixel)
-        End Sub
-    End Class
-
-    ' The moniker of a listed device: it only marks the device as one of the list.
-    Friend Class DeviceMoniker
-        Implements IMoniker
-
-        Public Sub GetDisplayName(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByRef ppszDisplayName As String) Implements IMoniker.GetDisplayName
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub BindToObject(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByRef riidResult As Guid, ByRef ppvResult As Object) Implements IMoniker.BindToObject
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub BindToStorage(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByRef riid As Guid, ByRef ppvObj As Object) Implements IMoniker.BindToStorage
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub Reduce(ByVal pbc As IBindCtx, ByVal dwReduceHowFar As Integer, ByRef ppmkToLeft As IMoniker, ByRef ppmkReduced As IMoniker) Implements IMoniker.Reduce
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub ComposeWith(ByVal pmkRight As IMoniker, ByVal fOnlyIfNotGeneric As Boolean, ByRef ppmkComposite As IMoniker) Implements IMoniker.ComposeWith
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub [Enum](ByVal fForward As Boolean, ByRef ppenumMoniker As IEnumMoniker) Implements IMoniker.Enum
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Function IsEqual(ByVal pmkOtherMoniker As IMoniker) As Integer Implements IMoniker.IsEqual
-            Throw New NotImplementedException()
-        End Function
-
-        Public Sub Hash(ByRef pdwHash As Integer) Implements IMoniker.Hash
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Function IsRunning(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByVal pmkNewlyRunning As IMoniker) As Integer Implements IMoniker.IsRunning
-            Throw New NotImplementedException()
-        End Function
-
-        Public Sub GetTimeOfLastChange(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByRef pFileTime As FILETIME) Implements IMoniker.GetTimeOfLastChange
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub Inverse(ByRef ppmk As IMoniker) Implements IMoniker.Inverse
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub CommonPrefixWith(ByVal pmkOther As IMoniker, ByRef ppmkPrefix As IMoniker) Implements IMoniker.CommonPrefixWith
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub RelativePathTo(ByVal pmkOther As IMoniker, ByRef ppmkRelPath As IMoniker) Implements IMoniker.RelativePathTo
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub ParseDisplayName(ByVal pbc As IBindCtx, ByVal pmkToLeft As IMoniker, ByVal pszDisplayName As String, ByRef pchEaten As Integer, ByRef ppmkOut As IMoniker) Implements IMoniker.ParseDisplayName
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Function IsSystemMoniker(ByRef pdwMksys As Integer) As Integer Implements IMoniker.IsSystemMoniker
-            Throw New NotImplementedException()
-        End Function
-
-        Public Sub GetClassID(ByRef pClassID As Guid) Implements IMoniker.GetClassID
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Function IsDirty() As Integer Implements IMoniker.IsDirty
-            Throw New NotImplementedException()
-        End Function
-
-        Public Sub Load(ByVal pStm As IStream) Implements IMoniker.Load
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub Save(ByVal pStm As IStream, ByVal fClearDirty As Boolean) Implements IMoniker.Save
-            Throw New NotImplementedException()
-        End Sub
-
-        Public Sub GetSizeMax(ByRef pcbSize As Long) Implements IMoniker.GetSizeMax
-            Throw New NotImplementedException()
         End Sub
     End Class
 

@@ -1,7 +1,7 @@
 ' Stands in for SQL Server's T-SQL: rewrites the constructs the program sends into SQLite's dialect.
 ' Only these: batches without separators, IF [NOT] EXISTS / BEGIN ... END (run by SqlCommand), *= outer
 ' joins, getdate(), getdate() - N, convert(datetime, convert(varchar, x, 101)), set rowcount, TOP (N),
-' db..table and db.dbo.table, sysobjects, dbo.offsetdate(n), and 'yyyy-M-d' date literals.
+' db..table and db.dbo.table, sysobjects, + joining a literal, dbo.offsetdate(n), and 'yyyy-M-d' date literals.
 Imports System.Text.RegularExpressions
 
 Namespace Global.System.Data.SqlClient
@@ -75,6 +75,8 @@ Namespace Global.System.Data.SqlClient
             s = Regex.Replace(s, "\bconvert\s*\(\s*datetime\s*,\s*convert\s*\(\s*varchar\s*,\s*([\w.]+)\s*,\s*101\s*\)\s*\)", "date($1)", I)
             s = Regex.Replace(s, "\b(\w+)\.(dbo)?\.(\w+)", "$1.$3", I)
             s = Regex.Replace(s, "\bdbo\.", "", I)
+            ' + beside a quoted literal joins strings.
+            s = Regex.Replace(s, "\+(?=\s*" & Mark & ")|(?<=" & Mark & "\s*)\+", "||")
             s = Regex.Replace(s, "\bsysobjects\b", "(select name, case type when 'table' then 'U' else type end as xtype from sqlite_master)", I)
             If s.Contains("*=") Then s = String.Concat(Regex.Split(s, "(\bunion\s+all\b|\bunion\b)", I).Select(AddressOf OuterJoins))
             Dim top As Match = Regex.Match(s, "^\s*select\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?", I)
