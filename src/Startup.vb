@@ -42,7 +42,7 @@ Public Module Startup
     ''' Reads chirowrite.exe.config into the globals.
     ''' </summary>
     Public Sub LoadConfiguration()
-        Dim settings = ConfigurationManager.AppSettings
+        Dim settings As Specialized.NameValueCollection = ConfigurationManager.AppSettings
         swglobals.gsDBServer = settings("dbserver")
         swglobals.gLocalInstall = settings("localinstall") = "Y"
         swglobals.gUpdateLocation = settings("updatelocation")

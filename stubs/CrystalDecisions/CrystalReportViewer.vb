@@ -146,7 +146,7 @@ Namespace CrystalDecisions.Windows.Forms
                 y += 2 * h
             End If
             Do While _printRow < _grid.Rows.Count AndAlso y + h <= e.MarginBounds.Bottom
-                Dim cells = _grid.Rows(_printRow).Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value))
+                Dim cells As IEnumerable(Of String) = _grid.Rows(_printRow).Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.Value))
                 e.Graphics.DrawString(String.Join(vbTab, cells), Font, Brushes.Black, e.MarginBounds.Left, y)
                 y += h
                 _printRow += 1

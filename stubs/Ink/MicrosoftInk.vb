@@ -15,7 +15,7 @@ Namespace Microsoft.Ink
         End Property
 
         Public Function GetBoundingBox() As Rectangle
-            Dim all = Items.SelectMany(Function(s) s)
+            Dim all As IEnumerable(Of Point) = Items.SelectMany(Function(s) s)
             If Not all.Any() Then Return Rectangle.Empty
             Dim left As Integer = all.Min(Function(p) p.X), top As Integer = all.Min(Function(p) p.Y)
             Return New Rectangle(left, top, all.Max(Function(p) p.X) - left, all.Max(Function(p) p.Y) - top)
