@@ -35,10 +35,18 @@ Public Class AdminToolsTests
         Return editor
     End Function
 
-    Private Function Shown(Of T As Form)(ByVal frm As T) As T
-        frm.MdiParent = main
-        frm.Show()
-        Return frm
+    ' About's Admin, as an administrator (the override dialog's Open), then act on AdminDebug;
+    ' the texts of the message boxes shown.
+    Private Function InAdminDebug(ByVal act As Action(Of AdminDebug)) As List(Of String)
+        Return AnsweringYes(Sub() OpenFromMenu(Of About)(main, "About").pbAdmin.PerformClick(), Sub(dlg)
+            Dim debug = TryCast(dlg, AdminDebug)
+            If debug Is Nothing Then
+                dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                Return
+            End If
+            act(debug)
+            debug.Close()
+        End Sub)
     End Function
 
     ' Types into a dialog's text boxes in order and clicks the named button.
@@ -188,17 +196,11 @@ Public Class AdminToolsTests
     Public Sub AdminDebugDetachesAndAttachesTheDatabase()
         Dim registered = Function() CInt(Scalar("select count(*) from master.dbo.sysdatabases where name = 'chirowrite'"))
         Dim whileDetached As Integer = -1
-        Dim texts = AnsweringYes(Sub() OpenFromMenu(Of About)(main, "About").pbAdmin.PerformClick(), Sub(dlg)
-            Dim debug = TryCast(dlg, AdminDebug)
-            If debug Is Nothing Then
-                dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                Return
-            End If
+        Dim texts = InAdminDebug(Sub(debug)
             debug.pbDetchDb.PerformClick()
             whileDetached = registered()
             debug.OpenFileDialog1.FileName = Path.Combine(gsDBServer, "chirowrite.db")
             debug.pbAttachDb.PerformClick()
-            debug.Close()
         End Sub)
         Assert.Equal({"Database detached", "Database Attached"}, texts)
         Assert.Equal({0, 1}, {whileDetached, registered()})
@@ -213,12 +215,13 @@ Public Class AdminToolsTests
     <InlineData("<S>a</S><S>b</S>", "", "100 <S>a</S>|101 <S>b</S>")>
     Public Sub SplitTaggedLabels(ByVal label As String, ByVal reportId As String, ByVal expected As String)
         Execute("insert into report_custom_label (label_id, lang_id, custom_txt_id, label_desc) values (5, 1, 2, '" & label & "')")
-        Dim debug = Shown(New AdminDebug)
-        debug.txtStartId.Text = "100"
-        debug.txtLabelId.Text = "5"
-        debug.txtCustomTextId.Text = "2"
-        debug.txtRptId.Text = reportId
-        debug.pbSplit.PerformClick()
+        InAdminDebug(Sub(debug)
+            debug.txtStartId.Text = "100"
+            debug.txtLabelId.Text = "5"
+            debug.txtCustomTextId.Text = "2"
+            debug.txtRptId.Text = reportId
+            debug.pbSplit.PerformClick()
+        End Sub)
         Assert.Equal(expected, Scalar("select group_concat(l.label_id || ' ' || label_desc || coalesce(' ' || rpt_id || '.' || sect_id || '.' || seq_no, ''), '|') " &
                                       "from report_custom_label l left join report_sub_section s on s.label_id = l.label_id where l.label_id > 5"))
     End Sub
@@ -227,10 +230,11 @@ Public Class AdminToolsTests
     <Fact>
     Public Sub ReportScriptsGoToTheClipboard()
         Execute("insert into report_bind values ('b1', 'patient', 'first_name', 'First''s name', '2024-02-01 10:30:00'), ('old', 'x', 'y', 'z', '2023-01-01')")
-        Dim debug = Shown(New AdminDebug)
-        debug.txtGenReportDt.Text = "2024-01-01"
-        debug.cbBinds.Checked = True
-        debug.pbGenReportScripts.PerformClick()
+        InAdminDebug(Sub(debug)
+            debug.txtGenReportDt.Text = "2024-01-01"
+            debug.cbBinds.Checked = True
+            debug.pbGenReportScripts.PerformClick()
+        End Sub)
         Assert.Equal("~if exists (select * from report_bind where bind = 'b1')~begin ~^delete from report_bind where bind = 'b1'~end~insert into report_bind (bind, bind_table, bind_column, " &
                      "bind_description, update_dt) ~values (~'b1',~'patient',~'first_name',~'First''s name',~'2024-02-01')~~PPT_GO_NOW!_PPT_GO_NOW!~",
                      Clipboard.GetText().Replace(vbCrLf, "~").Replace(vbTab, "^"))

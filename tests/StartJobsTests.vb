@@ -102,16 +102,18 @@ Public Class StartJobsTests
 
     <Fact>
     Public Sub FailedPostNotRecordedWhenDebugging()
-        NewDatabase()
         swglobals.gSystemDebugLevel = 1
-        Dim tos As New chirowrite.TermsOfServiceViewer
-        tos.Show()
         CloseMessageBoxes()
-        tos.btnSelect.PerformClick()
+        Dim tmr = WhenShown(Of chirowrite.TermsOfServiceViewer)(Sub(f)
+                                                                   f.btnSelect.PerformClick()
+                                                                   f.Close()
+                                                               End Sub)
+        Dim main = Start("tos_updated = null")
+        tmr.Dispose()
         swglobals.gSystemDebugLevel = 0
         Assert.StartsWith("WebRequest Result: Error on web service request", MessagesShown.Single())
         Assert.IsType(Of DBNull)(Scalar("select tos_updated from system_settings"))
-        tos.Dispose()
+        main.Dispose()
     End Sub
 
     <Fact>
