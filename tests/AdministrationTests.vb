@@ -24,11 +24,6 @@ Public Class AdministrationTests
         main.Dispose()
     End Sub
 
-    Private Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Return main.MdiChildren.OfType(Of T)().Last()
-    End Function
-
     Private Shared Function Column(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal name As String) As String()
         Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, name))).ToArray()
     End Function
@@ -39,7 +34,7 @@ Public Class AdministrationTests
         Execute("insert into custom_dictionary values (7, 'cervical')")
         Dim list = OpenFromMenu(Of CustomDictionary)(main, "Custom Dictionary")
         list.btnNew.PerformClick()
-        Dim edit = Opened(Of CustomDictionaryEdit)()
+        Dim edit = Opened(Of CustomDictionaryEdit)(main)
         edit.txtWord.Text = "lumbosacral"
         edit.swButtonSave.PerformClick()
         Assert.Equal("lumbosacral", Scalar("select word from custom_dictionary where custom_id = 8"))
@@ -47,7 +42,7 @@ Public Class AdministrationTests
 
         list.fgWords.Row = 2
         list.btnEdit.PerformClick()
-        edit = Opened(Of CustomDictionaryEdit)()
+        edit = Opened(Of CustomDictionaryEdit)(main)
         Assert.Equal("lumbosacral", edit.txtWord.Text)
         edit.txtWord.Text = "thoracic"
         edit.swButtonSave.PerformClick()
@@ -63,7 +58,7 @@ Public Class AdministrationTests
     <Fact>
     Public Sub EmptyCustomWordIsRefused()
         OpenFromMenu(Of CustomDictionary)(main, "Custom Dictionary").btnNew.PerformClick()
-        Dim edit = Opened(Of CustomDictionaryEdit)()
+        Dim edit = Opened(Of CustomDictionaryEdit)(main)
         edit.swButtonSave.PerformClick()
         Assert.Equal({"You must add a custom word before saving."}, MessagesShown)
         Assert.Equal(0, CInt(Scalar("select count(*) from custom_dictionary")))
@@ -82,7 +77,7 @@ Public Class AdministrationTests
     Public Sub MedicationCodesAreAddedEditedAndRemoved()
         Dim list = OpenFromMenu(Of MedicationCodes)(main, "Medication Codes")
         list.btnNew.PerformClick()
-        Dim edit = Opened(Of MedicationCodesEdit)()
+        Dim edit = Opened(Of MedicationCodesEdit)(main)
         edit.txtDescription.Text = "Ibuprofen 800 mg"
         edit.txtCode.Text = "IBU800"
         edit.swButtonSave.PerformClick()
@@ -91,7 +86,7 @@ Public Class AdministrationTests
 
         list.fgMedicationCodes.Row = 1
         list.btnEdit.PerformClick()
-        edit = Opened(Of MedicationCodesEdit)()
+        edit = Opened(Of MedicationCodesEdit)(main)
         edit.txtCode.Text = "IBU-800"
         edit.swButtonSave.PerformClick()
         Assert.Equal({"IBU-800"}, Column(list.fgMedicationCodes, "code"))
@@ -109,7 +104,7 @@ Public Class AdministrationTests
         Execute("update announcements set dont_show = null")
         main.Dispose()
         main = StartBehindCheck()
-        Dim viewer = Opened(Of AnnouncementsViewer)()
+        Dim viewer = Opened(Of AnnouncementsViewer)(main)
         Assert.Equal("1 of 2", viewer.lblPageCount.Text)
         Assert.False(viewer.btnPrev.Enabled)
         viewer.cbDontShow.Checked = True
@@ -127,7 +122,7 @@ Public Class AdministrationTests
         Assert.Equal({"Y", ""}, Column(list.fgAnnouncements, "dont_show"))
         list.fgAnnouncements.Row = 2
         list.pbView.PerformClick()
-        viewer = Opened(Of AnnouncementsViewer)()
+        viewer = Opened(Of AnnouncementsViewer)(main)
         Assert.Equal("1 of 1", viewer.lblPageCount.Text)
         viewer.cbDontShow.Checked = True
         viewer.Close()

@@ -71,6 +71,11 @@ Public Module TestSupport
     ''' </summary>
     Public Function OpenFromMenu(Of T As Form)(ByVal main As Form, ByVal item As String) As T
         main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(m) m.DropDownItems.ContainsKey(item)).DropDownItems(item).PerformClick()
+        Return Opened(Of T)(main)
+    End Function
+
+    ' The last screen of type T that opened in the main window.
+    Public Function Opened(Of T As Form)(ByVal main As Form) As T
         Application.DoEvents()
         Return main.MdiChildren.OfType(Of T)().Last()
     End Function
