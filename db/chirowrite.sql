@@ -290,10 +290,6 @@ create table report_sub_section (
   print_heading text COLLATE NOCASE, seq_no int, label_id int, modified_by text COLLATE NOCASE,
   date_modified datetime, row_version int, update_dt datetime
 );
-create table report_sub_sect (
-  rpt_id int, sect_id int, sub_sect_id int, label_id int, sub_sect_desc text COLLATE NOCASE,
-  print_heading text COLLATE NOCASE, seq_no int
-);
 create table report_section (
   rpt_id int, sect_id int, seq_no int, sect_desc text COLLATE NOCASE, print_heading text COLLATE NOCASE,
   form_as_paragraph text COLLATE NOCASE, modified_by text COLLATE NOCASE, date_modified datetime,

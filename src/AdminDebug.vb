@@ -43,6 +43,8 @@ Public Class AdminDebug
             ' is derived from the data file name. For example, "chirowrite_Data.mdf" loses
             ' "_Data.mdf" and becomes "chirowrite_log.ldf".
             LogfilePath = MdfPath.Substring(0, (MdfPath.Length - 9)) & "_log.ldf"
+        Else
+            Exit Sub
         End If
         Try
             Dim sSql As String
@@ -86,7 +88,7 @@ Public Class AdminDebug
         iStartPos = InStr(sLabel, "<S>")
         ' Text before the first "<S>" becomes its own numbered label, so nothing ahead of the
         ' first tag is lost.
-        If iStartPos <> 1 Then
+        If iStartPos > 1 Then
             'Insert first one
             sLabelStart = sLabel.Substring(0, (iStartPos - 1))
             ' Only the leading text is removed, so the first "<S>" now sits at position 1.
@@ -112,6 +114,7 @@ Public Class AdminDebug
             iEndPos = InStr(sLabel, "</S>")
             If iEndPos = 0 Then
                 MessageBox.Show("There is a missing </S>")
+                Exit Sub
             End If
             ' The length (iEndPos - iStartPos) + 4 spans from the opening "<S>" through the
             ' closing "</S>", because 4 is the length of "</S>". For "<S>ab</S>rest", iStartPos is
@@ -144,7 +147,7 @@ Public Class AdminDebug
     Private Sub pbGenReportScripts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbGenReportScripts.Click
         Dim sSql As String
         Dim drScript As SqlClient.SqlDataReader
-        Dim sScript As String
+        Dim sScript As String = ""
 
         sSql = "use chirowrite"
         dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
@@ -158,8 +161,6 @@ Public Class AdminDebug
             ' Every row is emitted as delete-if-exists then insert on the table's key columns.
             ' Running the script again replaces rows instead of duplicating them.
             While drScript.Read
-                ' Concatenating onto Nothing in Visual Basic yields the text alone, so sScript
-                ' needs no initial value.
                 sScript &= ControlChars.CrLf & "if exists (select * from report_bind where bind = '" & drScript("bind").ToString & "')"
                 sScript &= ControlChars.CrLf & "begin " & ControlChars.CrLf
                 sScript &= ControlChars.Tab & "delete from report_bind where bind = '" & drScript("bind").ToString & "'"
@@ -275,13 +276,13 @@ Public Class AdminDebug
 
     ''' <summary>
     ''' Returns a SQL literal: unquoted null for an empty string, otherwise the value wrapped in
-    ''' single quotes. Quotes inside s are not doubled, so callers pass values without them.
+    ''' single quotes, with quotes inside s doubled.
     ''' </summary>
     Private Function EmptyStringReturnNull(ByVal s As String) As String
         If s = "" Then
             Return "null"
         Else
-            Return "'" & s & "'"
+            Return "'" & swglobals.FixQuotesForSql(s) & "'"
         End If
     End Function
 
@@ -304,86 +305,94 @@ Public Class AdminDebug
         dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
 
         'Query initial report labels
-        sSql = "select sect_id, sub_sect_id, label_id, sub_sect_desc, print_heading from report_sub_sect where rpt_id = " & CInt(txtRptId.Text) & " order by sect_id, seq_no "
+        sSql = "select sect_id, sub_sect_id, label_id, sub_sect_desc, print_heading from report_sub_section where rpt_id = " & CInt(txtRptId.Text) & " order by sect_id, seq_no "
         Dim drStart As SqlClient.SqlDataReader
         drStart = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, sSql)
 
         Dim i_Sect_Id As Integer
         Dim i_Sect_Id_Current As Integer
 
-        While drStart.Read()
-            i_Sect_Id = swglobals.intNullToEmpty(drStart(0))
-            Dim i_sub_sect_id As Integer = swglobals.intNullToEmpty(drStart(1))
-            Dim i_Label_Id As Integer = swglobals.intNullToEmpty(drStart(2))
-            Dim s_Sub_Sect_Desc As String = swglobals.sNullToEmpty(drStart(3))
-            Dim s_Print_Heading As String = swglobals.sNullToEmpty(drStart(4))
-            ' Sequence numbering restarts at 1 for each new section. i_Sect_Id_Current starts at
-            ' 0, so the first row always starts a section unless its sect_id is 0.
-            If i_Sect_Id <> i_Sect_Id_Current Then
-                iSeq = 1
-                i_Sect_Id_Current = i_Sect_Id
-            End If
-            Dim s_label_desc As String
-            ' The source text always comes from custom_txt_id 1, whatever Custom Text Id is set
-            ' to. That field only applies to the inserted rows.
-            sSql = "select label_desc from report_custom_label where label_id = " + i_Label_Id.ToString() + " and custom_txt_id = 1"
-            Dim dr_Label As SqlClient.SqlDataReader
-            dr_Label = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, sSql)
-            While dr_Label.Read()
-                s_label_desc = swglobals.sNullToEmpty(dr_Label(0))
-            End While
-            dr_Label.Close()
-            'Split the label
-            iStartPos = InStr(s_label_desc, "<S>")
-
-
-            If iStartPos <> 1 Then
-                'Insert first one
-                sLabelStart = s_label_desc.Substring(0, (iStartPos - 1))
-                s_label_desc = s_label_desc.Remove(0, iStartPos - 1)
-                iStartPos = 1
-                sSql = "insert into report_custom_label (label_id, lang_id, custom_txt_id, label_code, label_desc, active, row_version) values (" _
-                       & iStartId.ToString & ",1, " & CInt(txtCustomTextId.Text) & ",'X', '" & swglobals.FixQuotesForSql(sLabelStart.Trim()) & "', 'Y', 1 )"
-                dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
-                If (txtRptId.Text <> Nothing) And (txtRptId.Text <> "") Then
-                    sSql = "insert into report_sub_section (rpt_id, sect_id, sub_sect_id, sub_sect_desc, print_heading, seq_no, label_id) values (" _
-                           & CInt(txtRptId.Text) & "," & i_Sect_Id.ToString & "," & iSeq.ToString & ",'" & swglobals.FixQuotesForSql(s_Sub_Sect_Desc) & "-" & iSeq.ToString & "','N'," & iSeq.ToString & "," & iStartId.ToString & ")"
-                    dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
+        ' The reader is closed however the run ends.
+        Try
+            While drStart.Read()
+                i_Sect_Id = swglobals.intNullToEmpty(drStart(0))
+                Dim i_sub_sect_id As Integer = swglobals.intNullToEmpty(drStart(1))
+                Dim i_Label_Id As Integer = swglobals.intNullToEmpty(drStart(2))
+                Dim s_Sub_Sect_Desc As String = swglobals.sNullToEmpty(drStart(3))
+                Dim s_Print_Heading As String = swglobals.sNullToEmpty(drStart(4))
+                ' Sequence numbering restarts at 1 for each new section. i_Sect_Id_Current starts at
+                ' 0, so the first row always starts a section unless its sect_id is 0.
+                If i_Sect_Id <> i_Sect_Id_Current Then
+                    iSeq = 1
+                    i_Sect_Id_Current = i_Sect_Id
                 End If
-                i_Label_Id = i_Label_Id + 1
-                iSeq = iSeq + 1
-
-            End If
-
-            ' Inside this loop, new label ids continue from the source row's label_id rather than
-            ' from Start Id.
-            While iStartPos <> 0
-                iEndPos = InStr(s_label_desc, "</S>")
-                If iEndPos = 0 Then
-                    MessageBox.Show("There is a missing </S>")
-                End If
-                sLabelStart = s_label_desc.Substring(iStartPos - 1, ((iEndPos - iStartPos) + 4))
-                s_label_desc = s_label_desc.Remove(iStartPos - 1, (iEndPos - iStartPos) + 4)
-
-
-                'insert sLabelStart
-                sSql = "insert into report_custom_label (label_id, lang_id, custom_txt_id, label_code, label_desc, active, row_version) values (" _
-                       & i_Label_Id.ToString & ",1, " & CInt(txtCustomTextId.Text) & ",'X', '" & swglobals.FixQuotesForSql(sLabelStart.Trim()) & "', 'Y', 1 )"
-                dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
-
-                If (txtRptId.Text <> Nothing) And (txtRptId.Text <> "") Then
-                    sSql = "insert into report_sub_section (rpt_id, sect_id, sub_sect_id, sub_sect_desc, print_heading, seq_no, label_id) values (" _
-                           & CInt(txtRptId.Text) & ",1, " & iSeq.ToString & ",'X', 'N'," & iSeq.ToString & "," & i_Label_Id.ToString & ")"
-                    dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
-                End If
-                i_Label_Id = i_Label_Id + 1
-                iSeq = iSeq + 1
+                Dim s_label_desc As String
+                ' The source text always comes from custom_txt_id 1, whatever Custom Text Id is set
+                ' to. That field only applies to the inserted rows.
+                sSql = "select label_desc from report_custom_label where label_id = " + i_Label_Id.ToString() + " and custom_txt_id = 1"
+                Dim dr_Label As SqlClient.SqlDataReader
+                dr_Label = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, sSql)
+                While dr_Label.Read()
+                    s_label_desc = swglobals.sNullToEmpty(dr_Label(0))
+                End While
+                dr_Label.Close()
+                'Split the label
                 iStartPos = InStr(s_label_desc, "<S>")
+                ' A label with no tag, or no label row, is left as it is.
+                If iStartPos = 0 Then Continue While
+
+                If iStartPos <> 1 Then
+                    'Insert first one
+                    sLabelStart = s_label_desc.Substring(0, (iStartPos - 1))
+                    s_label_desc = s_label_desc.Remove(0, iStartPos - 1)
+                    iStartPos = 1
+                    sSql = "insert into report_custom_label (label_id, lang_id, custom_txt_id, label_code, label_desc, active, row_version) values (" _
+                           & iStartId.ToString & ",1, " & CInt(txtCustomTextId.Text) & ",'X', '" & swglobals.FixQuotesForSql(sLabelStart.Trim()) & "', 'Y', 1 )"
+                    dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
+                    If (txtRptId.Text <> Nothing) And (txtRptId.Text <> "") Then
+                        sSql = "insert into report_sub_section (rpt_id, sect_id, sub_sect_id, sub_sect_desc, print_heading, seq_no, label_id) values (" _
+                               & CInt(txtRptId.Text) & "," & i_Sect_Id.ToString & "," & iSeq.ToString & ",'" & swglobals.FixQuotesForSql(s_Sub_Sect_Desc) & "-" & iSeq.ToString & "','N'," & iSeq.ToString & "," & iStartId.ToString & ")"
+                        dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
+                    End If
+                    iStartId = iStartId + 1
+                    i_Label_Id = i_Label_Id + 1
+                    iSeq = iSeq + 1
+
+                End If
+
+                ' Inside this loop, new label ids continue from the source row's label_id rather than
+                ' from Start Id.
+                While iStartPos <> 0
+                    iEndPos = InStr(s_label_desc, "</S>")
+                    If iEndPos = 0 Then
+                        MessageBox.Show("There is a missing </S>")
+                        Exit Sub
+                    End If
+                    sLabelStart = s_label_desc.Substring(iStartPos - 1, ((iEndPos - iStartPos) + 4))
+                    s_label_desc = s_label_desc.Remove(iStartPos - 1, (iEndPos - iStartPos) + 4)
+
+
+                    'insert sLabelStart
+                    sSql = "insert into report_custom_label (label_id, lang_id, custom_txt_id, label_code, label_desc, active, row_version) values (" _
+                           & i_Label_Id.ToString & ",1, " & CInt(txtCustomTextId.Text) & ",'X', '" & swglobals.FixQuotesForSql(sLabelStart.Trim()) & "', 'Y', 1 )"
+                    dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
+
+                    If (txtRptId.Text <> Nothing) And (txtRptId.Text <> "") Then
+                        sSql = "insert into report_sub_section (rpt_id, sect_id, sub_sect_id, sub_sect_desc, print_heading, seq_no, label_id) values (" _
+                               & CInt(txtRptId.Text) & "," & i_Sect_Id.ToString & "," & iSeq.ToString & ",'" & swglobals.FixQuotesForSql(s_Sub_Sect_Desc) & "-" & iSeq.ToString & "','N'," & iSeq.ToString & "," & i_Label_Id.ToString & ")"
+                        dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
+                    End If
+                    i_Label_Id = i_Label_Id + 1
+                    iSeq = iSeq + 1
+                    iStartPos = InStr(s_label_desc, "<S>")
+                End While
+                ' The source row itself is removed: its own label_id, read again from the reader, and its
+                ' description, which no piece has.
+                sSql = "delete from report_sub_section where rpt_id = " & CInt(txtRptId.Text) & " and sect_id = " + i_Sect_Id.ToString() + " and sub_sect_id = " + i_sub_sect_id.ToString() + " and label_id = " + swglobals.intNullToEmpty(drStart(2)).ToString() + " and sub_sect_desc = '" + swglobals.FixQuotesForSql(s_Sub_Sect_Desc) + "'"
+                dbHelper.ExecuteNonQuery(swglobals.gDBConnection1, CommandType.Text, sSql)
             End While
-            ' i_Label_Id has been advanced by the loop above, so this delete matches on its value
-            ' after the split.
-            sSql = "delete from report_sub_section where rpt_id = " & CInt(txtRptId.Text) & " and sect_id = " + i_Sect_Id.ToString() + " and sub_sect_id = " + i_sub_sect_id.ToString() + " and label_id = " + i_Label_Id.ToString()
-            dbHelper.ExecuteNonQuery(swglobals.gDBConnection1, CommandType.Text, sSql)
-        End While
+        Finally
+            drStart.Close()
+        End Try
     End Sub
 End Class

@@ -327,12 +327,12 @@ Public Class ConfigEditor
         Dim sSql As String
         Dim dr As SqlDataReader
 
-        ' New IDs continue from the current highest diagnostic_id, with a floor of 10000. For
-        ' example, a max of 8500 gives IDs 10000, 10001 and so on.
+        ' New IDs follow the current highest diagnostic_id, with a floor of 10000. For example, a
+        ' max of 8500 gives IDs 10000, 10001 and so on, and a max of 12000 gives 12001 first.
         sSql = "Select max(diagnostic_id) from diagnostic_codes"
         dr = dbHelper.ExecuteReader(swglobals.gDBConnection1, CommandType.Text, sSql)
         If dr.Read() Then
-            iDiagID = swglobals.intNullToEmpty(dr(0))
+            iDiagID = swglobals.intNullToEmpty(dr(0)) + 1
         End If
 
         dr.Close()
@@ -353,20 +353,22 @@ Public Class ConfigEditor
 
         Dim sSql2 As String
 
-        Do While dr.Read
-            ' The not-exists guard skips codes that are already present, so running this again
-            ' adds no duplicates. The ID counter still advances on a skip, which leaves gaps.
-            sSql2 = "if not exists (select * from diagnostic_codes where code = '" & swglobals.sNullToEmpty(dr("ICD10_codex")).Trim.Replace("'", "''") & "') "
-            sSql2 &= "begin "
-            sSql2 &= "insert into diagnostic_codes (diagnostic_id, code, description, row_version, create_dt, status, is_icd10) values ("
-            sSql2 &= iDiagID.ToString & ",'" & swglobals.sNullToEmpty(dr("ICD10_codex")).Trim.Replace("'", "''") & "','" & swglobals.FixQuotesForSql(swglobals.sNullToEmpty(dr("description")).Trim) & "', 1, getdate(), 'Active','Y') "
-            sSql2 &= "end "
+        Try
+            Do While dr.Read
+                ' The not-exists guard skips codes that are already present, so running this again
+                ' adds no duplicates. The ID counter still advances on a skip, which leaves gaps.
+                sSql2 = "if not exists (select * from diagnostic_codes where code = '" & swglobals.sNullToEmpty(dr("ICD10_codex")).Trim.Replace("'", "''") & "') "
+                sSql2 &= "begin "
+                sSql2 &= "insert into diagnostic_codes (diagnostic_id, code, description, row_version, create_dt, status, is_icd10) values ("
+                sSql2 &= iDiagID.ToString & ",'" & swglobals.sNullToEmpty(dr("ICD10_codex")).Trim.Replace("'", "''") & "','" & swglobals.FixQuotesForSql(swglobals.sNullToEmpty(dr("description")).Trim) & "', 1, getdate(), 'Active','Y') "
+                sSql2 &= "end "
 
-            dbHelper.ExecuteNonQuery(swglobals.gDBConnection2, CommandType.Text, sSql2)
-            iDiagID += 1
-        Loop
-
-        dr.Close()
+                dbHelper.ExecuteNonQuery(swglobals.gDBConnection2, CommandType.Text, sSql2)
+                iDiagID += 1
+            Loop
+        Finally
+            dr.Close()
+        End Try
 
         MessageBox.Show("Finished creating ICD 10 codes")
 

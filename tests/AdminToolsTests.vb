@@ -133,7 +133,7 @@ Public Class AdminToolsTests
     End Sub
 
     ' J18: Codes.zip comes by FTP (the test's config maps the host to a folder) and is attached as
-    ' codes (again: detached first); active codes not yet ICD-10 map through it, never twice.
+    ' codes (again: detached first); active codes not yet ICD-10 map through it, never twice, numbered after the highest id.
     <Fact>
     Public Sub CodesDatabaseIsFetchedAndIcd10CodesCreatedOnce()
         Dim vendor = Directory.CreateDirectory(Path.Combine(temp, "vendor")).FullName
@@ -148,7 +148,7 @@ Public Class AdminToolsTests
         Type.GetType("System.IO.Compression.ZipFile, System.IO.Compression.FileSystem, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089") _
             .GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {vendor, Path.Combine(temp, "Codes.zip")})
         Execute("insert into diagnostic_codes (diagnostic_id, code, status, is_icd10) values " &
-                "(1, '724.2', 'Active', null), (2, '847.0', 'Active', ''), (3, '723.1', 'Inactive', null), (4, 'M54.5', 'Active', 'Y')")
+                "(1, '724.2', 'Active', null), (2, '847.0', 'Active', ''), (3, '723.1', 'Inactive', null), (12000, 'Z99.9', 'Active', 'Y')")
         Dim appDirectory = gApplicationDirectory
         Dim editor As ConfigEditor = Nothing
         Dim prompts = {"Are you sure you wish to download the codes database?", "Are you sure you are on the ChiroWrite Server machine?"}
@@ -168,7 +168,7 @@ Public Class AdminToolsTests
                                                              editor.pbCreateICD10Codes.PerformClick()
                                                              editor.pbCreateICD10Codes.PerformClick()
                                                          End Sub))
-        Assert.Equal("M54.5 |S13.9 Neck", Scalar("select group_concat(code || ' ' || coalesce(description, ''), '|') from diagnostic_codes where is_icd10 = 'Y'"))
+        Assert.Equal("12000 Z99.9 |12001 M54.5 Back|12002 S13.9 Neck", Scalar("select group_concat(diagnostic_id || ' ' || code || ' ' || coalesce(description, ''), '|') from diagnostic_codes where is_icd10 = 'Y'"))
     End Sub
 
     ' J18: the viewer opens after Yes and an administrator's override and lists the tables;
@@ -213,6 +213,8 @@ Public Class AdminToolsTests
     <Theory>
     <InlineData("Intro <S>one</S> mid <S>two</S>", "7", "100 Intro 7.1.1|101 <S>one</S> 7.1.2|102 <S>two</S> 7.1.3")>
     <InlineData("<S>a</S><S>b</S>", "", "100 <S>a</S>|101 <S>b</S>")>
+    <InlineData("No tag here", "7", "")>
+    <InlineData("<S>a</S><S>b", "", "100 <S>a</S>")>
     Public Sub SplitTaggedLabels(ByVal label As String, ByVal reportId As String, ByVal expected As String)
         Execute("insert into report_custom_label (label_id, lang_id, custom_txt_id, label_desc) values (5, 1, 2, '" & label & "')")
         InAdminDebug(Sub(debug)
@@ -222,15 +224,38 @@ Public Class AdminToolsTests
             debug.txtRptId.Text = reportId
             debug.pbSplit.PerformClick()
         End Sub)
-        Assert.Equal(expected, Scalar("select group_concat(l.label_id || ' ' || label_desc || coalesce(' ' || rpt_id || '.' || sect_id || '.' || seq_no, ''), '|') " &
+        Assert.Equal(expected, Scalar("select coalesce(group_concat(l.label_id || ' ' || label_desc || coalesce(' ' || rpt_id || '.' || sect_id || '.' || seq_no, ''), '|'), '') " &
                                       "from report_custom_label l left join report_sub_section s on s.label_id = l.label_id where l.label_id > 5"))
     End Sub
 
-    ' J19: rows changed since the date become delete-then-insert blocks on the clipboard.
+    ' J19: the initial split replaces each tagged sub-section of the report with its pieces, in its
+    ' own section; text before the first tag takes the next Start Id; an untagged one stays; a
+    ' missing </S> stops the run.
+    <Fact>
+    Public Sub InitialSplitReplacesTheTaggedSubSectionsOfAReport()
+        Execute("insert into report_custom_label (label_id, lang_id, custom_txt_id, label_desc) values (10, 1, 1, 'A <S>a</S>'), (20, 1, 1, 'B <S>b</S><S>c</S>'), (30, 1, 1, 'Plain'), (40, 1, 1, '<S>d')")
+        Execute("insert into report_sub_section (rpt_id, sect_id, sub_sect_id, sub_sect_desc, seq_no, label_id) values (7, 2, 1, 'One', 1, 10), (7, 2, 2, 'Two', 2, 20), (7, 2, 3, 'Three', 3, 30), (7, 3, 1, 'Four', 1, 40)")
+        Dim texts = InAdminDebug(Sub(debug)
+            debug.txtStartId.Text = "100"
+            debug.txtCustomTextId.Text = "2"
+            debug.txtRptId.Text = "7"
+            debug.pbSplitInitial.PerformClick()
+        End Sub)
+        Assert.Equal({"There is a missing </S>"}, texts)
+        Assert.Equal("2 One-1 100 A|2 One-2 11 <S>a</S>|2 Three 30|2 Two-3 101 B|2 Two-4 21 <S>b</S>|2 Two-5 22 <S>c</S>|3 Four 40",
+                     Scalar("select group_concat(r, '|') from (select s.sect_id || ' ' || sub_sect_desc || ' ' || s.label_id || coalesce(' ' || label_desc, '') r " &
+                            "from report_sub_section s left join report_custom_label l on l.label_id = s.label_id and custom_txt_id = 2 order by sect_id, seq_no, s.label_id)"))
+    End Sub
+
+    ' J19: rows changed since the date become delete-then-insert blocks on the clipboard; with no
+    ' table ticked the clipboard is emptied.
     <Fact>
     Public Sub ReportScriptsGoToTheClipboard()
         Execute("insert into report_bind values ('b1', 'patient', 'first_name', 'First''s name', '2024-02-01 10:30:00'), ('old', 'x', 'y', 'z', '2023-01-01')")
+        Dim unticked As String = Nothing
         InAdminDebug(Sub(debug)
+            debug.pbGenReportScripts.PerformClick()
+            unticked = Clipboard.GetText()
             debug.txtGenReportDt.Text = "2024-01-01"
             debug.cbBinds.Checked = True
             debug.pbGenReportScripts.PerformClick()
@@ -238,6 +263,7 @@ Public Class AdminToolsTests
         Assert.Equal("~if exists (select * from report_bind where bind = 'b1')~begin ~^delete from report_bind where bind = 'b1'~end~insert into report_bind (bind, bind_table, bind_column, " &
                      "bind_description, update_dt) ~values (~'b1',~'patient',~'first_name',~'First''s name',~'2024-02-01')~~PPT_GO_NOW!_PPT_GO_NOW!~",
                      Clipboard.GetText().Replace(vbCrLf, "~").Replace(vbTab, "^"))
+        Assert.Equal("", unticked)
     End Sub
 
 End Class
