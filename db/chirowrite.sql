@@ -303,7 +303,7 @@ create table report_bind (
 -- Rows the program needs to start and run (settings and reference rows; no patient data)
 insert into system_settings (nick_name_rule, current_patients_name_display_rule, current_patients_sort_default,
   incomplete_notes_sort_default, display_patient_summary, automatic_logoff_seconds, use_classic_single_patient)
-  values ('Replace', 'FI', 'Time', 'Patient', 'Y', 300, 'Y');
+  values ('Replace', 'FI', 'Time', 'Patient', 'Y', 300, 'N');
 insert into MU_setup (ccr_path, images_path) values (null, null);
 insert into kiosk_settings (language_id, final_screen_seconds, allow_new_complaints, enable_language_select,
   welcome_message_kiosk, final_message) values
@@ -311,7 +311,7 @@ insert into kiosk_settings (language_id, final_screen_seconds, allow_new_complai
   (2, 3, 'Y', 'Y', 'Bienvenido. Ingrese su número de teléfono y su PIN.', 'Gracias. Por favor tome asiento.');
 insert into report_settings (show_receipt_on_payment) values ('N');
 insert into scheduler_settings (scheduler_id, auto_create_appointments, xc_enabled, xc_enable_sig) values (1, 'N', 'N', 'N');
-insert into waiting_room_settings (welcome_msg, num_rows_displayed, sound_on_update) values ('Welcome', 0, 'N');
+insert into waiting_room_settings (welcome_msg, num_rows_displayed, sound_on_update) values ('Welcome', 0, 'Y');
 insert into offices values (1, 'Main Office');
 insert into providers values (1, 'Dana', 'Adams');
 insert into employees values (1, 'admin', 'admin', 'Admin', 'User', 'Y', 1, 'Y');

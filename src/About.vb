@@ -4,6 +4,7 @@ Public Class About
 	Private Sub SwButtonGeneric1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbAdmin.Click
 		Dim frmDebug As New AdminDebug
 		frmDebug.ShowDialog()
+		frmDebug.Dispose()
 	End Sub
 
 

@@ -754,11 +754,11 @@ Public Class ApplicationInit
         End If
 
         If sNullToEmpty(results("use_classic_single_patient")) = "Y" Then
-            ' A "Y" in use_classic_single_patient sets gEnableMultiPatientInterface; any other
-            ' value clears it.
-            gEnableMultiPatientInterface = True
-        Else
+            ' A "Y" in use_classic_single_patient clears gEnableMultiPatientInterface; any other
+            ' value sets it.
             gEnableMultiPatientInterface = False
+        Else
+            gEnableMultiPatientInterface = True
         End If
 
         gDefaultPenWidth = decNullToZero(results("default_pen_width"))

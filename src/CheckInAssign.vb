@@ -39,7 +39,7 @@ Partial Public Class CheckInAssign
 
     Public Overrides Function SaveComplete() As Boolean
         ' The update runs before the event is raised, so listeners refresh from the saved values.
-        UpdateCheckedIn()
+        If Not UpdateCheckedIn() Then Return False
         RaiseEvent PopulateCheckin()
         Return True
     End Function
@@ -128,7 +128,7 @@ Partial Public Class CheckInAssign
         Crs.Close()
     End Sub
 
-    Private Sub UpdateCheckedIn()
+    Private Function UpdateCheckedIn() As Boolean
         Dim row As C1.Win.C1FlexGrid.Row
         ' Each value stays the literal SQL null unless a row is styled "Selected", so saving with
         ' nothing chosen in a grid clears that column of the check-in.
@@ -160,14 +160,15 @@ Partial Public Class CheckInAssign
         SQL = SQL & ", visit_type_id = " & strV
         SQL = SQL & " where patient_id = " & _PatientId.ToString & " and checked_in_id = " & _CheckedInId.ToString
 
-        ' A failed update is only shown in a message box; SaveComplete still returns True and
-        ' raises PopulateCheckin.
+        ' A failed update is shown in a message box and returns False, so the form stays open.
         Try
             ExecuteNonQuery(gDBConnection1, CommandType.Text, SQL)
         Catch ex
             MessageBox.Show(ex.ToString)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub fgRooms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgRooms.Click
         SetRowsOnOff(fgRooms)

@@ -180,6 +180,8 @@ Public Class CurrentPatients
 
                 sDBReply = ""
                 Me.fgIncompleteNotes.Rows.RemoveRange(1, Me.fgIncompleteNotes.Rows.Count - 1)
+                ' Remove waits for a click on a missed-visit row of the new list.
+                Me.pbRemove.Enabled = False
 
                 '   /// select the checked_in from Check Visit Status "MISSED AND CANCELLED"
                 If sScheduler = "" Then
@@ -298,6 +300,7 @@ Public Class CurrentPatients
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
 
         If rbCheckedIn.Checked Then
+            If Me.fgCurrentPatients.Row < Me.fgCurrentPatients.Rows.Fixed Then Exit Sub
             If gInPhaseEnabled Or gSchedulerEnabled Then
                 If Me.fgCurrentPatients(Me.fgCurrentPatients.Row, 6) <> Nothing Then
                     gnSelectedCaseId = CType(Me.fgCurrentPatients(Me.fgCurrentPatients.Row, 6), Integer)
@@ -312,6 +315,7 @@ Public Class CurrentPatients
             ' VisitId is always passed as 0 and PatientName as Nothing.
             RaiseEvent PatientSelectedWithVisitType(CType(Me.fgCurrentPatients(Me.fgCurrentPatients.Row, 0), Integer), Nothing, True, 0, CType(Me.fgCurrentPatients(Me.fgCurrentPatients.Row, 8), Integer))
         Else
+            If Me.fgIncompleteNotes.Row < Me.fgIncompleteNotes.Rows.Fixed Then Exit Sub
             If gInPhaseEnabled Or gSchedulerEnabled Then
                 If Me.fgIncompleteNotes(Me.fgIncompleteNotes.Row, 6) <> Nothing Then
                     gnSelectedCaseId = CType(Me.fgIncompleteNotes(Me.fgIncompleteNotes.Row, 6), Integer)

@@ -77,8 +77,8 @@ Public Class DemoPictureCapture
         End Try
 
 
-        ' A failed open leaves the control not created, so the later steps are skipped.
-        If Not cameraControl.Created Then
+        ' A failed open leaves no camera created, so the later steps are skipped.
+        If Not cameraControl.CameraCreated Then
             Exit Sub
         End If
 
@@ -108,7 +108,7 @@ Public Class DemoPictureCapture
             Dim iScaleHeight As Integer = Convert.ToInt32(Math.Round(cameraControl.Resolution.Height * gCameraZoom, 0))
             Dim iCropWidth As Integer = Convert.ToInt32(cameraControl.Resolution.Width - Math.Round(cameraControl.Resolution.Width * gCameraZoom, 0))
             Dim iCropHeight As Integer = Convert.ToInt32(cameraControl.Resolution.Height - Math.Round(cameraControl.Resolution.Height * gCameraZoom, 0))
-            Dim zoomRect As New Rectangle(iScaleWidth, iScaleHeight, iCropWidth, iCropHeight)
+            Dim zoomRect As New Rectangle(iScaleWidth \ 2, iScaleHeight \ 2, iCropWidth, iCropHeight)
             cameraControl.ZoomToRect(zoomRect)
 
         End If

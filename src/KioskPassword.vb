@@ -59,7 +59,8 @@ Partial Public Class KioskPassword
             Me.Close()
 
         Catch ex As Exception
-
+            ' The dialog stays open, so the PIN can be saved again or the entry cancelled.
+            MessageBox.Show(ex.Message, "Password Validation", MessageBoxButtons.OK)
         End Try
 
     End Sub

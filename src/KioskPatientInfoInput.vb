@@ -307,7 +307,8 @@ Public Class KioskPatientInfoInput
             errorMessage += "Last name not entered." & vbNewLine
             bRet = False
         End If
-        If dtpDoB.Value = Nothing Then
+        ' The picker always holds a date; today's, which it starts with, counts as not entered.
+        If dtpDoB.Value.Date = Date.Today Then
             errorMessage += "Date of birth not entered." & vbNewLine
             bRet = False
         End If

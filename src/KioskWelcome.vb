@@ -418,6 +418,7 @@ Public Class KioskWelcome
             FirstNames.Add(sNullToEmpty(cmd(1)))
             LastNames.Add(sNullToEmpty(cmd(2)))
             PINs.Add(sNullToEmpty(cmd(3)))
+            PreferredLanguageIds.Add(intNullToEmpty(cmd(4)))
         End While
 
         cmd.Close()
@@ -427,6 +428,7 @@ Public Class KioskWelcome
             firstname = FirstNames.Item(0)
             lastnamee = LastNames.Item(0)
             PIN = PINs.Item(0)
+            preferedlanguageid = PreferredLanguageIds.Item(0)
         ElseIf PatientIds.Count > 1 Then
             gTempInteger1 = 0
             frmSelect = New KioskSelectPatient(PatientIds, FirstNames, LastNames, languageSelectionId)
@@ -437,6 +439,7 @@ Public Class KioskWelcome
                     firstname = FirstNames.Item(i)
                     lastnamee = LastNames.Item(i)
                     PIN = PINs.Item(i)
+                    preferedlanguageid = PreferredLanguageIds.Item(i)
                     i = PatientIds.Count
                 End If
             Next
@@ -694,22 +697,22 @@ Public Class KioskWelcome
             cmd = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, s)
             While cmd.Read
                 ' the introduce subjective section is here because we dont want to intro unless we have subjectives
-                If gCaptureSubjective Then
-                    If Not bCaseSelectedHasData Then
-                        gnCurrentCaseId = CaseId
-                        gnKioskLastVisitId = LastVisitId
-                        dr = dsWorkFlow.Tables("wf_items").NewRow
-                        dr("wf_category_id") = 1
-                        dr("wf_item_id") = wfitemid
-                        dr("screen_id") = 1000
-                        dr("name") = "Welcome"
-                        dr("assembly") = "Kiosk.dll"
-                        dr("namespace") = "melralin.solutions.chirowrite.kiosk.StartPatient"
-                        dr("params") = "Existing;" & WelcomeMessageExisting
-                        dsWorkFlow.Tables("wf_items").Rows.Add(dr)
-                        StartKioskVisit()
-                    End If
+                If Not bCaseSelectedHasData Then
+                    gnCurrentCaseId = CaseId
+                    gnKioskLastVisitId = LastVisitId
+                    dr = dsWorkFlow.Tables("wf_items").NewRow
+                    dr("wf_category_id") = 1
+                    dr("wf_item_id") = wfitemid
+                    dr("screen_id") = 1000
+                    dr("name") = "Welcome"
+                    dr("assembly") = "Kiosk.dll"
+                    dr("namespace") = "melralin.solutions.chirowrite.kiosk.StartPatient"
+                    dr("params") = "Existing;" & WelcomeMessageExisting
+                    dsWorkFlow.Tables("wf_items").Rows.Add(dr)
+                    StartKioskVisit()
+                End If
 
+                If gCaptureSubjective Then
                     KioskOutcome = InsertComplaintToKioskTable(intNullToEmpty(cmd("image_areas_id")), sNullToEmpty(cmd("location")), intNullToEmpty(cmd("sequence_no")), sNullToEmpty(cmd("pain_type")), sNullToEmpty(cmd("body_side")))
                     wfitemid = wfitemid + 1
                     dr = dsWorkFlow.Tables("wf_items").NewRow

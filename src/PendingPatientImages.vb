@@ -44,10 +44,11 @@ Public Class PendingPatientImages
                     For Each fullnarrativefilename As String In records
 
                         fn = System.IO.Path.GetFileNameWithoutExtension(fullnarrativefilename).ToLower()
-                        ' Pairing is by substring, e.g. image "smith01" pairs with
-                        ' "smith01_narrative". If several narratives match, the last one found is
-                        ' kept.
-                        If fn.Contains("narrative") And fn.Contains(idt) Then
+                        ' A narrative pairs with the image whose name is its own without "narrative"
+                        ' and the separator, e.g. image "smith01" pairs with "smith01_narrative" and
+                        ' not "smith010_narrative". If several narratives match, the last one found
+                        ' is kept.
+                        If fn.Contains("narrative") And fn.Replace("narrative", "").Trim("_"c, "-"c, " "c) = idt Then
 
                             r2.Item("linked_narrative") = System.IO.Path.GetFileName(fullnarrativefilename)
                             r2.Item("narrative_fullpath") = fullnarrativefilename

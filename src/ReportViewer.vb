@@ -112,8 +112,8 @@ Public Class ReportViewer
             Dim strAudit As String
             Dim strToDate As String
 
-            strDate = visitReportViewer.ReportSource.DataDefinition.ParameterFields("@FromDate").ApplyCurrentValues(paramFields)
-            strToDate = visitReportViewer.ReportSource.DataDefinition.ParameterFields("@ToDate").ApplyCurrentValues(paramToDate)
+            strDate = visitReportViewer.ReportSource.DataDefinition.ParameterFields("@FromDate").CurrentValues(0).Value
+            strToDate = visitReportViewer.ReportSource.DataDefinition.ParameterFields("@ToDate").CurrentValues(0).Value
 
             strAudit = "Patient Visit Summary"
 

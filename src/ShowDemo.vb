@@ -37,8 +37,10 @@ Public Class ShowDemo
         ' The relative path resolves against the process's current directory, and each print
         ' overwrites the previous file.
         img.Save("combined.bmp", Imaging.ImageFormat.Bmp)
+        img.Dispose()
 
         rp.ShowDialog()
+        rp.Dispose()
     End Sub
 
     Private Sub rbGreat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbGreat.CheckedChanged

@@ -154,10 +154,10 @@ Public Class WaitingRoom
             If sNullToEmpty(dr.Item("sound")) = "Y" Then
                 row.Item("sound") = sNullToEmpty(dr.Item("sound"))
                 aCheckIdsToSoundOff.Add(intNullToEmpty(dr.Item("checked_in_id")))
-                ' This runs once per flagged assigned patient. The Stop before Play makes several
-                ' calls restart a single sound rather than overlap. Unassigned patients never
-                ' trigger a sound.
-                PlayNotificationSound()
+                ' With sound_on_update on, this runs once per flagged assigned patient. The Stop
+                ' before Play makes several calls restart a single sound rather than overlap.
+                ' Unassigned patients never trigger a sound.
+                If bPlaySound Then PlayNotificationSound()
             End If
             fgWaitingRoom.SetCellImage(row.Index, 1, My.Resources.ok_48x48)
         End While

@@ -165,6 +165,7 @@ Public Class mdiTabWindow
             swglobals.gnCurrentPatientId = entryVars.gnCurrentPatientId
             swglobals.gnCurrentVisitId = entryVars.gnCurrentVisitId
             swglobals.gnCurrentCaseId = entryVars.gnCurrentCaseId
+            swglobals.gnCurrentProviderId = entryVars.gnCurrentProviderId
             swglobals.gCurrentVisitDate = entryVars.gCurrentVisitDate
             swglobals.gnCurrentPatientName = entryVars.gnCurrentPatientName
             swglobals.gCurrentPatientFirstName = entryVars.gCurrentPatientFirstName

@@ -58,20 +58,20 @@ Public Class AdminToolsTests
         frm.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
     End Sub
 
-    ' J10: one row per base name; a narrative pairs by name and is never listed as an image.
+    ' J10: one row per base name; a narrative pairs with its own image only and is never listed as an image.
     <Fact>
     Public Sub PendingImagesArePairedWithTheirNarratives()
-        For Each name In {"smith01.jpg", "smith01_narrative.txt", "jones.png", "JONES.bmp"}
+        For Each name In {"smith01.jpg", "smith01_narrative.txt", "jones.png", "JONES.bmp", "jones2.jpg", "jones2_narrative.txt"}
             File.WriteAllText(Path.Combine(temp, name), "x")
         Next
         Execute("update MU_setup set images_path = '" & temp & "'")
         Call New ApplicationInit().InitCertifiedSettings()
         Dim grid = OpenFromMenu(Of PendingPatientImages)(main, "Pending Patient Images").fgPatientImages
         Dim rows = Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) grid(r, "image_filename").ToLower() & "|" & grid(r, "narrative_fullpath")).OrderBy(Function(s) s)
-        Assert.Equal({"jones|", "smith01.jpg|" & Path.Combine(temp, "smith01_narrative.txt")}, rows.Select(Function(r) r.Replace(".png", "").Replace(".bmp", "")))
+        Assert.Equal({"jones|", "jones2.jpg|" & Path.Combine(temp, "jones2_narrative.txt"), "smith01.jpg|" & Path.Combine(temp, "smith01_narrative.txt")}, rows.Select(Function(r) r.Replace(".png", "").Replace(".bmp", "")))
     End Sub
 
-    ' J11: the range's visits with the office and dates; only print buttons 5 and 6 are audited.
+    ' J11: the range's visits with the office and dates; only print buttons 5 and 6 are audited, and they keep the dates.
     <Fact>
     Public Sub VisitReportShowsOfficeAndDatesAndPrintsAreAudited()
         Execute("insert into patient (patient_id, last_name) values (1, 'Smith')")
@@ -85,11 +85,11 @@ Public Class AdminToolsTests
         End Sub)
         Assert.Equal(2, viewer.visitReportViewer.Controls.OfType(Of DataGridView)().Single().Rows.Count)
         Dim fields = CType(viewer.visitReportViewer.ReportSource, ReportDocument).DataDefinition.ParameterFields
-        Assert.Equal({"Main Office", #3/1/2024#.ToShortDateString(), #3/31/2024#.ToShortDateString()},
-                     {"@OfficeName", "@FromDate", "@ToDate"}.Select(Function(f) CType(fields(f).CurrentValues(0), ParameterDiscreteValue).Value))
         For Each index In {2, 5, 6}
             GetType(ToolBar).GetMethod("OnButtonClick", Hidden Or BindingFlags.Instance).Invoke(viewer.tb, {New ToolBarButtonClickEventArgs(viewer.tb.Buttons(index))})
         Next
+        Assert.Equal({"Main Office", #3/1/2024#.ToShortDateString(), #3/31/2024#.ToShortDateString()},
+                     {"@OfficeName", "@FromDate", "@ToDate"}.Select(Function(f) CType(fields(f).CurrentValues(0), ParameterDiscreteValue).Value))
         Assert.Equal("Print Report|Print Report", Scalar("select group_concat(action, '|') from audit"))
     End Sub
 

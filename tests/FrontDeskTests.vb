@@ -46,6 +46,8 @@ Public Class FrontDeskTests
         Assert.Equal({"Jack S.", "Mary J."}, Column(patients.fgCurrentPatients, 1))
         Assert.Equal({"R1", ""}, Column(patients.fgCurrentPatients, 2))
         Assert.Equal(15000, patients.tUpdateTimer.Interval)
+        patients.btnSelect.PerformClick()
+        Assert.True(patients.Visible)
         patients.fgCurrentPatients.Select(2, 1)
         patients.btnSelect.PerformClick()
         patients = OpenFromMenu(Of CurrentPatients)(main, "Current Patients")
@@ -53,6 +55,7 @@ Public Class FrontDeskTests
         patients.pbGoToNote.PerformClick()
 
         Dim tabs = swglobals.gMdiMainTab
+        Assert.True(tabs.ShowTabs)
         Assert.Equal(2, tabs.TabPages.Count)
         Assert.True(tabs.TabPages(0).Controls.OfType(Of Summary)().Any())
         Assert.Equal(1, swglobals.gnCurrentPatientId)
@@ -65,6 +68,7 @@ Public Class FrontDeskTests
         Dim closePage = tabs.GetType().GetMethod("ClosePage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         closePage.Invoke(tabs, New Object() {tabs.TabPages(0)})
         Assert.Equal(1, swglobals.gnCurrentPatientId)
+        Assert.Equal(1, swglobals.gnCurrentProviderId)
         closePage.Invoke(tabs, New Object() {tabs.TabPages(0)})
         Assert.Equal(0, swglobals.gnCurrentPatientId)
         Assert.Equal("", swglobals.glblCurrentPatientText.Text)
@@ -128,6 +132,7 @@ Public Class FrontDeskTests
         Assert.True(patients.pbRemove.Enabled)
         AnsweringYes(Sub() patients.pbRemove.PerformClick())
         Assert.Equal({"Mary Jones"}, Column(grid, 3))
+        Assert.False(patients.pbRemove.Enabled)
         Assert.Equal(0, CInt(Scalar("select count(*) from checked_in where patient_id = 1")))
     End Sub
 

@@ -89,15 +89,18 @@ Public Class KioskTests
         Return shown
     End Function
 
-    <Fact>
-    Public Sub CheckInRunsTheCaseFlowAndChecksThePatientIn()
-        StartKiosk("update kiosk_settings set capture_subjective = 'Y', final_screen_seconds = 1; " & _
+    ' Without subjective capture a returning patient's visit still starts; no complaint is copied.
+    <Theory>
+    <InlineData("Y", "Upper neck")>
+    <InlineData("N", Nothing)>
+    Public Sub CheckInRunsTheCaseFlowAndChecksThePatientIn(ByVal capture As String, ByVal complaint As String)
+        StartKiosk("update kiosk_settings set capture_subjective = '" & capture & "', final_screen_seconds = 1; " & _
                    "insert into visits values (1, 1, 7, 1, '2024-03-01 00:00:00', 'Y'); " & Complaints)
         Assert.Empty(CheckIn("2125551234", "1234"))
 
         Assert.Equal("Ann Lee", Flow().Text)
         Assert.Equal(1L, Scalar("select count(*) from k_visits where patient_id = 1 and case_id = 1"))
-        Assert.Equal("Upper neck", Scalar("select location from k_patient_complaints where patient_id = 1 and case_id = 1 and visit_id = 1 and image_areas_id = 5"))
+        Assert.Equal(complaint, Scalar("select location from k_patient_complaints where patient_id = 1 and case_id = 1 and visit_id = 1 and image_areas_id = 5"))
         Dim nextButton = Flow().Controls.OfType(Of Panel)().Single().Controls.OfType(Of Button)().Single(Function(b) b.Text = "Next")
         While nextButton.Enabled
             nextButton.PerformClick()
@@ -143,8 +146,9 @@ Public Class KioskTests
     <InlineData("4321", "4312", "The password verify does not match the password entered.")>
     <InlineData("432", "432", "The password entered must be 4 digits long.")>
     <InlineData("0000", "0000", "The password entered cannot be '0000'.")>
-    Public Sub PinZeroSetsANewPin(ByVal newPin As String, ByVal verify As String, ByVal refusal As String)
-        StartKiosk()
+    <InlineData("4321", "4321", "Abort due to constraint violation UNIQUE constraint failed: patient.pin", "insert into patient (patient_id, pin) values (9, '4321'); create unique index pin_once on patient (pin)")>
+    Public Sub PinZeroSetsANewPin(ByVal newPin As String, ByVal verify As String, ByVal refusal As String, Optional ByVal sql As String = "")
+        StartKiosk(sql)
         Dim shown As New List(Of String)
         Using WhenShown(Of chirowrite.KioskPassword)(
             Sub(dlg)
@@ -152,7 +156,7 @@ Public Class KioskTests
                 Ctl(dlg, "txtVerifyPassword").Focus()
                 Press(dlg, verify)
                 Click(dlg, "pbSave")
-                shown.AddRange(MessagesShown)
+                shown.AddRange(MessagesShown.Select(Function(m) m.Replace(vbCrLf, " ")))
                 If dlg.Visible Then Click(dlg, "pbCancel")
             End Sub)
             CheckIn("2125551234", "0000")

@@ -62,6 +62,13 @@ Namespace Camera_NET
         Public ReadOnly Property Moniker As IMoniker
         Public ReadOnly Property Resolution As Resolution
 
+        ' True while a device is open.
+        Public ReadOnly Property CameraCreated As Boolean
+            Get
+                Return _frame IsNot Nothing
+            End Get
+        End Property
+
         ' Opens the device at the resolution (Nothing: the device's default).
         Public Sub SetCamera(ByVal moniker As IMoniker, ByVal resolution As Resolution)
             If resolution Is Nothing Then resolution = Camera.GetResolutionList(moniker)(0)
