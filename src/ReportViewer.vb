@@ -106,9 +106,6 @@ Public Class ReportViewer
         If (tb.Buttons.IndexOf(e.Button) = 5) Or (tb.Buttons.IndexOf(e.Button) = 6) Then
 
             Dim strDate As String
-            Dim paramFields As New ParameterValues
-            Dim paramToDate As New ParameterValues
-
             Dim strAudit As String
             Dim strToDate As String
 
