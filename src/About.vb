@@ -1,7 +1,7 @@
 Imports Melralin.Solutions.globals
 Public Class About
 
-	Private Sub SwButtonGeneric1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbAdmin.Click
+	Private Sub pbAdmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbAdmin.Click
 		Dim frmDebug As New AdminDebug
 		frmDebug.ShowDialog()
 		frmDebug.Dispose()

@@ -18,25 +18,25 @@ Public Class Announcements
             ' Keeps row 0, the header; on first load Count is 1, so nothing is removed.
             .Rows.RemoveRange(1, .Rows.Count - 1)
             Dim strSQL As String
-            Dim conn As SqlClient.SqlDataReader
+            Dim dr As SqlClient.SqlDataReader
             Dim rRow As C1.Win.C1FlexGrid.Row
 
             strSQL = "select a.announcement_id, a.subject, a.link, a.dont_show, a.create_dt "
             strSQL += " from announcements a "
             strSQL += " order by a.create_dt DESC"
 
-            conn = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, strSQL)
+            dr = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, strSQL)
 
-            Do While conn.Read = True
+            Do While dr.Read = True
                 rRow = .Rows.Add()
-                rRow.Item("id") = intNullToEmpty(conn.Item("announcement_id"))
-                rRow.Item("date") = dtNullToEmpty(conn.Item("create_dt")).ToShortDateString
-                rRow.Item("subject") = sNullToEmpty(conn.Item("subject"))
-                rRow.Item("link") = sNullToEmpty(conn.Item("link"))
-                rRow.Item("dont_show") = sNullToEmpty(conn.Item("dont_show"))
+                rRow.Item("id") = intNullToEmpty(dr.Item("announcement_id"))
+                rRow.Item("date") = dtNullToEmpty(dr.Item("create_dt")).ToShortDateString
+                rRow.Item("subject") = sNullToEmpty(dr.Item("subject"))
+                rRow.Item("link") = sNullToEmpty(dr.Item("link"))
+                rRow.Item("dont_show") = sNullToEmpty(dr.Item("dont_show"))
             Loop
 
-            conn.Close()
+            dr.Close()
         End With
     End Sub
 

@@ -134,7 +134,7 @@ Partial Public Class CheckInAssign
         ' nothing chosen in a grid clears that column of the check-in.
         Dim strRoom As String = "null"
         Dim strProvider As String = "null"
-        Dim strV As String = "null"
+        Dim strVisitType As String = "null"
         Dim SQL As String
         Dim ex As Exception
 
@@ -152,12 +152,12 @@ Partial Public Class CheckInAssign
         Next
         For Each row In Me.fgVisitReasons.Rows
             If row.Style.Name = "Selected" Then
-                strV = row(0).ToString
+                strVisitType = row(0).ToString
             End If
         Next
         SQL = "update checked_in set room_id = " & strRoom
         SQL = SQL & ", provider_id = " & strProvider
-        SQL = SQL & ", visit_type_id = " & strV
+        SQL = SQL & ", visit_type_id = " & strVisitType
         SQL = SQL & " where patient_id = " & _PatientId.ToString & " and checked_in_id = " & _CheckedInId.ToString
 
         ' A failed update is shown in a message box and returns False, so the form stays open.

@@ -80,7 +80,7 @@ Public Class ConfigEditor
         cbHideTreatmentImageLat.Checked = swglobals.gHideTreatmentImageLat
     End Function
 
-    Private Sub SwButtonGeneric1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbUpdateConfig.Click
+    Private Sub pbUpdateConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbUpdateConfig.Click
 
         Dim xmlDoc As XmlDocument = New XmlDocument()
         xmlDoc.XmlResolver = Nothing

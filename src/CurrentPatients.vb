@@ -71,11 +71,11 @@ Public Class CurrentPatients
 
     Private Sub Populate()
 
-        Dim sScheduler As String = ""
+        Dim sHideMissedAppointments As String = ""
         Dim sFirstName As String = ""
         Dim sLastName As String = ""
         Dim sNickName As String = ""
-        Dim sDBReply As String
+        Dim sSql As String
         Dim dataReader As SqlDataReader = Nothing
         Dim ndx As Integer
         Dim nPatientId As Integer
@@ -101,23 +101,23 @@ Public Class CurrentPatients
                 Me.fgCurrentPatients.Rows.RemoveRange(1, Me.fgCurrentPatients.Rows.Count - 1)
                 ' *= is the old-style left outer join, so check-ins with no room, provider or
                 ' visit type still appear, with those columns null.
-                sDBReply = "select a.patient_id, a.last_name, a.first_name, b.create_dt, c.room_code, e.description, d.first_name pfirst_name, d.last_name plast_name, b.case_id, checked_in_id, a.nick_name, visit_reason, b.provider_id, b.visit_type_id, a.middle_initial " & _
+                sSql = "select a.patient_id, a.last_name, a.first_name, b.create_dt, c.room_code, e.description, d.first_name pfirst_name, d.last_name plast_name, b.case_id, checked_in_id, a.nick_name, visit_reason, b.provider_id, b.visit_type_id, a.middle_initial " & _
                             " from patient a, checked_in b, rooms c, providers d, visit_type e " & _
                              " where a.patient_id = b.patient_id and b.status = 'CheckedIn' and b.room_id *= c.room_id and b.provider_id *= d.provider_id and b.visit_type_id *= e.visit_type_id"
                 ' An empty combo (SelectedIndex -1 or a zero saved filter) means no provider
                 ' filter.
                 If Me.cmbProvider.Text <> "" Then
-                    sDBReply = sDBReply & " and b.provider_id = " & CInt(Me.cmbProvider.SelectedValue).ToString
+                    sSql = sSql & " and b.provider_id = " & CInt(Me.cmbProvider.SelectedValue).ToString
                 End If
                 If Me.rbSortPatientName.Checked Then
-                    sDBReply = sDBReply & " order by 2"         '   /// last_name
+                    sSql = sSql & " order by 2"         '   /// last_name
                 Else
                     ' These are select-list positions, so reordering the select list changes the
                     ' sort. Column 4 is create_dt and column 10 is checked_in_id, which breaks
                     ' ties between equal times.
-                    sDBReply = sDBReply & " order by 4,10"      '   /// create_dt and check_in_id because I want the most recently checked in patients at the bottom of the grid
+                    sSql = sSql & " order by 4,10"      '   /// create_dt and check_in_id because I want the most recently checked in patients at the bottom of the grid
                 End If
-                dataReader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sDBReply)
+                dataReader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sSql)
                 While dataReader.Read
                     row = Me.fgCurrentPatients.Rows.Add
                     row(0) = intNullToEmpty(dataReader("patient_id"))
@@ -171,52 +171,52 @@ Public Class CurrentPatients
                 End While
             Else
                 '   '/// Check System Setting Flag for Hiding Missed or Canceled Visits
-                sDBReply = "select hide_missed_appointments from system_settings"
-                dataReader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sDBReply)
+                sSql = "select hide_missed_appointments from system_settings"
+                dataReader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sSql)
                 If dataReader.Read Then
-                    sScheduler = dataReader(0).ToString.Trim
+                    sHideMissedAppointments = dataReader(0).ToString.Trim
                 End If
                 dataReader.Close()
 
-                sDBReply = ""
+                sSql = ""
                 Me.fgIncompleteNotes.Rows.RemoveRange(1, Me.fgIncompleteNotes.Rows.Count - 1)
                 ' Remove waits for a click on a missed-visit row of the new list.
                 Me.pbRemove.Enabled = False
 
                 '   /// select the checked_in from Check Visit Status "MISSED AND CANCELLED"
-                If sScheduler = "" Then
+                If sHideMissedAppointments = "" Then
                     ' A missed visit is a check-in from the last 180 days with no visit on the
                     ' same calendar date. Style 101 drops the time part before comparing. Column 2
                     ' holds checked_in_id here and visit_id in the second half, and the provider
                     ' and description columns are null.
-                    sDBReply = " select a.patient_id, checked_in_id, a.last_name, a.first_name, b.create_dt, null, null, null, case_id, a.nick_name, b.provider_id, b.visit_type_id, a.middle_initial " & _
+                    sSql = " select a.patient_id, checked_in_id, a.last_name, a.first_name, b.create_dt, null, null, null, case_id, a.nick_name, b.provider_id, b.visit_type_id, a.middle_initial " & _
                         " from patient a, checked_in b " & _
                         " where a.patient_id = b.patient_id and b.create_dt between getdate() - 180 and getdate()  and not exists (select * from visits c where a.patient_id = c.patient_id and visit_date = convert(datetime,convert(varchar,b.create_dt,101))) "
                     If Me.cmbProvider.Text <> "" Then
-                        sDBReply = sDBReply & " and b.provider_id = " & CInt(Me.cmbProvider.SelectedValue).ToString
+                        sSql = sSql & " and b.provider_id = " & CInt(Me.cmbProvider.SelectedValue).ToString
                     End If
                     ' With the union, the order by below sorts the combined rows.
-                    sDBReply = sDBReply & " union all "
+                    sSql = sSql & " union all "
                 End If
                 ' Literal zeros stand in for provider_id and visit_type_id. The first half
                 ' supplies the column names, so these columns carry names only when it is present.
-                sDBReply = sDBReply & " select a.patient_id, a.visit_id, b.last_name, b.first_name, a.visit_date, d.description, c.first_name, c.last_name, null, b.nick_name, 0, 0, b.middle_initial  " & _
+                sSql = sSql & " select a.patient_id, a.visit_id, b.last_name, b.first_name, a.visit_date, d.description, c.first_name, c.last_name, null, b.nick_name, 0, 0, b.middle_initial  " & _
                  " from visits a, patient b, providers c, visit_type d, cases e " & _
                  " where note_completed = 'N' and a.patient_id = b.patient_id and a.visit_type_id = d.visit_type_id and a.patient_id = e.patient_id and a.case_id = e.case_id and e.provider_id *= c.provider_id"
 
                 If Me.cmbProvider.Text <> "" Then
-                    sDBReply = sDBReply & " and e.provider_id = " & CInt(Me.cmbProvider.SelectedValue).ToString
+                    sSql = sSql & " and e.provider_id = " & CInt(Me.cmbProvider.SelectedValue).ToString
                 End If
                 If Me.rbVisitDate.Checked Then
-                    sDBReply = sDBReply & " order by 5,3,4"
+                    sSql = sSql & " order by 5,3,4"
                 ElseIf Me.rbPatName.Checked Then
-                    sDBReply = sDBReply & " order by 3,4"
+                    sSql = sSql & " order by 3,4"
                 Else
                     ' Sorts by provider last name, then provider first name, then visit date.
-                    sDBReply = sDBReply & " order by 8,7,5"
+                    sSql = sSql & " order by 8,7,5"
                 End If
 
-                dataReader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sDBReply)
+                dataReader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, sSql)
 
                 While dataReader.Read
                     row = Me.fgIncompleteNotes.Rows.Add
@@ -263,7 +263,7 @@ Public Class CurrentPatients
                     row(6) = intNullToEmpty(dataReader(8))
                     ' Reading by name only works when the union supplies the column names. Without
                     ' it, every row comes from visits and carries zero.
-                    If sScheduler = "" Then
+                    If sHideMissedAppointments = "" Then
                         row(7) = intNullToEmpty(dataReader("provider_id"))
                         row(8) = intNullToEmpty(dataReader("visit_type_id"))
                     Else
@@ -396,11 +396,11 @@ Public Class CurrentPatients
 
     Private Sub pbRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbRemove.Click
         If MessageBox.Show("Are you sure you wish to remove this missed visit?", "Delete Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            Dim sScheduler As String
+            Dim sSql As String
             ' Column 1 holds checked_in_id for missed-visit rows, which are the only rows Remove
             ' is enabled for.
-            sScheduler = "delete from checked_in where patient_id = " & CInt(Me.fgIncompleteNotes(Me.fgIncompleteNotes.Row, 0)).ToString & " and checked_in_id = " & CInt(Me.fgIncompleteNotes(Me.fgIncompleteNotes.Row, 1)).ToString
-            dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sScheduler)
+            sSql = "delete from checked_in where patient_id = " & CInt(Me.fgIncompleteNotes(Me.fgIncompleteNotes.Row, 0)).ToString & " and checked_in_id = " & CInt(Me.fgIncompleteNotes(Me.fgIncompleteNotes.Row, 1)).ToString
+            dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
             Populate()
         End If
 

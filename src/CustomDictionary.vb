@@ -20,18 +20,18 @@ Public Class CustomDictionary
         ' appending to them.
         fgWords.Rows.Count = 1
 
-        Dim SqlStr As String = "SELECT * FROM " & "custom_dictionary" & " ORDER BY word "
+        Dim SqlStr As String = "SELECT * FROM custom_dictionary ORDER BY word "
 
-        Dim RowPosition As C1.Win.C1FlexGrid.Row
+        Dim newRow As C1.Win.C1FlexGrid.Row
 
         Dim mydatareader As SqlDataReader
         mydatareader = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, SqlStr)
         While mydatareader.Read()
-            RowPosition = fgWords.Rows.Add()
+            newRow = fgWords.Rows.Add()
 
             ' Columns are addressed by name, so the grid layout must define custom_id and word.
-            fgWords.Item(RowPosition.Index, "custom_id") = intNullToEmpty(mydatareader("custom_id"))
-            fgWords.Item(RowPosition.Index, "word") = sNullToEmpty(mydatareader("word"))
+            fgWords.Item(newRow.Index, "custom_id") = intNullToEmpty(mydatareader("custom_id"))
+            fgWords.Item(newRow.Index, "word") = sNullToEmpty(mydatareader("word"))
         End While
         mydatareader.Close()
     End Sub

@@ -94,7 +94,6 @@ Public Class KioskSelectPatientFamily
 
 
     Private Sub pbSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbSave.Click
-        Dim count As Integer = 0
 
         For Each _row As C1.Win.C1FlexGrid.Row In fgNames.Rows
             'skip the first row
@@ -123,8 +122,6 @@ Public Class KioskSelectPatientFamily
 
                 End If
             End If
-
-            count += 1
         Next
 
         If swglobals.gFamilyCheckInPatientIds.Count = 0 Then
@@ -157,7 +154,7 @@ Public Class KioskSelectPatientFamily
     ''' <summary>
     ''' MouseRow is 0 on the hidden row and -1 outside any row, so neither toggles a selection.
     ''' </summary>
-    Private Sub fgItems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fgNames.Click
+    Private Sub fgNames_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fgNames.Click
         'determine whether or not to highlight the row
         If fgNames.MouseRow > 0 Then
 

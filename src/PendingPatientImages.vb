@@ -18,7 +18,7 @@ Public Class PendingPatientImages
             Dim idt, fn As String
             Dim records As String()
 
-            Dim r2 As C1.Win.C1FlexGrid.Row
+            Dim imageRow As C1.Win.C1FlexGrid.Row
             Dim lIdt As New ArrayList()
 
             records = System.IO.Directory.GetFiles(swGlobals.gImagesPendingPath)
@@ -35,10 +35,10 @@ Public Class PendingPatientImages
                 If Not lIdt.Contains(idt) And Not idt.Contains("narrative") Then
 
 
-                    r2 = Me.fgPatientImages.Rows.Add
+                    imageRow = Me.fgPatientImages.Rows.Add
 
-                    r2.Item("image_filename") = System.IO.Path.GetFileName(fullfilename)
-                    r2.Item("image_fullpath") = fullfilename
+                    imageRow.Item("image_filename") = System.IO.Path.GetFileName(fullfilename)
+                    imageRow.Item("image_fullpath") = fullfilename
 
                     'now find the narrative
                     For Each fullnarrativefilename As String In records
@@ -50,8 +50,8 @@ Public Class PendingPatientImages
                         ' is kept.
                         If fn.Contains("narrative") And fn.Replace("narrative", "").Trim("_"c, "-"c, " "c) = idt Then
 
-                            r2.Item("linked_narrative") = System.IO.Path.GetFileName(fullnarrativefilename)
-                            r2.Item("narrative_fullpath") = fullnarrativefilename
+                            imageRow.Item("linked_narrative") = System.IO.Path.GetFileName(fullnarrativefilename)
+                            imageRow.Item("narrative_fullpath") = fullnarrativefilename
 
                         End If
 

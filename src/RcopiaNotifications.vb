@@ -4,7 +4,7 @@ Public Class RcopiaNotifications
     Private startupScreen As String
     Dim rTool As New melralin.solutions.chirowrite.patientactivities.DrFirstXMLTools
     Dim url As String
-    Dim connString As String
+    Dim launchQuery As String
 
     Public Sub New(ByVal screen As String)
 
@@ -23,9 +23,9 @@ Public Class RcopiaNotifications
 
         ' The launch string is signed with gRcopiaSecretKey and sent as the query part after "?"
         ' on the base address.
-        connString = rTool.addMacToString(rTool.getLaunchString("", startupScreen, "y", "n"), swglobals.gRcopiaSecretKey)
+        launchQuery = rTool.addMacToString(rTool.getLaunchString("", startupScreen, "y", "n"), swglobals.gRcopiaSecretKey)
 
-        url &= "?" & connString
+        url &= "?" & launchQuery
         wB.Navigate(url)
 
     End Function

@@ -26,17 +26,14 @@ Public Class ReportViewer
 
     Sub GetOffice()
         Dim rdrOfficeInfo As SqlClient.SqlDataReader
-        Dim dsOfficeAddress1 As Object = ""
         Dim strSQL As String = "select name from offices where office_id = 1"
 
         rdrOfficeInfo = dbHelper.ExecuteReader(gDBConnection1, CommandType.Text, strSQL)
 
         ' With no office row for id 1, reading the name column throws.
         rdrOfficeInfo.Read()
-        dsOfficeAddress1 = rdrOfficeInfo("name")
+        dsOfficeName = rdrOfficeInfo("name")
         rdrOfficeInfo.Close()
-
-        dsOfficeName = dsOfficeAddress1
 
 
     End Sub
@@ -53,7 +50,7 @@ Public Class ReportViewer
         Dim oRpt As New visitReport
 
 
-        Dim paramFields As New ParameterValues
+        Dim paramFromDate As New ParameterValues
 
         Dim fromDate As New ParameterDiscreteValue
 
@@ -61,19 +58,19 @@ Public Class ReportViewer
         Dim toDate As New ParameterDiscreteValue
 
         Dim paramOfficeName As New ParameterValues
-        Dim dsOfficeNames As New ParameterDiscreteValue
+        Dim officeName As New ParameterDiscreteValue
 
-        dsOfficeNames.Value = dsOfficeName
+        officeName.Value = dsOfficeName
         ' Dates reach the report as text in the current culture's short date pattern.
         fromDate.Value = _dtpFromDate.ToShortDateString
 
         toDate.Value = _dtpToDate.ToShortDateString
 
-        paramOfficeName.Add(dsOfficeNames)
+        paramOfficeName.Add(officeName)
         oRpt.DataDefinition.ParameterFields("@OfficeName").ApplyCurrentValues(paramOfficeName)
 
-        paramFields.Add(fromDate)
-        oRpt.DataDefinition.ParameterFields("@FromDate").ApplyCurrentValues(paramFields)
+        paramFromDate.Add(fromDate)
+        oRpt.DataDefinition.ParameterFields("@FromDate").ApplyCurrentValues(paramFromDate)
 
         paramToDate.Add(toDate)
         oRpt.DataDefinition.ParameterFields("@ToDate").ApplyCurrentValues(paramToDate)

@@ -18,19 +18,19 @@ Public Class CheckInOut
     End Sub
 
     Public Sub Populate()
-        Dim iSelectedIndex As Integer
-        Dim dr5 As SqlClient.SqlDataReader
+        Dim iSelectedPatientId As Integer
+        Dim dr As SqlClient.SqlDataReader
         Dim sFirstName As String = ""
         Dim sLastName As String = ""
         Dim sQuery As String
-        Dim lvCurGroupItem As ListViewItem
-        Dim lvItemWithGroup As ListViewItem
+        Dim lvCurItem As ListViewItem
+        Dim lvItem As ListViewItem
         Dim sNickName As String = ""
         If lvCheckedIn.SelectedItems.Count > 0 Then
             ' The selection is remembered by patient_id from hidden column 0, not by row position,
             ' so the same patient stays selected after the list is rebuilt. It stays 0 when
             ' nothing is selected.
-            iSelectedIndex = CInt(lvCheckedIn.SelectedItems(0).SubItems(0).Text)
+            iSelectedPatientId = CInt(lvCheckedIn.SelectedItems(0).SubItems(0).Text)
         End If
         lvCheckedIn.Items.Clear()
 
@@ -41,15 +41,15 @@ Public Class CheckInOut
             " b.status = 'CheckedIn' and " & _
             " b.room_id *= c.room_id order by 2"
 
-        dr5 = ExecuteReader(gDBConnection1, CommandType.Text, sQuery)
-        While dr5.Read()
+        dr = ExecuteReader(gDBConnection1, CommandType.Text, sQuery)
+        While dr.Read()
             ' add first name, last name and create datetime
-            lvItemWithGroup = New ListViewItem(CStr(dr5("patient_id")))
+            lvItem = New ListViewItem(CStr(dr("patient_id")))
 
-            sFirstName = sNullToEmpty(dr5("first_name"))
-            sLastName = sNullToEmpty(dr5("last_name"))
-            sNickName = sNullToEmpty(dr5("nick_name"))
-            lvItemWithGroup.SubItems.Add(sLastName)
+            sFirstName = sNullToEmpty(dr("first_name"))
+            sLastName = sNullToEmpty(dr("last_name"))
+            sNickName = sNullToEmpty(dr("nick_name"))
+            lvItem.SubItems.Add(sLastName)
 
             If sNickName <> "" Then
                 If gNickNameRule = "Replace" Then
@@ -57,35 +57,35 @@ Public Class CheckInOut
                 ElseIf gNickNameRule = "Combine" Then
                     ' With Combine, first name Robert and nickname Bob display as Robert "Bob".
                     ' Any other rule value keeps the first name.
-                    sFirstName = sFirstName & " " & Chr(34) & sNickName & Chr(34)
+                    sFirstName = sFirstName & " " & ControlChars.Quote & sNickName & ControlChars.Quote
                 End If
             End If
-            lvItemWithGroup.SubItems.Add(sFirstName)
+            lvItem.SubItems.Add(sFirstName)
             ' This shows the time, then the first 10 characters of the "u" format, which is the
             ' yyyy-MM-dd date part.
-            lvItemWithGroup.SubItems.Add(CDate(dr5("create_dt")).ToString("h:mm tt") & " " & CDate(dr5("create_dt")).ToString("u").Substring(0, 10))
+            lvItem.SubItems.Add(CDate(dr("create_dt")).ToString("h:mm tt") & " " & CDate(dr("create_dt")).ToString("u").Substring(0, 10))
 
             ' Ordinal 4 is room_code's position in the select list, so reordering the selected
             ' columns breaks this check.
-            If Not dr5.IsDBNull(4) Then
-                lvItemWithGroup.SubItems.Add(dr5("room_code"))
+            If Not dr.IsDBNull(4) Then
+                lvItem.SubItems.Add(dr("room_code"))
             Else
-                lvItemWithGroup.SubItems.Add("")
+                lvItem.SubItems.Add("")
             End If
 
             ' Column 5 is hidden (width 0) and holds checked_in_id. Check-out and room assignment
             ' read SubItems(5) and SubItems(0), so the order of added subitems must match the
             ' designer's columns.
-            lvItemWithGroup.SubItems.Add(dr5("checked_in_id").ToString)
-            Me.lvCheckedIn.AddRow(lvItemWithGroup)
+            lvItem.SubItems.Add(dr("checked_in_id").ToString)
+            Me.lvCheckedIn.AddRow(lvItem)
         End While
-        dr5.Close()
+        dr.Close()
 
 
-        For Each lvCurGroupItem In lvCheckedIn.Items
-            If Not lvCurGroupItem.SubItems(0) Is Nothing Then
-                If CInt(lvCurGroupItem.SubItems(0).Text) = iSelectedIndex Then
-                    Me.lvCheckedIn.SelectedIndices.Add(lvCurGroupItem.Index)
+        For Each lvCurItem In lvCheckedIn.Items
+            If Not lvCurItem.SubItems(0) Is Nothing Then
+                If CInt(lvCurItem.SubItems(0).Text) = iSelectedPatientId Then
+                    Me.lvCheckedIn.SelectedIndices.Add(lvCurItem.Index)
                 End If
             End If
         Next
@@ -100,7 +100,7 @@ Public Class CheckInOut
         PatientSearch.Show()
     End Sub
 
-    Private Sub pbOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbCheckOut.Click
+    Private Sub pbCheckOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbCheckOut.Click
         Dim sQuery As String
 
         If lvCheckedIn.SelectedItems.Count > 0 Then
