@@ -65,7 +65,6 @@ Public Class AdminDebug
         Dim iStartPos As Integer
         Dim iEndPos As Integer
         Dim sLabelStart As String
-        Dim al As New ArrayList
         Dim iSeq As Integer
 
         iSeq = 1
@@ -296,7 +295,6 @@ Public Class AdminDebug
         Dim iStartPos As Integer
         Dim iEndPos As Integer
         Dim sLabelStart As String
-        Dim al As New ArrayList
         Dim iSeq As Integer
 
         iStartId = txtStartId.Text

@@ -193,7 +193,7 @@ Public Class ApplicationInit
         gRcopiaPracticeName = sNullToEmpty(results("rcopia_practice_name"))
         gRcopiaApp = sNullToEmpty(results("rcopia_app"))
         ' Taken from the local machine, not from MU_setup.
-        gComputerName = Environment.MachineName.ToString
+        gComputerName = Environment.MachineName
         gMeaningfulUseFromDt = dtNullToEmpty(results("mu_from_dt"))
         gMeaningfulUseToDt = dtNullToEmpty(results("mu_to_dt"))
         gLabResultsPath = sNullToEmpty(results("lab_results_path"))
@@ -447,11 +447,9 @@ Public Class ApplicationInit
         End If
 
 
-        Dim vString1 As String
-        vString1 = sNullToEmpty(results("version2_only"))
         ' This only ever sets the flag to True. An empty or other value leaves whatever
         ' gVersion2Only already held.
-        If vString1.Trim = "Y" Then gVersion2Only = True
+        If sNullToEmpty(results("version2_only")).Trim = "Y" Then gVersion2Only = True
 
         If sNullToEmpty(results("copy_image_data")).Trim = "Y" Then
             gCopyImageData = True

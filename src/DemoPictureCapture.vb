@@ -35,8 +35,7 @@ Public Class DemoPictureCapture
 
 
         'Get the camera working
-        Dim bStillActive As Boolean = SelectCamera()
-        If Not bStillActive Then
+        If Not SelectCamera() Then
             MessageBox.Show("Camera not working.  Please check connections.")
             Return True
         End If

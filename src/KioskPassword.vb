@@ -66,9 +66,7 @@ Partial Public Class KioskPassword
     End Sub
 
     Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn8.Click, btn7.Click, btn9.Click, btn5.Click, btn6.Click, btn4.Click, btn3.Click, btn2.Click, btn1.Click, btn0.Click
-        Dim b As New Button
-
-        b = sender
+        Dim b As Button = sender
         Populate(b.Text)
     End Sub
 
@@ -76,20 +74,20 @@ Partial Public Class KioskPassword
     ''' Appends one digit to whichever box last got focus. CurrentControl must already be set, and
     ''' only the two Enter handlers set it.
     ''' </summary>
-    Private Sub Populate(ByVal Val As String)
+    Private Sub Populate(ByVal sDigit As String)
         If bEnteringPIN = True Then
             ' Input stops at four digits, and further presses are ignored.
-            If CType(CurrentControl, swTextBox).Text.Length = 4 Then Exit Sub
+            If CurrentControl.Text.Length = 4 Then Exit Sub
         Else
-            If CType(CurrentControl, swTextBox).Text.Length = 4 Then Exit Sub
+            If CurrentControl.Text.Length = 4 Then Exit Sub
         End If
 
-        CType(CurrentControl, swTextBox).Text = CType(CurrentControl, swTextBox).Text + Val
+        CurrentControl.Text = CurrentControl.Text + sDigit
 
         If bEnteringPIN = True Then
             ' A fourth digit in the new box moves focus to the verify box, whose Enter handler
             ' then sends further keypad input there.
-            If CType(CurrentControl, swTextBox).Text.Length = 4 Then
+            If CurrentControl.Text.Length = 4 Then
                 txtVerifyPassword.Focus()
             End If
         End If
@@ -97,14 +95,14 @@ Partial Public Class KioskPassword
 
     Private Sub btnClearLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearLast.Click
         ' Guards the empty case, where Substring would get a length of -1.
-        If CType(CurrentControl, swTextBox).Text.Length > 0 Then
-            CType(CurrentControl, swTextBox).Text = CType(CurrentControl, swTextBox).Text.Substring(0, CType(CurrentControl, swTextBox).Text.Length - 1)
+        If CurrentControl.Text.Length > 0 Then
+            CurrentControl.Text = CurrentControl.Text.Substring(0, CurrentControl.Text.Length - 1)
         End If
     End Sub
 
     Private Sub btnStartOver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartOver.Click
         ' Clears only the focused box, and the other entry is kept.
-        CType(CurrentControl, swTextBox).Text = ""
+        CurrentControl.Text = ""
     End Sub
 
     Private Sub txtNewPassword_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNewPassword.Enter

@@ -66,7 +66,6 @@ Public Class KioskPatientInfoInput
     Private Sub LoadSmsProvFg()
         Dim dv As DataRowView
         Dim r As C1.Win.C1FlexGrid.Row
-        Dim i As Integer = 1
 
         fgSmsProv.Rows.Count = 1
 
@@ -76,8 +75,6 @@ Public Class KioskPatientInfoInput
             ' what gets saved.
             r(0) = dv.Row.ItemArray(0)
             r(1) = dv.Row.ItemArray(1)
-
-            i += 1
         Next
 
     End Sub
@@ -110,24 +107,23 @@ Public Class KioskPatientInfoInput
 
 
         If page = 1 Then
-            ' An integer 1 converts to True for Visible.
-            lblFirstName.Visible = 1
-            lblLastName.Visible = 1
-            lblMiddleName.Visible = 1
-            lblPhone.Visible = 1
-            lblMobile.Visible = 1
-            lblGender.Visible = 1
-            lblDoB.Visible = 1
-            txtFirstName.Visible = 1
-            txtLastName.Visible = 1
-            txtMiddleName.Visible = 1
-            txtPhone.Visible = 1
-            txtMobile.Visible = 1
-            rbFemale.Visible = 1
-            rbMale.Visible = 1
-            lblSmsProvider.Visible = 1
-            dtpDoB.Visible = 1
-            txtSmsProv.Visible = 1
+            lblFirstName.Visible = True
+            lblLastName.Visible = True
+            lblMiddleName.Visible = True
+            lblPhone.Visible = True
+            lblMobile.Visible = True
+            lblGender.Visible = True
+            lblDoB.Visible = True
+            txtFirstName.Visible = True
+            txtLastName.Visible = True
+            txtMiddleName.Visible = True
+            txtPhone.Visible = True
+            txtMobile.Visible = True
+            rbFemale.Visible = True
+            rbMale.Visible = True
+            lblSmsProvider.Visible = True
+            dtpDoB.Visible = True
+            txtSmsProv.Visible = True
 
 
             lblAddress1.Visible = False
@@ -287,8 +283,7 @@ Public Class KioskPatientInfoInput
             errorMessage = ""
         End If
 
-        sSql += "UPDATE patient SET address_1 = '" & FixQuotesForSql(txtAddress1.Text) & "', address_2 = '" & FixQuotesForSql(txtAddress2.Text) & "', city = '" & FixQuotesForSql(txtCity.Text) & "', state = '" & FixQuotesForSql(txtState.Text) & "', email_address = '" & FixQuotesForSql(txtEmail.Text) & "', zip = '" & FixQuotesForSql(txtZipCode.Text) & "', sms_provider_id = " & smsId.ToString() & " WHERE patient_id = " & gnCurrentPatientId.ToString() & ""
-        sSql += ""
+        sSql += "UPDATE patient SET address_1 = '" & FixQuotesForSql(txtAddress1.Text) & "', address_2 = '" & FixQuotesForSql(txtAddress2.Text) & "', city = '" & FixQuotesForSql(txtCity.Text) & "', state = '" & FixQuotesForSql(txtState.Text) & "', email_address = '" & FixQuotesForSql(txtEmail.Text) & "', zip = '" & FixQuotesForSql(txtZipCode.Text) & "', sms_provider_id = " & smsId & " WHERE patient_id = " & gnCurrentPatientId.ToString()
 
         dbHelper.ExecuteNonQuery(gDBConnection1, CommandType.Text, sSql)
 
@@ -385,7 +380,7 @@ Public Class KioskPatientInfoInput
         fgState.Focus()
     End Sub
 
-    Private Sub fgEditTests_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgState.Click
+    Private Sub fgState_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgState.Click
         If (fgState.Row > 0) Then
             txtState.Text = fgState(fgState.Row, 0).ToString
         End If

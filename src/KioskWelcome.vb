@@ -55,7 +55,7 @@ Public Class KioskWelcome
 
         KeysPressed.Add(Asc(e.KeyChar).ToString)
 
-        If e.KeyChar = Chr(12) Or Asc(e.KeyChar) = 12 Then
+        If e.KeyChar = ControlChars.FormFeed Or Asc(e.KeyChar) = 12 Then
             bCapturingScan = True
             ScannedNumber = ""
             PatientId = -1
@@ -64,7 +64,7 @@ Public Class KioskWelcome
         If bCapturingScan Then
             ScannedNumber = ScannedNumber & e.KeyChar
 
-            If e.KeyChar = Chr(10) Or Asc(e.KeyChar) = 10 Or Asc(e.KeyChar) = 3 Then
+            If e.KeyChar = ControlChars.Lf Or Asc(e.KeyChar) = 10 Or Asc(e.KeyChar) = 3 Then
 
                 bCapturingScan = False
                 ScannedNumber = ScannedNumber.Substring(1, ScannedNumber.Length - 2)
@@ -271,9 +271,7 @@ Public Class KioskWelcome
     Private Sub btn1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btn2.Click, btn1.Click, btn9.Click, btn8.Click, btn7.Click, btn6.Click, btn5.Click, btn4.Click, btn3.Click, _
             btn0.Click
-        Dim btn As New System.Windows.Forms.Button
-
-        btn = DirectCast(sender, System.Windows.Forms.Button)
+        Dim btn As System.Windows.Forms.Button = DirectCast(sender, System.Windows.Forms.Button)
         Populate(btn.Text)
 
 
@@ -481,9 +479,9 @@ Public Class KioskWelcome
 
         If gEnableKioskLanguageSelect Then gnCurrentPatientLanguageId = languageSelectionId
 
-        Dim bCurrentCases As Integer
-        bCurrentCases = BuildPatientFlow(PatientId, FirstName, LastName)
-        If bCurrentCases = 1 Then
+        Dim iFlowResult As Integer
+        iFlowResult = BuildPatientFlow(PatientId, FirstName, LastName)
+        If iFlowResult = 1 Then
             Dim message As String
             Dim ErrorMessage As LargeMessage
             message = GetControlLanguageTranslation(languageSelectionId, 165)
@@ -493,7 +491,7 @@ Public Class KioskWelcome
             SetForStartup()
             gProcessingCheckIn = False
             Return
-        ElseIf bCurrentCases = 2 Then
+        ElseIf iFlowResult = 2 Then
             SetForStartup()
             gProcessingCheckIn = False
             Return

@@ -21,7 +21,6 @@ Public Class PasswordChange
     Private Sub SwButtonGeneric1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SwButtonGeneric1.Click
         Dim strSQL As String
         Dim rdr As SqlDataReader
-        Dim strOldPassword As String
         Dim strCurrentPassword As String
         Dim nRowsAffected As Integer
 

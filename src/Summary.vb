@@ -87,9 +87,7 @@ Partial Public Class Summary
         If p.Count > 0 Then
             LoadAllInk.AddStrokesAtRectangle(p, p.GetBoundingBox)
             ipMain2.Ink.AddStrokesAtRectangle(LoadAllInk.Strokes, LoadAllInk.Strokes.GetBoundingBox)
-            Dim img As Image
-            img = ipMain2.GenerateCombinedImage()
-            picMain.Image = img
+            picMain.Image = ipMain2.GenerateCombinedImage()
             picMain.SizeMode = PictureBoxSizeMode.StretchImage
         End If
 

@@ -85,7 +85,7 @@ Public Class TermsOfServiceViewer
         Try
             ' ServicePointManager is process-wide, so this protocol setting also applies to every
             ' later request the application makes.
-            ServicePointManager.SecurityProtocol = DirectCast(3072, SecurityProtocolType)
+            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
             Dim request As WebRequest = WebRequest.Create(requestURL)
             request.Method = "POST"
@@ -94,8 +94,7 @@ Public Class TermsOfServiceViewer
             ' machine.
             request.Proxy = System.Net.GlobalProxySelection.GetEmptyWebProxy()
 
-            Dim theSyncData As String = parameters
-            Dim byteArray As Byte() = Encoding.UTF8.GetBytes(theSyncData)
+            Dim byteArray As Byte() = Encoding.UTF8.GetBytes(parameters)
 
             request.ContentType = "application/x-www-form-urlencoded"
             request.ContentLength = byteArray.Length
@@ -108,11 +107,9 @@ Public Class TermsOfServiceViewer
             dataStream = oResponse.GetResponseStream()
             Dim reader As StreamReader = New StreamReader(dataStream)
 
-            Dim line As String = reader.ReadToEnd()
+            response = reader.ReadToEnd()
             reader.Close()
             dataStream.Close()
-
-            response = line
 
         Catch ex As Exception
 

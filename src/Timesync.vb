@@ -5,11 +5,7 @@ Imports Melralin.Solutions.swfrmStandard
 Public Class TimeSync
     Inherits swfrmStandard
 
-    Private _timeNist, _timeServer, _timeLocal As Date
-    ''' <summary>
-    ''' A DateTime tick is 100 nanoseconds, so one second is 10,000,000 ticks.
-    ''' </summary>
-    Private Const TicksPerSecond As Long = 10000000L
+    Private Const TicksPerSecond As Long = TimeSpan.TicksPerSecond
 
     Private Shared ReadOnly Epoch As Date = New Date(1900, 1, 1)
 
