@@ -4,7 +4,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports chirowrite
 
-' J10-J12 (pending images, visit report, Rcopia), J18-J19 (configuration, admin debug).
+' Pending images, visit report, Rcopia, configuration and admin debug.
 Public Class AdminToolsTests
     Implements IDisposable
 
@@ -58,7 +58,7 @@ Public Class AdminToolsTests
         frm.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
     End Sub
 
-    ' J10: one row per base name; a narrative pairs with its own image only and is never listed as an image.
+    ' One row per base name; a narrative pairs with its own image only and is never listed as an image.
     <Fact>
     Public Sub PendingImagesArePairedWithTheirNarratives()
         For Each name In {"smith01.jpg", "smith01_narrative.txt", "jones.png", "JONES.bmp", "jones2.jpg", "jones2_narrative.txt"}
@@ -71,7 +71,7 @@ Public Class AdminToolsTests
         Assert.Equal({"jones|", "jones2.jpg|" & Path.Combine(temp, "jones2_narrative.txt"), "smith01.jpg|" & Path.Combine(temp, "smith01_narrative.txt")}, rows.Select(Function(r) r.Replace(".png", "").Replace(".bmp", "")))
     End Sub
 
-    ' J11: the range's visits with the office and dates; only print buttons 5 and 6 are audited, and they keep the dates.
+    ' The range's visits with the office and dates; only print buttons 5 and 6 are audited, and they keep the dates.
     <Fact>
     Public Sub VisitReportShowsOfficeAndDatesAndPrintsAreAudited()
         Execute("insert into patient (patient_id, last_name) values (1, 'Smith')")
@@ -93,7 +93,7 @@ Public Class AdminToolsTests
         Assert.Equal("Print Report|Print Report", Scalar("select group_concat(action, '|') from audit"))
     End Sub
 
-    ' J12: the address is rcopia_app, "?", the launch string and its MAC (MD5 of string and key).
+    ' The address is rcopia_app, "?", the launch string and its MAC (MD5 of string and key).
     <Fact>
     Public Sub RcopiaOpensTheSignedLaunchAddress()
         Execute("update MU_setup set rcopia_portal_system_name = 'p 1', rcopia_user_id = 'u', rcopia_secret_key = 'key', rcopia_app = 'https://r.example/'")
@@ -107,7 +107,7 @@ Public Class AdminToolsTests
         End Using
     End Sub
 
-    ' J18: it opens within the main window's client area, at the size it shows with; Update writes
+    ' It opens within the main window's client area, at the size it shows with; Update writes
     ' every key, creating the ones the file lacks, and sets the globals.
     <Fact>
     Public Sub ConfigurationUpdateWritesAndCreatesKeys()
@@ -132,7 +132,7 @@ Public Class AdminToolsTests
         Assert.Equal({"Configuration updated."}, MessagesShown)
     End Sub
 
-    ' J18: Codes.zip comes by FTP (the test's config maps the host to a folder) and is attached as
+    ' Codes.zip comes by FTP (the test's config maps the host to a folder) and is attached as
     ' codes (again: detached first); active codes not yet ICD-10 map through it, never twice, numbered after the highest id.
     <Fact>
     Public Sub CodesDatabaseIsFetchedAndIcd10CodesCreatedOnce()
@@ -171,7 +171,7 @@ Public Class AdminToolsTests
         Assert.Equal("12000 Z99.9 |12001 M54.5 Back|12002 S13.9 Neck", Scalar("select group_concat(diagnostic_id || ' ' || code || ' ' || coalesce(description, ''), '|') from diagnostic_codes where is_icd10 = 'Y'"))
     End Sub
 
-    ' J18: the viewer opens after Yes and an administrator's override and lists the tables;
+    ' The viewer opens after Yes and an administrator's override and lists the tables;
     ' Change image path rewrites the values that start with the old path, in any case.
     <Fact>
     Public Sub ViewerListsTablesAndChangeImagePath()
@@ -191,7 +191,7 @@ Public Class AdminToolsTests
                      Scalar("select picture_1_path || '|' || scan_path || '|' || treatment_lat_image_path || '|' || images_path from system_settings, MU_setup"))
     End Sub
 
-    ' J19: About offers Admin to administrators only; its screen detaches and attaches the database.
+    ' About offers Admin to administrators only; its screen detaches and attaches the database.
     <Fact>
     Public Sub AdminDebugDetachesAndAttachesTheDatabase()
         Dim registered = Function() CInt(Scalar("select count(*) from master.dbo.sysdatabases where name = 'chirowrite'"))
@@ -208,7 +208,7 @@ Public Class AdminToolsTests
         Assert.False(OpenFromMenu(Of About)(main, "About").pbAdmin.Visible)
     End Sub
 
-    ' J19: text before the first tag and each <S>...</S> become numbered labels (text between
+    ' Text before the first tag and each <S>...</S> become numbered labels (text between
     ' tags is dropped); with a report id each also gets a sub-section.
     <Theory>
     <InlineData("Intro <S>one</S> mid <S>two</S>", "7", "100 Intro 7.1.1|101 <S>one</S> 7.1.2|102 <S>two</S> 7.1.3")>
@@ -228,7 +228,7 @@ Public Class AdminToolsTests
                                       "from report_custom_label l left join report_sub_section s on s.label_id = l.label_id where l.label_id > 5"))
     End Sub
 
-    ' J19: the initial split replaces each tagged sub-section of the report with its pieces, in its
+    ' The initial split replaces each tagged sub-section of the report with its pieces, in its
     ' own section; text before the first tag takes the next Start Id; an untagged one stays; a
     ' missing </S> stops the run.
     <Fact>
@@ -247,7 +247,7 @@ Public Class AdminToolsTests
                             "from report_sub_section s left join report_custom_label l on l.label_id = s.label_id and custom_txt_id = 2 order by sect_id, seq_no, s.label_id)"))
     End Sub
 
-    ' J19: rows changed since the date become delete-then-insert blocks on the clipboard; with no
+    ' Rows changed since the date become delete-then-insert blocks on the clipboard; with no
     ' table ticked the clipboard is emptied.
     <Fact>
     Public Sub ReportScriptsGoToTheClipboard()

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports chirowrite
 
 ''' <summary>
-''' J20-J25: custom dictionary, medication codes, announcements, time sync, preferences, password.
+''' Custom dictionary, medication codes, announcements, time sync, preferences, password.
 ''' </summary>
 Public Class AdministrationTests
     Implements IDisposable
@@ -28,7 +28,6 @@ Public Class AdministrationTests
         Return Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, name))).ToArray()
     End Function
 
-    ' J20
     <Fact>
     Public Sub CustomWordsAreAddedEditedAndRemoved()
         Execute("insert into custom_dictionary values (7, 'cervical')")
@@ -72,7 +71,6 @@ Public Class AdministrationTests
         Assert.Equal({"cervical", "lumbar", "thoracic"}, File.ReadAllLines(Path.Combine(Application.StartupPath, "custom.dct")))
     End Sub
 
-    ' J21
     <Fact>
     Public Sub MedicationCodesAreAddedEditedAndRemoved()
         Dim list = OpenFromMenu(Of MedicationCodes)(main, "Medication Codes")
@@ -97,7 +95,7 @@ Public Class AdministrationTests
         Assert.Equal(0, CInt(Scalar("select count(*) from medication_code")))
     End Sub
 
-    ' J22: at start the announcements not hidden show, newest first, a page each; the list's View
+    ' At start the announcements not hidden show, newest first, a page each; the list's View
     ' shows one; Don't show again is kept per page and saved on close.
     <Fact>
     Public Sub AnnouncementsShowAtStartAndDontShowIsSaved()
@@ -132,7 +130,7 @@ Public Class AdministrationTests
         End Using
     End Sub
 
-    ' J23: time-b.nist.gov points at a time server stand-in on a free loopback port.
+    ' time-b.nist.gov points at a time server stand-in on a free loopback port.
     <Fact>
     Public Sub TimeSyncWarnsWhenOffAndSyncSetsTheProgramClock()
         Dim server = TimeServer.TimeServer.Start(0)
@@ -153,7 +151,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' J24: saved for the logged-in employee (a row of their own, or a new one); from the next
+    ' Saved for the logged-in employee (a row of their own, or a new one); from the next
     ' log in the gradients paint in the scheme's colours.
     <Theory>
     <InlineData("admin", 1)>
@@ -175,7 +173,6 @@ Public Class AdministrationTests
         End Using
     End Sub
 
-    ' J25
     <Theory>
     <InlineData("admin", "s3cret", "s3cret", "Your password has been updated.", "s3cret")>
     <InlineData("admin", "s3cret", "secret", "The Verify Password that you entered does not match the New Password.  Please enter them again.", "admin")>

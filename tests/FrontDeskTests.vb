@@ -1,7 +1,7 @@
 Imports chirowrite
 
 ''' <summary>
-''' J5-J9: current patients, summary, check in/out, check-in assignment, waiting room.
+''' Current patients, summary, check in/out, check-in assignment, waiting room.
 ''' </summary>
 Public Class FrontDeskTests
     Implements IDisposable

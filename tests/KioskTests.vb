@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' J13-J17: the kiosk (chirowrite.exe /kiosk): check-in by phone and PIN, PIN set, patient choice,
+''' The kiosk (chirowrite.exe /kiosk): check-in by phone and PIN, PIN set, patient choice,
 ''' barcode scan, language; and the rules they rest on (outcomes, cases, phone patterns).
 ''' </summary>
 Public Class KioskTests
@@ -199,7 +199,7 @@ Public Class KioskTests
     Public Sub ScannedCardOpensThatPatientsFlow(ByVal scanned As String, ByVal message As String)
         StartKiosk("update patient set scanned_id = 'A100' where patient_id = 1")
         Dim keyPress = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
-        For Each c As Char In Chr(12) & scanned & Chr(10)
+        For Each c As Char In ControlChars.FormFeed & scanned & ControlChars.Lf
             keyPress.Invoke(kiosk, {New KeyPressEventArgs(c)})
         Next
         Assert.Equal(message Is Nothing, Flow() IsNot Nothing)

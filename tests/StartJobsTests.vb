@@ -1,8 +1,8 @@
 Imports System.Net
 
 ''' <summary>
-''' J1 (beyond the happy path), J2 terms of service, J3 automatic logoff, J4 shutdown, J26 About,
-''' J27 licence from the Help menu.
+''' The start beyond the happy path: terms of service, automatic logoff, shutdown, About, and the
+''' licence from the Help menu.
 ''' </summary>
 Public Class StartJobsTests
 

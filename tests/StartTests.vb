@@ -1,5 +1,5 @@
 ''' <summary>
-''' J1: the start behind the licence check.
+''' The start behind the licence check.
 ''' </summary>
 Public Class StartTests
 
