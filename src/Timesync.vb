@@ -5,8 +5,6 @@ Imports Melralin.Solutions.swfrmStandard
 Public Class TimeSync
     Inherits swfrmStandard
 
-    Private Const TicksPerSecond As Long = TimeSpan.TicksPerSecond
-
     Private Shared ReadOnly Epoch As Date = New Date(1900, 1, 1)
 
     Private _serverTime As Date
@@ -41,7 +39,7 @@ Public Class TimeSync
         _serverTime = CDate(txtDbTime.Text)
         _LocalTime = CDate(txtLmTime.Text)
         _NistTime = CDate(txtNistTime.Text)
-        If swglobals.CheckIfSync(TicksPerSecond, Epoch) = False Then
+        If swglobals.CheckIfSync(TimeSpan.TicksPerSecond, Epoch) = False Then
             txtInfo.ForeColor = Color.Red
             txtInfo.Text = "Time is off by 5 or more seconds. Please synchronize your time with the NIST server time."
         End If
@@ -50,7 +48,7 @@ Public Class TimeSync
     Public Function GetTimesOf()
         ' UTC minus local time; at UTC-5 this is +5 hours, so a 17:00 result is shown as 12:00.
         Dim offset As TimeSpan = Now.ToUniversalTime() - Now.ToLocalTime()
-        txtNistTime.Text = swglobals.getTime("time-b.nist.gov", TicksPerSecond, Epoch).Subtract(offset).ToString("HH:mm:ss")
+        txtNistTime.Text = swglobals.getTime("time-b.nist.gov", TimeSpan.TicksPerSecond, Epoch).Subtract(offset).ToString("HH:mm:ss")
         txtDbTime.Text = swglobals.GetServerTime()
         txtLmTime.Text = TimeOfDay.ToString("HH:mm:ss")
     End Function
